@@ -1,0 +1,20 @@
+Public Class GuideLineInfo
+
+    ''' <summary>
+    ''' Setting DialogResult before Close makes ShowDialog return OK, which tells a confirmed edit
+    ''' apart from closing the window.
+    ''' </summary>
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Escape also triggers this handler, through the form's CancelButton.
+    ''' </summary>
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+End Class
