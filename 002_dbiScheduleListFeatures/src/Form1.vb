@@ -19,7 +19,7 @@ Public Class Form1
         ' The day offset is then 8 - day. A Wednesday (3) gives 5 days and a Saturday (6) gives 2,
         ' both landing on the next Monday. A Sunday (0) gives 8, which skips the Monday one day
         ' away.
-        objSchedule.Start = Date.Now.AddDays(7 - (intDayOfWeek Mod 7) + 1).AddHours(9)
+        objSchedule.Start = Date.Today.AddDays(7 - (intDayOfWeek Mod 7) + 1).AddHours(9)
 
         'Set the end of the vertical scroll 13 days from the start
         'and add 8 hours to the end of the schedule

@@ -10,7 +10,7 @@ Partial Public Class Form1
 
         If Me.dbiSchedule1.Items.Count >= 2 Then
             If Me.dbiSchedule1.Items(1).TimeBars.Count >= 1 Then
-                Me.dbiSchedule1.Items(1).TimeBars(0).TextAlign = Dbi.WinControl.Schedule.dbiTimeBarItem.enumTextAlign.Right
+                Me.dbiSchedule1.Items(1).TimeBars(0).TextAlign = Dbi.WinControl.Schedule.dbiTimeBarItem.enumTextAlign.RightBar
             End If
         End If
 

@@ -593,7 +593,7 @@ Public Class Form1
       ' Duration() makes the span positive, so a bar dragged right to left is measured correctly.
       ' A bar under two hours, such as 10:00 to 11:00, is stretched to start plus two hours (10:00
       ' to 12:00) rather than rejected.
-      If e.TimeBarItem.End.Subtract(e.TimeBarItem.Start).Duration().Hours < 2 Then
+      If e.TimeBarItem.End.Subtract(e.TimeBarItem.Start).Duration().TotalHours < 2 Then
          e.TimeBarItem.End = e.TimeBarItem.Start.AddHours(2)
       End If
       ' The conflict check runs after the stretch, so it tests the final span. A 10:00 to 11:00
@@ -635,9 +635,9 @@ Public Class Form1
    'event to false.
    Private Sub dbiSchedule1_BeforeTimeBarSize(sender As Object, e As BeforeTimeBarSizeEventArgs) Handles dbiSchedule1.BeforeTimeBarSize
       ' Resizing below two hours is refused before it happens, while insertion stretches short
-      ' bars instead. The test reads the Hours component of the positive span, so 1 h 45 min gives
-      ' 1 and is refused.
-      If e.End.Subtract(e.Start).Duration().Hours < 2 Then
+      ' bars instead. The test reads the whole length of the positive span, so 1 h 45 min is
+      ' refused.
+      If e.End.Subtract(e.Start).Duration().TotalHours < 2 Then
          e.AllowSize = False
       End If
 

@@ -386,7 +386,7 @@ Public Class Form1
                 End If
             Next
             If guideFound Is Nothing Then
-                MsgBox("There are no guidelines to right align the selected bars to.  Please place a guideline to the right of the selected time bars.", MsgBoxStyle.Information, "Unable to left align Time Bars") : Exit Sub
+                MsgBox("There are no guidelines to right align the selected bars to.  Please place a guideline to the right of the selected time bars.", MsgBoxStyle.Information, "Unable to right align Time Bars") : Exit Sub
             End If
             ' The duration is taken before End moves, and Start is then rebuilt from it. For
             ' example, 04:00-06:00 becomes 08:30-10:30, ending on the guideline.
@@ -399,7 +399,7 @@ Public Class Form1
                 tb.Text = setText(tb.Start, tb.End)
             Next
         Else
-            MsgBox("There are no time bars selected.  Please select at least one time bar before selecting to right align.", MsgBoxStyle.Information, "Unable to left align Time Bars")
+            MsgBox("There are no time bars selected.  Please select at least one time bar before selecting to right align.", MsgBoxStyle.Information, "Unable to right align Time Bars")
         End If
 
     End Sub

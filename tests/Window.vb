@@ -1,0 +1,67 @@
+' Opens a part's real window and hands over its controls, as a person would find them.
+Imports System.Reflection
+Imports Dbi.WinControl.Schedule
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Module Window
+    ''' <summary>Creates the form, shows it (Load runs) and lets it paint once (FirstDraw runs).</summary>
+    Public Function Open(Of T As {Form, New})() As T
+        Dim f As New T()
+        f.StartPosition = FormStartPosition.Manual
+        f.Show()
+        Pump()
+        For Each s As dbiSchedule In Schedules(f)
+            s.Refresh()
+        Next
+        Pump()
+        Return f
+    End Function
+
+    Public Sub Pump()
+        For i As Integer = 1 To 5
+            Application.DoEvents()
+        Next
+    End Sub
+
+    Public Function Find(Of T As Control)(f As Control, name As String) As T
+        Return CType(f.Controls.Find(name, True).Single(), T)
+    End Function
+
+    Public Function Schedules(f As Control) As List(Of dbiSchedule)
+        Dim result As New List(Of dbiSchedule)
+        For Each c As Control In f.Controls
+            If TypeOf c Is dbiSchedule Then result.Add(CType(c, dbiSchedule))
+            result.AddRange(Schedules(c))
+        Next
+        Return result
+    End Function
+
+    Public Function Schedule(f As Control) As dbiSchedule
+        Return Schedules(f).First()
+    End Function
+
+    ''' <summary>
+    ''' Runs an action that opens a modal window, and handles that window from a timer while it is
+    ''' open (a message box is answered by setting its DialogResult).
+    ''' </summary>
+    Public Sub WhileModal(action As Action, handle As Action(Of Form))
+        Dim seen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Using t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   Dim modal As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(o) Not seen.Contains(o) AndAlso o.Visible)
+                                   If modal Is Nothing Then Return
+                                   t.Stop()
+                                   handle(modal)
+                               End Sub
+            t.Start()
+            action()
+        End Using
+    End Sub
+
+    ''' <summary>Clicks the button with the given designer name.</summary>
+    Public Sub Click(f As Control, name As String)
+        Find(Of Button)(f, name).PerformClick()
+        Pump()
+    End Sub
+End Module
