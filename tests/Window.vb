@@ -59,6 +59,38 @@ Public Module Window
         End Using
     End Sub
 
+    ''' <summary>Feeds a control one mouse event as a person's input gives it (OnMouseDown, OnMouseMove …).</summary>
+    Public Sub Mouse(c As Control, handler As String, x As Integer, y As Integer, Optional button As MouseButtons = MouseButtons.Left, Optional clicks As Integer = 1, Optional delta As Integer = 0)
+        Dim m As MethodInfo = c.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {GetType(MouseEventArgs)}, Nothing)
+        m.Invoke(c, {New MouseEventArgs(button, clicks, x, y, delta)})
+        Pump()
+    End Sub
+
+    ''' <summary>A press and release at one point.</summary>
+    Public Sub ClickAt(c As Control, x As Integer, y As Integer, Optional button As MouseButtons = MouseButtons.Left)
+        Mouse(c, "OnMouseDown", x, y, button)
+        Mouse(c, "OnMouseUp", x, y, button)
+    End Sub
+
+    ''' <summary>A press, moves in steps and a release.</summary>
+    Public Sub Drag(c As Control, from As Point, [to] As Point, Optional button As MouseButtons = MouseButtons.Left)
+        Mouse(c, "OnMouseDown", from.X, from.Y, button)
+        For i As Integer = 1 To 4
+            Mouse(c, "OnMouseMove", from.X + ([to].X - from.X) * i \ 4, from.Y + ([to].Y - from.Y) * i \ 4, button, 0)
+        Next
+        Mouse(c, "OnMouseUp", [to].X, [to].Y, button)
+    End Sub
+
+    ''' <summary>Where a row is on screen.</summary>
+    Public Function RowRect(s As dbiSchedule, node As Dbi.WinControl.dbiNodeItem) As Rectangle
+        Return s.RowBounds().First(Function(r) r.Key Is node).Value
+    End Function
+
+    ''' <summary>Where a bar is on screen.</summary>
+    Public Function BarAt(s As dbiSchedule, bar As dbiTimeBarItem) As Rectangle
+        Return s.BarRect(bar, RowRect(s, s.NodeFromTimeBar(bar)))
+    End Function
+
     ''' <summary>Clicks the button with the given designer name.</summary>
     Public Sub Click(f As Control, name As String)
         Find(Of Button)(f, name).PerformClick()

@@ -93,9 +93,9 @@ Namespace Dbi.WinControl.Schedule
         Public Property CurrentTimeLine As Boolean
         Public Property DateFormat As String = "d"
         Public Property DayNames As String()
-        Public Property DisplayHeader As Boolean = True
+        Public Property DisplayHeader As Boolean
         Public Property DisplayListGuide As Boolean
-        Public Property DisplayTitle As Boolean = True
+        Public Property DisplayTitle As Boolean
         Public Property DragLineColor As Color
         Public Property EditAutoNavigate As Boolean
         Public Property EditAutoSize As Boolean

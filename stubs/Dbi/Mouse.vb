@@ -1,0 +1,58 @@
+' Stand-in for the schedule control the parts are written against: what a person's mouse does
+' in the list pane and on the rows.
+Namespace Dbi.WinControl.Schedule
+    Partial Public Class dbiSchedule
+        ''' <summary>Selects one row (and no other).</summary>
+        Friend Sub SelectNode(node As dbiNodeItem)
+            For Each r As dbiScheduleItem In AllRows()
+                r.Selected = r Is node
+            Next
+            Invalidate()
+        End Sub
+
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            MyBase.OnMouseDown(e)
+            Focus()
+            Dim row = RowAt(e.Y)
+            If row.Key Is Nothing OrElse e.Y < RowsTop Then Return
+            If e.X < ListWidth Then
+                ListMouseDown(row.Key, row.Value, e)
+            ElseIf e.X >= SchedLeft AndAlso e.Button = MouseButtons.Left Then
+                SelectNode(row.Key)
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' A press in the list: the plus/minus glyph expands or collapses the row; otherwise the row
+        ''' is selected unless BeforeNodeSelect refuses, a check box cell toggles (CheckClick), and
+        ''' NodeClick follows in any case.
+        ''' </summary>
+        Private Sub ListMouseDown(node As dbiNodeItem, bounds As Rectangle, e As MouseEventArgs)
+            If GlyphRect(node, bounds).Contains(e.Location) Then
+                node.Expanded = Not node.Expanded
+                Invalidate()
+                Return
+            End If
+            Dim before As New BeforeNodeSelectEventArgs With {.AllowSelect = True, .NodeItem = node, .X = e.X, .Y = e.Y}
+            RaiseEvent BeforeNodeSelect(Me, before)
+            If before.AllowSelect Then SelectNode(node)
+            Dim column As Integer = ColumnIndexAt(e.X)
+            If column >= 0 AndAlso Columns(column).DataType = enumDataType.Bool AndAlso CellRect(node, column, bounds).Contains(e.Location) Then
+                node.SetCellText(column, If(node.GetCellChecked(column), "False", "True"))
+                RaiseEvent CheckClick(Me, New CheckEventArgs With {.NodeItem = node})
+            End If
+            RaiseEvent NodeClick(Me, New NodeClickEventArgs With {.NodeItem = node, .ColumnIndex = column, .X = e.X, .Y = e.Y})
+            Invalidate()
+        End Sub
+
+        ''' <summary>A double-click on a cell: NodeDoubleClick, then the editor with LabelEdit unless the handler opened one.</summary>
+        Protected Overrides Sub OnMouseDoubleClick(e As MouseEventArgs)
+            MyBase.OnMouseDoubleClick(e)
+            Dim row = RowAt(e.Y)
+            If row.Key Is Nothing OrElse e.Y < RowsTop OrElse e.X >= ListWidth OrElse GlyphRect(row.Key, row.Value).Contains(e.Location) Then Return
+            Dim column As dbiColumnItem = ColumnAt(e.Location)
+            RaiseEvent NodeDoubleClick(Me, New NodeDoubleClickEventArgs With {.NodeItem = row.Key, .ColumnItem = column})
+            If LabelEdit AndAlso EditNode Is Nothing Then EditCell(row.Key, column)
+        End Sub
+    End Class
+End Namespace
