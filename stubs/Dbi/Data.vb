@@ -297,7 +297,19 @@ Namespace Dbi.WinControl.Schedule
             Me.TimeBarTo = timeBarTo
         End Sub
 
+        Friend Owner As dbiSchedule
+        Private _lineColor As Color
+
+        ''' <summary>The link's colour; one never set reads as the control's LinkLineColor it is drawn in.</summary>
         Public Property LineColor As Color
+            Get
+                Return If(_lineColor.IsEmpty AndAlso Owner IsNot Nothing, Owner.LinkLineColor, _lineColor)
+            End Get
+            Set(value As Color)
+                _lineColor = value
+            End Set
+        End Property
+
         Public Property LineStyle As DashStyle = DashStyle.Solid
         Public Property LineThickness As Single = 1
         Public Property LinkDirection As enumLinkDirection

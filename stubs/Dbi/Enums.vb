@@ -226,5 +226,6 @@ Namespace Dbi.WinControl.Schedule
 
     Public Enum enumScrollBarType
         Horizontal
+        Vertical
     End Enum
 End Namespace

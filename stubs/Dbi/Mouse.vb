@@ -13,6 +13,7 @@ Namespace Dbi.WinControl.Schedule
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             MyBase.OnMouseDown(e)
             Focus()
+            If BlockScroll(e.Location) Then Return
             Dim row = RowAt(e.Y)
             If row.Key Is Nothing OrElse e.Y < RowsTop Then Return
             If e.X < ListWidth Then
@@ -21,6 +22,23 @@ Namespace Dbi.WinControl.Schedule
                 SelectNode(row.Key)
             End If
         End Sub
+
+        ''' <summary>A press in a Block style scroll bar moves its block to the pointer.</summary>
+        Private Function BlockScroll(pt As Point) As Boolean
+            Dim bars As New List(Of Tuple(Of Boolean, Rectangle, ScrollBar, Boolean)) From {
+                Tuple.Create(_needV AndAlso VertScrollViewType = enumVertScrollViewType.Block, VertBlockArea(), CType(_vScroll, ScrollBar), False),
+                Tuple.Create(_needH AndAlso SchedScrollViewType = enumSchedScrollViewType.Block, SchedBlockArea(), CType(_hScroll, ScrollBar), True),
+                Tuple.Create(_needL AndAlso ListScrollViewType = enumListScrollViewType.Block, ListBlockArea(), CType(_lScroll, ScrollBar), True)}
+            For Each b In bars
+                If Not b.Item1 OrElse Not b.Item2.Contains(pt) Then Continue For
+                Dim fraction As Double = If(b.Item4, (pt.X - b.Item2.Left) / b.Item2.Width, (pt.Y - b.Item2.Top) / b.Item2.Height)
+                b.Item3.Value = CInt(fraction * ScrollMax(b.Item3))
+                _top = _vScroll.Value
+                Invalidate()
+                Return True
+            Next
+            Return False
+        End Function
 
         ''' <summary>
         ''' A press in the list: the plus/minus glyph expands or collapses the row; otherwise the row

@@ -6,13 +6,78 @@ Namespace Dbi.WinControl.Schedule
     Partial Public Class dbiSchedule
         Private Sub PaintView(g As Graphics)
             If _render Is Nothing Then UpdateScrollBars()
+            RaiseEvent BeforePaint(Me, New BeforePaintEventArgs)
             g.Clear(If(ScheduleBackColor.IsEmpty, BackColor, ScheduleBackColor))
             If TextAntiAlias Then g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
             Dim rows = RowBounds()
             PaintRows(g, rows)
             PaintList(g, rows)
             PaintRuler(g)
+            If HeaderLine Then
+                RaiseEvent UserDrawnHeader(Me, New UserDrawnHeaderEventArgs With {.Graphics = g, .ListArea = True, .Rect = New Rectangle(0, 0, ListWidth, TopBand)})
+                RaiseEvent UserDrawnHeader(Me, New UserDrawnHeaderEventArgs With {.Graphics = g, .ListArea = False, .Rect = New Rectangle(SchedLeft, 0, SchedRight - SchedLeft, TopBand)})
+            End If
+            If FooterLine Then PaintFooter(g)
             Fill(g, If(SplitterBarColor.IsEmpty, SystemColors.ControlDark, SplitterBarColor), New Rectangle(ListWidth, 0, SplitterBarWidth, ViewSize.Height))
+            If _render Is Nothing Then PaintScrollAreas(g)
+        End Sub
+
+        ''' <summary>The footer band: the list part, then one schedule part a schedule, clipped to what is shown.</summary>
+        Private Sub PaintFooter(g As Graphics)
+            Dim top As Integer = RowsBottom
+            RaiseEvent UserDrawnFooter(Me, New UserDrawnFooterEventArgs With {.Graphics = g, .ListArea = True, .Rect = New Rectangle(0, top, ListWidth, FootBand)})
+            g.SetClip(New Rectangle(SchedLeft, top, Math.Max(0, SchedRight - SchedLeft), FootBand))
+            For Each seg In Segments()
+                RaiseEvent UserDrawnFooter(Me, New UserDrawnFooterEventArgs With {.Graphics = g, .ListArea = False, .LineStart = seg.Item1.Start, .Rect = New Rectangle(SegX(seg, seg.Item1.Start), top, seg.Item3, FootBand)})
+            Next
+            g.ResetClip()
+        End Sub
+
+        ''' <summary>
+        ''' The scroll bar strips: Block ones are drawn here (the part may draw over them), and the
+        ''' reserved gaps of the Normal schedule bars are reported every time.
+        ''' </summary>
+        Private Sub PaintScrollAreas(g As Graphics)
+            If HBarShown AndAlso ListScrollViewType = enumListScrollViewType.Block Then
+                Dim r As Rectangle = ListBlockArea()
+                Fill(g, If(ListScrollBackColor.IsEmpty, SystemColors.ControlLight, ListScrollBackColor), r)
+                RaiseEvent UserDrawnListScrollArea(Me, New UserDrawnListScrollAreaEventArgs With {.Graphics = g, .Rect = r})
+                DrawThumb(g, r, _lScroll, True)
+            End If
+            If _needH AndAlso SchedScrollViewType = enumSchedScrollViewType.Block Then
+                Dim r As Rectangle = SchedBlockArea()
+                Fill(g, If(SchedScrollBackColor.IsEmpty, SystemColors.ControlLight, SchedScrollBackColor), r)
+                RaiseEvent UserDrawnSchedScrollArea(Me, New UserDrawnSchedScrollAreaEventArgs With {.Graphics = g, .Rect = r})
+                DrawThumb(g, r, _hScroll, True)
+            End If
+            If _needV AndAlso VertScrollViewType = enumVertScrollViewType.Block Then
+                Dim r As Rectangle = VertBlockArea()
+                Fill(g, If(VertScrollBackColor.IsEmpty, SystemColors.ControlLight, VertScrollBackColor), r)
+                RaiseEvent UserDrawnVerticalScrollArea(Me, New UserDrawnVerticalScrollAreaEventArgs With {.Graphics = g, .Rect = r})
+                DrawThumb(g, r, _vScroll, False)
+            End If
+            Dim barW As Integer = _vScroll.Width, barH As Integer = _hScroll.Height
+            If SchedScrollViewType = enumSchedScrollViewType.Normal Then
+                Dim length As Integer = If(_needH, Math.Min(HorzScheduleScrollOffset, SchedRight - SchedLeft), 0)
+                RaiseEvent ScheduleScrollBarsOffsetArea(Me, New ScheduleScrollBarsOffsetAreaEventArgs With {.ScrollBar = enumScrollBarType.Horizontal, .Length = length, .Area = New Rectangle(SchedLeft, ViewSize.Height - barH, length, barH)})
+            End If
+            If VertScrollViewType = enumVertScrollViewType.Normal Then
+                Dim length As Integer = If(_needV, Math.Min(VertScrollOffset, RowsBottom - RowsTop), 0)
+                RaiseEvent ScheduleScrollBarsOffsetArea(Me, New ScheduleScrollBarsOffsetAreaEventArgs With {.ScrollBar = enumScrollBarType.Vertical, .Length = length, .Area = New Rectangle(ViewSize.Width - barW, RowsTop, barW, length)})
+            End If
+        End Sub
+
+        ''' <summary>The block of a Block style scroll bar: where its value lies in its range.</summary>
+        Friend Shared Function ThumbRect(area As Rectangle, bar As ScrollBar, horizontal As Boolean) As Rectangle
+            Dim range As Integer = Math.Max(1, bar.Maximum - bar.Minimum + 1)
+            Dim full As Integer = If(horizontal, area.Width, area.Height)
+            Dim size As Integer = Math.Max(10, full * Math.Min(bar.LargeChange, range) \ range)
+            Dim pos As Integer = CInt((full - size) * (bar.Value / Math.Max(1, ScrollMax(bar))))
+            Return If(horizontal, New Rectangle(area.Left + pos, area.Top + 2, size, area.Height - 4), New Rectangle(area.Left + 2, area.Top + pos, area.Width - 4, size))
+        End Function
+
+        Private Shared Sub DrawThumb(g As Graphics, area As Rectangle, bar As ScrollBar, horizontal As Boolean)
+            Fill(g, SystemColors.ControlDark, ThumbRect(area, bar, horizontal))
         End Sub
 
         Private Shared Sub Fill(g As Graphics, c As Color, r As Rectangle)
@@ -47,9 +112,11 @@ Namespace Dbi.WinControl.Schedule
             g.SetClip(New Rectangle(0, 0, ListWidth, ViewSize.Height))
             Fill(g, ListBackColor, New Rectangle(0, RowsTop, ListWidth, ViewSize.Height - RowsTop))
             If DisplayTitle Then
-                Dim r As New Rectangle(0, 0, ListWidth, TitleHeight)
+                Dim r As New Rectangle(0, TopBand, ListWidth, TitleHeight)
                 If TitleFillType = enumFillType.None Then Fill(g, TitleBackColor, r) Else PaintBackground(g, r, TitleBackColor, If(TitleBackColorTo.IsEmpty, TitleBackColor, TitleBackColorTo), TitleFillType)
-                DrawText(g, TitleText, TitleFont, TitleForeColor, r, StringAlignment.Center)
+                Dim e As New UserDrawnTitleEventArgs With {.Graphics = g, .Rect = r, .PaintTitle = True}
+                RaiseEvent UserDrawnTitle(Me, e)
+                If e.PaintTitle Then DrawText(g, TitleText, TitleFont, TitleForeColor, r, TitleAlignment())
             End If
             If DisplayHeader Then PaintColumnHeader(g)
             Dim index As Integer = VFirst
@@ -61,13 +128,17 @@ Namespace Dbi.WinControl.Schedule
         End Sub
 
         Private Sub PaintColumnHeader(g As Graphics)
-            Dim band As New Rectangle(0, TitleBand, ListWidth, HeaderLineHeight)
+            Dim band As New Rectangle(0, TopBand + TitleBand, ListWidth, HeaderLineHeight)
             If HeaderFillType = enumFillType.None Then Fill(g, HeaderBackColor, band) Else PaintBackground(g, band, HeaderBackColor, If(HeaderBackColorTo.IsEmpty, HeaderBackColor, HeaderBackColorTo), HeaderFillType)
             For i As Integer = 0 To Columns.Count - 1
                 Dim col As dbiColumnItem = Columns(i)
                 Dim r As New Rectangle(ColumnLeft(i), band.Top, col.Width, band.Height)
-                DrawImage(g, col.ImageIndex, r, col.ImageAlign)
-                DrawText(g, col.Text, HeaderFont, HeaderForeColor, New Rectangle(r.Left + 2, r.Top, r.Width - 4, r.Height), Align(col.TextAlign), True)
+                Dim e As New UserDrawnColumnHeaderEventArgs With {.Graphics = g, .Rect = r, .ColumnIndex = i, .ColumnItem = col, .PaintHeader = True}
+                RaiseEvent UserDrawnColumnHeader(Me, e)
+                If e.PaintHeader Then
+                    DrawImage(g, col.ImageIndex, r, col.ImageAlign)
+                    DrawText(g, col.Text, HeaderFont, HeaderForeColor, New Rectangle(r.Left + 2, r.Top, r.Width - 4, r.Height), Align(col.TextAlign), True)
+                End If
                 g.DrawRectangle(SystemPens.ControlDark, r)
             Next
         End Sub
@@ -88,8 +159,13 @@ Namespace Dbi.WinControl.Schedule
             Dim r As New Rectangle(0, bounds.Top, ListWidth, bounds.Height)
             Dim fore As Color = If(node.Header, ItemHeaderForeColor, ListForeColor)
             Dim font As Font = If(TryCast(node, dbiScheduleItem)?.Font, If(node.Selected AndAlso SelectedFont IsNot Nothing, SelectedFont, ListFont))
-            Fill(g, If(node.Selected AndAlso Not SelectedBackColor.IsEmpty, SelectedBackColor, ListRowColor(node, index)), r)
-            If node.Selected AndAlso Not SelectedForeColor.IsEmpty Then fore = SelectedForeColor
+            Dim selBack As Color = If(Focused OrElse InactiveBackColor.IsEmpty, SelectedBackColor, InactiveBackColor)
+            Dim selFore As Color = If(Focused OrElse InactiveForeColor.IsEmpty, SelectedForeColor, InactiveForeColor)
+            Fill(g, If(node.Selected AndAlso Not selBack.IsEmpty, selBack, ListRowColor(node, index)), r)
+            If node.Selected AndAlso Not selFore.IsEmpty Then fore = selFore
+            Dim e As New UserDrawnNodeEventArgs With {.Graphics = g, .Rect = r, .NodeItem = node, .Item = TryCast(node, dbiScheduleItem), .PaintNode = True}
+            RaiseEvent UserDrawnNode(Me, e)
+            If Not e.PaintNode Then Return
             PaintGlyph(g, node, GlyphRect(node, bounds))
             If Columns.Count = 0 Then
                 DrawText(g, node.Text, font, fore, Inset(CellRect(node, 0, bounds)))
@@ -100,6 +176,11 @@ Namespace Dbi.WinControl.Schedule
                     Dim column As Integer = i
                     Dim format As dbiCellFormat = TryCast(node, dbiScheduleItem)?.CellFormat.FirstOrDefault(Function(c) c.Column = column)
                     If format IsNot Nothing Then DrawImage(g, format.ImageIndex, cell, format.ImageAlign)
+                    If Not node.Header Then
+                        Dim ce As New UserDrawnCellEventArgs With {.Graphics = g, .Rect = cell, .ColumnIndex = i, .NodeItem = node, .PaintCell = True}
+                        RaiseEvent UserDrawnCell(Me, ce)
+                        If Not ce.PaintCell Then Continue For
+                    End If
                     Select Case col.DataType
                         Case enumDataType.Bool
                             ControlPaint.DrawCheckBox(g, New Rectangle(cell.Left + (cell.Width - 13) \ 2, cell.Top + (cell.Height - 13) \ 2, 13, 13), CheckState(node, i))
@@ -151,38 +232,123 @@ Namespace Dbi.WinControl.Schedule
 
         ' ---- ruler ----
 
+        ''' <summary>The time after t by one ruler label: an hour, a day, a week, a month or a quarter.</summary>
+        Friend Function NextLabel(s As dbiScheduleObject, t As Date) As Date
+            Select Case s.TimeType
+                Case enumTimeType.Year
+                    Select Case s.YearFormat
+                        Case dbiScheduleObject.enumYearFormat.Weeks : Return t.AddDays(7)
+                        Case dbiScheduleObject.enumYearFormat.Quarters : Return New Date(t.Year, ((t.Month - 1) \ 3) * 3 + 1, 1).AddMonths(3)
+                        Case Else : Return New Date(t.Year, t.Month, 1).AddMonths(1)
+                    End Select
+                Case enumTimeType.Month
+                    Return If(s.MonthFormat = dbiScheduleObject.enumMonthFormat.Weeks, t.Date.AddDays(7), t.Date.AddDays(1))
+                Case Else
+                    Dim unit As TimeSpan = UnitOf(s.TimeType)
+                    Return New Date(t.Ticks - t.Ticks Mod unit.Ticks).Add(unit)
+            End Select
+        End Function
+
+        ''' <summary>A ruler label's number (hour, day, week, month or quarter) and its default text.</summary>
+        Friend Function LabelOf(s As dbiScheduleObject, t As Date) As Tuple(Of Integer, String)
+            Select Case s.TimeType
+                Case enumTimeType.Year
+                    Select Case s.YearFormat
+                        Case dbiScheduleObject.enumYearFormat.Weeks
+                            Dim week As Integer = Culture.Calendar.GetWeekOfYear(t, Culture.DateTimeFormat.CalendarWeekRule, Culture.DateTimeFormat.FirstDayOfWeek)
+                            Return Tuple.Create(week, week.ToString())
+                        Case dbiScheduleObject.enumYearFormat.Quarters
+                            Dim q As Integer = (t.Month - 1) \ 3 + 1
+                            Return Tuple.Create(q, "Q" & q)
+                        Case Else
+                            Return Tuple.Create(t.Month, t.ToString("MMM", Culture))
+                    End Select
+                Case enumTimeType.Month
+                    Return Tuple.Create(t.Day, t.Day.ToString())
+                Case Else
+                    If UnitOf(s.TimeType).TotalDays >= 1 Then Return Tuple.Create(t.Day, t.ToString("ddd d", Culture))
+                    Return Tuple.Create(t.Hour, t.ToString(If(s.TimeFormat, "HH:mm"), Culture))
+            End Select
+        End Function
+
+        ''' <summary>The start of the date band segment after t: a day on hour scales, a week on day scales, else a month.</summary>
+        Friend Function NextSegment(s As dbiScheduleObject, t As Date) As Date
+            If UnitOf(s.TimeType).TotalDays < 1 Then Return t.Date.AddDays(1)
+            If s.TimeType = enumTimeType.Month OrElse s.TimeType = enumTimeType.Year Then Return New Date(t.Year, t.Month, 1).AddMonths(1)
+            Return t.Date.AddDays(7 - ((t.DayOfWeek - Culture.DateTimeFormat.FirstDayOfWeek + 7) Mod 7))
+        End Function
+
+        Private Function TitleAlignment() As StringAlignment
+            Return If(TitleAlign.ToString().EndsWith("Left"), StringAlignment.Near, If(TitleAlign.ToString().EndsWith("Right"), StringAlignment.Far, StringAlignment.Center))
+        End Function
+
         Private Sub PaintRuler(g As Graphics)
-            Dim area As New Rectangle(SchedLeft, 0, Math.Max(0, SchedRight - SchedLeft), RowsTop)
+            Dim top As Integer = TopBand, h As Integer = RowsTop - TopBand
+            Dim area As New Rectangle(SchedLeft, top, Math.Max(0, SchedRight - SchedLeft), h)
             g.SetClip(area)
             If RulerFillType = enumFillType.None Then Fill(g, RulerBackColor, area) Else PaintBackground(g, area, RulerBackColor, If(RulerBackColorTo.IsEmpty, RulerBackColor, RulerBackColorTo), RulerFillType)
+            Dim segment As Integer = 0
             Using pen As New Pen(If(RulerLineColor.IsEmpty, Color.Gray, RulerLineColor))
                 For Each seg In Segments()
                     Dim s As dbiScheduleObject = seg.Item1
-                    Dim x0 As Integer = SegX(seg, s.Start)
-                    If Not s.RulerBackColor.IsEmpty Then Fill(g, s.RulerBackColor, New Rectangle(x0, 0, seg.Item3, RowsTop))
-                    Dim unit As TimeSpan = UnitOf(s.TimeType)
-                    Dim d As Integer = DistanceOf(s)
-                    Dim every As Integer = Math.Max(1, CInt(Math.Ceiling(40 / d)))
-                    Dim font As Font = If(s.RulerFont, RulerFont)
-                    Dim n As Integer = 0
+                    Dim block As New Rectangle(SegX(seg, s.Start), top, seg.Item3, h)
+                    If Not s.RulerBackColor.IsEmpty Then Fill(g, s.RulerBackColor, block)
+                    RaiseEvent UserDrawnRuler(Me, New UserDrawnRulerEventArgs With {.Graphics = g, .Rect = block, .FirstDraw = True})
+                    Dim half As Integer = h \ 2
+                    ' the date band: one segment a day, week or month
                     Dim t As Date = s.Start
                     While t < s.End
-                        Dim x As Integer = SegX(seg, t)
-                        If x > SchedRight Then Exit While
-                        If x + d * every >= SchedLeft Then
-                            If n Mod every = 0 Then
-                                g.DrawLine(pen, x, RowsTop \ 2, x, RowsTop)
-                                Dim label As String = t.ToString(If(s.TimeFormat, If(unit.TotalDays >= 1, "ddd d", "HH:mm")), Culture)
-                                DrawText(g, label, font, RulerForeColor, New Rectangle(x + 2, RowsTop \ 2, d * every - 2, RowsTop \ 2))
-                            ElseIf d >= 8 Then
-                                g.DrawLine(pen, x, RowsTop - 4, x, RowsTop)
+                        Dim [next] As Date = NextSegment(s, t)
+                        If [next] > s.End Then [next] = s.End
+                        Dim r As New Rectangle(SegX(seg, t), top, SegX(seg, [next]) - SegX(seg, t), half)
+                        If r.Right >= SchedLeft AndAlso r.Left <= SchedRight Then
+                            Dim text As String = t.ToString(If(s.DateFormat, DateFormat), Culture)
+                            If s.DisplayDays AndAlso UnitOf(s.TimeType).TotalDays < 1 Then text = t.ToString("dddd", Culture) & " " & text
+                            Dim fore As Color = RulerTitleForeColor
+                            If s.DisplayUserDrawnRulerSegments Then
+                                Dim e As New UserDrawnRulerSegmentEventArgs With {.Graphics = g, .Rect = r, .Segment = segment, .DateTime = t, .Text = text, .ForeColor = fore}
+                                RaiseEvent UserDrawnRulerSegment(Me, e)
+                                text = e.Text : fore = e.ForeColor
+                                segment += 1
+                            Else
+                                Dim e As New UserDrawnRulerTitleEventArgs With {.DateTime = t, .Text = text}
+                                RaiseEvent UserDrawnRulerTitle(Me, e)
+                                text = e.Text
                             End If
+                            DrawText(g, text, RulerTitleFont, fore, New Rectangle(r.Left + 2, r.Top, r.Width - 2, r.Height))
+                            g.DrawLine(pen, r.Left, r.Top, r.Left, r.Bottom)
                         End If
-                        n += 1
-                        t = t.Add(unit)
+                        t = [next]
                     End While
-                    g.DrawLine(pen, x0, 0, x0, RowsTop)
-                    DrawText(g, s.Start.ToString(If(s.DateFormat, DateFormat), Culture), RulerTitleFont, RulerTitleForeColor, New Rectangle(x0 + 2, 0, seg.Item3 - 2, RowsTop \ 2))
+                    ' the value labels with their divisions
+                    Dim font As Font = If(s.RulerFont, RulerFont)
+                    t = s.Start
+                    While t < s.End
+                        Dim [next] As Date = NextLabel(s, t)
+                        If [next] > s.End Then [next] = s.End
+                        Dim x1 As Integer = SegX(seg, t), x2 As Integer = SegX(seg, [next])
+                        If x1 > SchedRight Then Exit While
+                        If x2 >= SchedLeft Then
+                            g.DrawLine(pen, x1, top + half, x1, top + h)
+                            For d As Integer = 1 To s.RulerDivisions - 1
+                                Dim xd As Integer = x1 + (x2 - x1) * d \ s.RulerDivisions
+                                g.DrawLine(pen, xd, top + h - 4, xd, top + h)
+                            Next
+                            Dim label = LabelOf(s, t)
+                            Dim e As New ValuePointEventArgs With {.Value = label.Item1, .Text = label.Item2, .Font = font, .ForeColor = RulerForeColor}
+                            RaiseEvent ValuePoint(Me, e)
+                            Dim cell As New Rectangle(x1 + 1, top + half, Math.Max(1, x2 - x1 - 2), h - half)
+                            Select Case s.RulerAlign
+                                Case dbiScheduleObject.enumRulerAlign.Left : DrawText(g, e.Text, e.Font, e.ForeColor, cell, StringAlignment.Near)
+                                Case dbiScheduleObject.enumRulerAlign.Right : DrawText(g, e.Text, e.Font, e.ForeColor, cell, StringAlignment.Far)
+                                Case dbiScheduleObject.enumRulerAlign.Over : DrawText(g, e.Text, e.Font, e.ForeColor, New Rectangle(x1 - cell.Width \ 2, cell.Top, cell.Width, cell.Height), StringAlignment.Center)
+                                Case Else : DrawText(g, e.Text, e.Font, e.ForeColor, cell, StringAlignment.Center)
+                            End Select
+                        End If
+                        t = [next]
+                    End While
+                    g.DrawLine(pen, block.Left, top, block.Left, top + h)
+                    RaiseEvent UserDrawnRuler(Me, New UserDrawnRulerEventArgs With {.Graphics = g, .Rect = block, .FirstDraw = False})
                 Next
                 g.DrawLine(pen, SchedLeft, RowsTop - 1, SchedRight, RowsTop - 1)
             End Using
@@ -203,31 +369,165 @@ Namespace Dbi.WinControl.Schedule
             Return s.BackColor
         End Function
 
+        ''' <summary>Midnight of every day from the one holding start up to end.</summary>
+        Friend Shared Iterator Function Days(start As Date, [end] As Date) As IEnumerable(Of Date)
+            Dim day As Date = start.Date
+            While day <= [end]
+                Yield day
+                day = day.AddDays(1)
+            End While
+        End Function
+
+        ''' <summary>Where a custom area stands in a row of one schedule: one span, or one a day when Daily.</summary>
+        Friend Function AreaRects(area As PIM.CustomArea, seg As Tuple(Of dbiScheduleObject, Integer, Integer), row As Rectangle) As List(Of Rectangle)
+            Dim result As New List(Of Rectangle)
+            Dim s As dbiScheduleObject = seg.Item1
+            Dim custom As dbiCustomArea = TryCast(area, dbiCustomArea)
+            Dim spans As New List(Of Tuple(Of Date, Date))
+            If custom IsNot Nothing AndAlso custom.Daily Then
+                For Each day As Date In Days(s.Start, s.End)
+                    spans.Add(Tuple.Create(day + area.Start.TimeOfDay, day + area.Start.TimeOfDay + (area.End - area.Start)))
+                Next
+            Else
+                spans.Add(Tuple.Create(area.Start, area.End))
+            End If
+            Dim inset As Integer = If(custom Is Nothing, 0, custom.VertOffset)
+            For Each span In spans
+                If span.Item2 < s.Start OrElse span.Item1 > s.End Then Continue For
+                Dim x1 As Integer = SegX(seg, If(span.Item1 < s.Start, s.Start, span.Item1)), x2 As Integer = SegX(seg, If(span.Item2 > s.End, s.End, span.Item2))
+                Dim top As Integer = row.Top + Math.Max(0, inset), bottom As Integer = row.Bottom + Math.Min(0, inset)
+                result.Add(New Rectangle(x1, top, Math.Max(1, x2 - x1), Math.Max(1, bottom - top)))
+            Next
+            Return result
+        End Function
+
         Private Sub PaintRows(g As Graphics, rows As List(Of KeyValuePair(Of dbiNodeItem, Rectangle)))
-            g.SetClip(New Rectangle(SchedLeft, RowsTop, Math.Max(0, SchedRight - SchedLeft), Math.Max(0, RowsBottom - RowsTop)))
+            Dim clip As New Rectangle(SchedLeft, RowsTop, Math.Max(0, SchedRight - SchedLeft), Math.Max(0, RowsBottom - RowsTop))
+            g.SetClip(clip)
             Dim segs = Segments()
             Dim index As Integer = VFirst
             For Each row In rows
                 Dim r As Rectangle = row.Value
-                For Each seg In segs
-                    Fill(g, BandColor(seg.Item1, row.Key, index), New Rectangle(SegX(seg, seg.Item1.Start), r.Top, seg.Item3, r.Height))
-                Next
                 Dim item As dbiScheduleItem = TryCast(row.Key, dbiScheduleItem)
+                For Each seg In segs
+                    Dim s As dbiScheduleObject = seg.Item1
+                    Dim band As New Rectangle(SegX(seg, s.Start), r.Top, seg.Item3, r.Height)
+                    Fill(g, BandColor(s, row.Key, index), band)
+                    If Not s.WeekendColor.IsEmpty Then
+                        For Each day As Date In Days(s.Start, s.End)
+                            If WeekendDays.Contains(day.DayOfWeek) Then Fill(g, s.WeekendColor, New Rectangle(SegX(seg, If(day < s.Start, s.Start, day)), r.Top, SegX(seg, If(day.AddDays(1) > s.End, s.End, day.AddDays(1))) - SegX(seg, If(day < s.Start, s.Start, day)), r.Height))
+                        Next
+                    End If
+                    Dim areas As IEnumerable(Of PIM.CustomArea) = CustomAreas
+                    If item IsNot Nothing Then areas = areas.Concat(item.CustomAreas)
+                    For Each area As PIM.CustomArea In areas
+                        For Each ar As Rectangle In AreaRects(area, seg, r)
+                            Dim e As New UserDrawnCustomAreaEventArgs With {.Graphics = g, .Rect = ar, .PaintArea = True}
+                            RaiseEvent UserDrawnCustomArea(Me, e)
+                            If Not e.PaintArea Then Continue For
+                            Dim fill As enumFillType = If(TypeOf area Is dbiCustomArea, CType(area, dbiCustomArea).FillType, enumFillType.Solid)
+                            If ar.Width <= 1 Then
+                                Using p As New Pen(area.BackColor)
+                                    g.DrawLine(p, ar.Left, ar.Top, ar.Left, ar.Bottom)
+                                End Using
+                            Else
+                                PaintBackground(g, ar, area.BackColor, If(fill = enumFillType.None OrElse fill = enumFillType.Solid, area.BackColor, ControlPaint.LightLight(area.BackColor)), If(fill = enumFillType.None, enumFillType.Solid, fill))
+                            End If
+                        Next
+                    Next
+                    If item IsNot Nothing AndAlso item.UserDrawn Then RaiseEvent UserDrawnLine(Me, New UserDrawnLineEventArgs With {.Graphics = g, .Rect = band, .LineStart = s.Start, .ScheduleItem = item})
+                Next
                 Dim grid As Color = If(item Is Nothing OrElse item.HorzGridColor.IsEmpty, HorzGridColor, item.HorzGridColor)
                 If HorzGridLines OrElse (item IsNot Nothing AndAlso Not item.HorzGridColor.IsEmpty) Then
                     Using p As New Pen(If(grid.IsEmpty, Color.LightGray, grid), If(item Is Nothing, 1, Math.Max(1, item.HorzGridWidth)))
                         g.DrawLine(p, SchedLeft, r.Bottom - 1, SchedRight, r.Bottom - 1)
                     End Using
                 End If
-                If item IsNot Nothing Then
-                    For Each bar As dbiTimeBarItem In item.TimeBars
-                        If bar.Visible Then PaintBar(g, bar, BarRect(bar, r))
-                    Next
-                End If
                 index += 1
             Next
+            PaintTimeLines(g, segs, clip)
+            For Each row In rows
+                Dim item As dbiScheduleItem = TryCast(row.Key, dbiScheduleItem)
+                If item Is Nothing Then Continue For
+                For Each bar As dbiTimeBarItem In item.TimeBars
+                    If bar.Visible Then PaintBar(g, bar, BarRect(bar, row.Value), ScheduleOf(bar))
+                Next
+                PaintOverlaps(g, item, row.Value)
+            Next
             PaintLinks(g, rows)
+            PaintGuideLines(g, segs, clip)
+            If Not String.IsNullOrEmpty(WatermarkText) Then
+                Using b As New SolidBrush(If(WatermarkForeColor.IsEmpty, Color.FromArgb(60, Color.Gray), WatermarkForeColor))
+                    g.DrawString(WatermarkText, If(WatermarkFont, Font), b, SchedLeft + WatermarkOffset.X, RowsTop + WatermarkOffset.Y)
+                End Using
+            End If
             g.ResetClip()
+        End Sub
+
+        ''' <summary>The schedule that holds a bar's start (for its per-schedule display options).</summary>
+        Friend Function ScheduleOf(bar As dbiTimeBarItem) As dbiScheduleObject
+            Return Segments().Select(Function(sg) sg.Item1).FirstOrDefault(Function(s) bar.Start <= s.End AndAlso bar.End >= s.Start)
+        End Function
+
+        ''' <summary>Background images, time lines, major time lines and the current-time line over the rows.</summary>
+        Private Sub PaintTimeLines(g As Graphics, segs As List(Of Tuple(Of dbiScheduleObject, Integer, Integer)), clip As Rectangle)
+            For Each seg In segs
+                Dim s As dbiScheduleObject = seg.Item1
+                Dim block As New Rectangle(SegX(seg, s.Start), RowsTop, seg.Item3, clip.Height)
+                If s.BackgroundImage IsNot Nothing Then
+                    Dim img As Image = s.BackgroundImage
+                    Dim a As String = s.ImageAlignment.ToString()
+                    Dim x As Integer = If(a.EndsWith("Left"), block.Left, If(a.EndsWith("Right"), block.Right - img.Width, block.Left + (block.Width - img.Width) \ 2))
+                    Dim y As Integer = If(a.StartsWith("Top"), block.Top, If(a.StartsWith("Bottom"), block.Bottom - img.Height, block.Top + (block.Height - img.Height) \ 2))
+                    g.DrawImage(img, x, y, img.Width, img.Height)
+                End If
+                If s.DisplayTimeLines OrElse s.MajorTimeLine Then
+                    Using p As New Pen(If(TimeLineColor.IsEmpty, Color.Gray, TimeLineColor)) With {.DashStyle = If(s.MajorTimeLine, DashStyle.Solid, DashStyle.Dot)}
+                        Dim t As Date = s.Start
+                        While t < s.End
+                            Dim x As Integer = SegX(seg, t)
+                            If x > clip.Right Then Exit While
+                            g.DrawLine(p, x, clip.Top, x, clip.Bottom)
+                            t = If(s.DisplayTimeLines, NextLabel(s, t), NextSegment(s, t))
+                        End While
+                    End Using
+                End If
+            Next
+            If CurrentTimeLine Then
+                Dim x As Integer? = XOf(Date.Now)
+                If x.HasValue Then
+                    Using p As New Pen(If(CurrentTimeColor.IsEmpty, Color.Red, CurrentTimeColor), 2)
+                        g.DrawLine(p, x.Value, clip.Top, x.Value, clip.Bottom)
+                    End Using
+                End If
+            End If
+        End Sub
+
+        Private Sub PaintGuideLines(g As Graphics, segs As List(Of Tuple(Of dbiScheduleObject, Integer, Integer)), clip As Rectangle)
+            For Each seg In segs
+                For Each line As dbiGuideLine In seg.Item1.GuideLines
+                    If line.LineTime < seg.Item1.Start OrElse line.LineTime > seg.Item1.End Then Continue For
+                    Dim x As Integer = SegX(seg, line.LineTime)
+                    Using p As New Pen(If(line.LineColor.IsEmpty, GuideLineColor, line.LineColor), Math.Max(1, line.Width))
+                        g.DrawLine(p, x, clip.Top, x, clip.Bottom)
+                    End Using
+                Next
+            Next
+        End Sub
+
+        ''' <summary>The stretches where two bars of a row overlap, marked in the schedule's overlap colour.</summary>
+        Private Sub PaintOverlaps(g As Graphics, item As dbiScheduleItem, row As Rectangle)
+            Dim bars As List(Of dbiTimeBarItem) = item.TimeBars.Where(Function(b) b.Visible).ToList()
+            For i As Integer = 0 To bars.Count - 1
+                For j As Integer = i + 1 To bars.Count - 1
+                    Dim a As dbiTimeBarItem = bars(i), b As dbiTimeBarItem = bars(j)
+                    If Not (a.Start < b.End AndAlso b.Start < a.End) Then Continue For
+                    Dim s As dbiScheduleObject = ScheduleOf(a)
+                    If s Is Nothing OrElse Not s.DisplayOverlap Then Continue For
+                    Dim x1 As Integer? = XOf(If(a.Start > b.Start, a.Start, b.Start)), x2 As Integer? = XOf(If(a.End < b.End, a.End, b.End))
+                    If x1.HasValue AndAlso x2.HasValue Then Fill(g, If(s.OverlapColor.IsEmpty, Color.Red, s.OverlapColor), New Rectangle(x1.Value, row.Bottom - Math.Max(2, s.OverlapWidth) - 1, Math.Max(1, x2.Value - x1.Value), Math.Max(2, s.OverlapWidth)))
+                Next
+            Next
         End Sub
 
         Friend Function StyleOf(bar As dbiTimeBarItem) As dbiTimeBarStyle
@@ -239,9 +539,19 @@ Namespace Dbi.WinControl.Schedule
             Return If(Not own.IsEmpty, own, If(Not style.IsEmpty, style, control))
         End Function
 
-        Private Sub PaintBar(g As Graphics, bar As dbiTimeBarItem, r As Rectangle)
-            If r.IsEmpty Then Return
+        ''' <summary>The rectangle a bar's body takes: its style's height and offset inside the row's bar space.</summary>
+        Friend Function BodyRect(bar As dbiTimeBarItem, r As Rectangle) As Rectangle
+            Dim st As dbiTimeBarStyle = StyleOf(bar)
+            If st Is Nothing OrElse st.BarHeight <= 0 Then Return r
+            Return New Rectangle(r.Left, r.Top + (r.Height - st.BarHeight) \ 2 + st.VerticalOffset, r.Width, st.BarHeight)
+        End Function
+
+        Private Sub PaintBar(g As Graphics, bar As dbiTimeBarItem, full As Rectangle, s As dbiScheduleObject)
+            If full.IsEmpty Then Return
             Dim st As dbiTimeBarStyle = If(StyleOf(bar), New dbiTimeBarStyle)
+            Dim r As Rectangle = BodyRect(bar, full)
+            Dim e As New UserDrawnBarEventArgs With {.Graphics = g, .Rect = r, .TimeBarItem = bar, .PaintBar = True, .PaintText = True}
+            RaiseEvent UserDrawnBar(Me, e)
             Dim back As Color = Pick(bar.BackColor, st.BackColor, TimeBarBackColor)
             Dim backTo As Color = Pick(bar.BackColorTo, st.BackColorTo, If(TimeBarBackColorTo.IsEmpty, back, TimeBarBackColorTo))
             Dim fillType As enumFillType = If(bar.FillType <> enumFillType.None, bar.FillType, If(st.FillType <> enumFillType.None, st.FillType, TimeBarFillType))
@@ -250,21 +560,106 @@ Namespace Dbi.WinControl.Schedule
                 back = BarSelectBackColor : backTo = If(BarSelectBackColorTo.IsEmpty, back, BarSelectBackColorTo)
                 fillType = BarSelectFillType : fore = BarSelectForeColor
             End If
-            If fillType = enumFillType.HatchBrush Then
-                Using b As New HatchBrush(bar.HatchStyle, If(back.IsEmpty, Color.SteelBlue, back), If(backTo.IsEmpty, Color.White, backTo))
-                    g.FillRectangle(b, r)
-                End Using
-            Else
-                PaintBackground(g, r, If(back.IsEmpty, Color.SteelBlue, back), If(backTo.IsEmpty, back, backTo), If(fillType = enumFillType.None, enumFillType.Solid, fillType))
+            If e.PaintBar Then
+                If st.Milestone Then
+                    Dim c As New Point(r.Left, r.Top + r.Height \ 2), d As Integer = Math.Max(4, full.Height \ 3)
+                    Using b As New SolidBrush(If(back.IsEmpty, Color.Black, back))
+                        g.FillPolygon(b, {New Point(c.X, c.Y - d), New Point(c.X + d, c.Y), New Point(c.X, c.Y + d), New Point(c.X - d, c.Y)})
+                    End Using
+                ElseIf fillType = enumFillType.HatchBrush OrElse bar.HatchStyle <> HatchStyle.Horizontal Then
+                    Using b As New HatchBrush(bar.HatchStyle, If(back.IsEmpty, Color.SteelBlue, back), If(backTo.IsEmpty, Color.White, backTo))
+                        g.FillRectangle(b, r)
+                    End Using
+                Else
+                    PaintBackground(g, r, If(back.IsEmpty, Color.SteelBlue, back), If(backTo.IsEmpty, back, backTo), If(fillType = enumFillType.None, enumFillType.Solid, fillType))
+                End If
+                If bar.PercentValue > 0 Then
+                    Dim ph As Integer = If(bar.PercentHeight > 0, bar.PercentHeight, Math.Max(2, r.Height \ 4))
+                    Dim pr As New Rectangle(r.Left, r.Bottom - ph + bar.PercentVOffset, r.Width * Math.Min(100, bar.PercentValue) \ 100, ph)
+                    Dim pc As Color = If(bar.PercentColor.IsEmpty, PercentColor, bar.PercentColor)
+                    PaintBackground(g, pr, pc, If(bar.PercentColorTo.IsEmpty, pc, bar.PercentColorTo), If(bar.PercentFillType = enumFillType.None, enumFillType.Solid, bar.PercentFillType))
+                    If Not bar.PercentBorderColor.IsEmpty Then
+                        Using p As New Pen(bar.PercentBorderColor)
+                            g.DrawRectangle(p, pr)
+                        End Using
+                    End If
+                End If
+                If Not st.Milestone Then
+                    Using p As New Pen(If(bar.IsSelected, BarSelectBorderColor, Pick(bar.BorderColor, Color.Empty, TimeBarBorderColor)))
+                        g.DrawRectangle(p, r)
+                    End Using
+                End If
             End If
-            If bar.PercentValue > 0 Then
-                Dim h As Integer = If(bar.PercentHeight > 0, bar.PercentHeight, Math.Max(2, r.Height \ 4))
-                Fill(g, If(bar.PercentColor.IsEmpty, PercentColor, bar.PercentColor), New Rectangle(r.Left, r.Bottom - h - bar.PercentVOffset, r.Width * Math.Min(100, bar.PercentValue) \ 100, h))
+            PaintBarImages(g, bar, st, r)
+            If e.PaintText Then PaintBarText(g, bar, r, fore, s)
+            If s IsNot Nothing AndAlso s.DisplayTimeBarDates Then PaintBarDates(g, bar, full)
+            RaiseEvent UserDrawnBarAfter(Me, New UserDrawnBarAfterEventArgs With {.Graphics = g, .Rect = r})
+        End Sub
+
+        ''' <summary>The start and end images: an ImageList index, or a negative number for a built-in mark; kept in view with ImageIntoView.</summary>
+        Private Sub PaintBarImages(g As Graphics, bar As dbiTimeBarItem, st As dbiTimeBarStyle, r As Rectangle)
+            Dim startImage As Integer = If(bar.StartImage <> -1, bar.StartImage, st.StartImage)
+            Dim endImage As Integer = If(bar.EndImage <> -1, bar.EndImage, st.EndImage)
+            Dim left As Integer = r.Left, right As Integer = r.Right
+            If ImageIntoView = enumImageIntoView.Both Then
+                left = Math.Max(left, SchedLeft)
+                right = Math.Min(right, SchedRight)
             End If
-            Using p As New Pen(If(bar.IsSelected, BarSelectBorderColor, Pick(bar.BorderColor, Color.Empty, TimeBarBorderColor)))
-                g.DrawRectangle(p, r)
-            End Using
-            DrawText(g, bar.Text, If(bar.Font, TimeBarFont), fore, r, StringAlignment.Near, TimeBarWordWrap)
+            PaintBarImage(g, startImage, New Point(left + st.StartImageOffset.X, r.Top + r.Height \ 2 + st.StartImageOffset.Y), False)
+            PaintBarImage(g, endImage, New Point(right + st.EndImageOffset.X, r.Top + r.Height \ 2 + st.EndImageOffset.Y), True)
+        End Sub
+
+        Private Sub PaintBarImage(g As Graphics, index As Integer, at As Point, atEnd As Boolean)
+            If index >= 0 Then
+                If ImageList Is Nothing OrElse index >= ImageList.Images.Count Then Return
+                Dim size As Size = ImageList.ImageSize
+                g.DrawImage(ImageList.Images(index), If(atEnd, at.X - size.Width, at.X), at.Y - size.Height \ 2)
+            ElseIf index < -1 Then
+                Dim d As Integer = 5, x As Integer = If(atEnd, at.X - d, at.X + d)
+                Select Case (-index) Mod 3
+                    Case 0 : g.FillPolygon(Brushes.Black, {New Point(x - d, at.Y - d), New Point(x + d, at.Y), New Point(x - d, at.Y + d)})
+                    Case 1 : g.FillEllipse(Brushes.Black, x - d, at.Y - d, 2 * d, 2 * d)
+                    Case Else : g.FillPolygon(Brushes.Black, {New Point(x, at.Y - d), New Point(x + d, at.Y), New Point(x, at.Y + d), New Point(x - d, at.Y)})
+                End Select
+            End If
+        End Sub
+
+        ''' <summary>The bar's text where its TextAlign puts it (inside, or left or right of the bar), and its body.</summary>
+        Friend Function TextRect(bar As dbiTimeBarItem, r As Rectangle, g As Graphics) As Rectangle
+            Dim w As Integer = CInt(g.MeasureString(bar.Text, If(bar.Font, TimeBarFont)).Width) + 4
+            Dim inside As Rectangle = r
+            If TextIntoView AndAlso inside.Left < SchedLeft Then inside = Rectangle.FromLTRB(SchedLeft, r.Top, Math.Max(SchedLeft + 1, r.Right), r.Bottom)
+            Select Case bar.TextAlign
+                Case dbiTimeBarItem.enumTextAlign.LeftBar : Return New Rectangle(r.Left - w - 2, r.Top, w, r.Height)
+                Case dbiTimeBarItem.enumTextAlign.RightBar : Return New Rectangle(r.Right + 2, r.Top, w, r.Height)
+                Case Else : Return inside
+            End Select
+        End Function
+
+        Private Sub PaintBarText(g As Graphics, bar As dbiTimeBarItem, r As Rectangle, fore As Color, s As dbiScheduleObject)
+            Dim tr As Rectangle = TextRect(bar, r, g)
+            Dim a As StringAlignment = StringAlignment.Near
+            Select Case bar.TextAlign
+                Case dbiTimeBarItem.enumTextAlign.Center, dbiTimeBarItem.enumTextAlign.VBottomHCenter : a = StringAlignment.Center
+                Case dbiTimeBarItem.enumTextAlign.Right : a = StringAlignment.Far
+            End Select
+            Dim outside As Boolean = bar.TextAlign = dbiTimeBarItem.enumTextAlign.LeftBar OrElse bar.TextAlign = dbiTimeBarItem.enumTextAlign.RightBar
+            Dim showBody As Boolean = s IsNot Nothing AndAlso s.DisplayBody AndAlso Not String.IsNullOrEmpty(bar.Body)
+            Dim textArea As Rectangle = If(showBody, New Rectangle(tr.Left, tr.Top, tr.Width, tr.Height \ 2), tr)
+            If bar.TextAlign = dbiTimeBarItem.enumTextAlign.VBottomHCenter Then textArea = New Rectangle(tr.Left, tr.Top + tr.Height \ 2, tr.Width, tr.Height - tr.Height \ 2)
+            DrawText(g, bar.Text, If(bar.Font, TimeBarFont), If(outside, ListForeColor, fore), textArea, a, TimeBarWordWrap)
+            If showBody Then DrawText(g, bar.Body, If(bar.SubTextFont, BodyFont), If(bar.BodyForeColor.IsEmpty, fore, bar.BodyForeColor), New Rectangle(tr.Left, tr.Top + tr.Height \ 2, tr.Width, tr.Height - tr.Height \ 2), a, TimeBarWordWrap)
+        End Sub
+
+        ''' <summary>The bar's start and end dates under its text, each as TimeBarDateText leaves it.</summary>
+        Private Sub PaintBarDates(g As Graphics, bar As dbiTimeBarItem, r As Rectangle)
+            Dim font As Font = If(bar.SubTextFont, BodyFont)
+            Dim line As New Rectangle(r.Left + 2, r.Bottom - font.Height - 1, Math.Max(0, r.Width - 4), font.Height)
+            For Each pair In {Tuple.Create(bar.Start, StringAlignment.Near), Tuple.Create(bar.End, StringAlignment.Far)}
+                Dim e As New TimeBarDateTextEventArgs With {.DateTime = pair.Item1, .Text = pair.Item1.ToString(DateFormat, Culture), .ForeColor = If(bar.DateColor.IsEmpty, TimeBarForeColor, bar.DateColor)}
+                RaiseEvent TimeBarDateText(Me, e)
+                DrawText(g, e.Text, font, e.ForeColor, line, pair.Item2)
+            Next
         End Sub
 
         Private Sub PaintLinks(g As Graphics, rows As List(Of KeyValuePair(Of dbiNodeItem, Rectangle)))

@@ -73,7 +73,7 @@ Namespace Dbi.WinControl.Schedule
         ''' <summary>How far the list's columns are scrolled to the left.</summary>
         Private ReadOnly Property LOffset As Integer
             Get
-                Return If(_render Is Nothing AndAlso _lScroll.Visible, _lScroll.Value, 0)
+                Return If(_render Is Nothing AndAlso _needL, _lScroll.Value, 0)
             End Get
         End Property
 
@@ -105,6 +105,20 @@ Namespace Dbi.WinControl.Schedule
 
         ' ---- layout ----
 
+        ''' <summary>The header band across the top while HeaderLine is on.</summary>
+        Friend ReadOnly Property TopBand As Integer
+            Get
+                Return If(HeaderLine, HeaderLineHeight, 0)
+            End Get
+        End Property
+
+        ''' <summary>The footer band above the horizontal scroll bars while FooterLine is on.</summary>
+        Friend ReadOnly Property FootBand As Integer
+            Get
+                Return If(FooterLine, FooterLineHeight, 0)
+            End Get
+        End Property
+
         Private ReadOnly Property TitleBand As Integer
             Get
                 Return If(DisplayTitle, TitleHeight, 0)
@@ -114,7 +128,7 @@ Namespace Dbi.WinControl.Schedule
         ''' <summary>Where the rows begin: below the title and the column header, and below a ruler HeaderLineHeight high.</summary>
         Friend ReadOnly Property RowsTop As Integer
             Get
-                Return Math.Max(TitleBand + If(DisplayHeader, HeaderLineHeight, 0), Math.Max(HeaderLineHeight, 30))
+                Return TopBand + Math.Max(TitleBand + If(DisplayHeader, HeaderLineHeight, 0), Math.Max(HeaderLineHeight, 30))
             End Get
         End Property
 
@@ -126,13 +140,13 @@ Namespace Dbi.WinControl.Schedule
 
         Friend ReadOnly Property SchedRight As Integer
             Get
-                Return ViewSize.Width - If(_vScroll.Visible AndAlso _render Is Nothing, _vScroll.Width, 0)
+                Return ViewSize.Width - If(_needV AndAlso VertScrollViewType <> enumVertScrollViewType.None AndAlso _render Is Nothing, _vScroll.Width, 0)
             End Get
         End Property
 
         Friend ReadOnly Property RowsBottom As Integer
             Get
-                Return ViewSize.Height - If((_hScroll.Visible OrElse _lScroll.Visible) AndAlso _render Is Nothing, _hScroll.Height, 0)
+                Return ViewSize.Height - FootBand - If(HBarShown AndAlso _render Is Nothing, _hScroll.Height, 0)
             End Get
         End Property
 
@@ -319,22 +333,49 @@ Namespace Dbi.WinControl.Schedule
             If i < 0 Then Return
             If RowBounds().All(Function(r) r.Key IsNot node OrElse r.Value.Bottom > RowsBottom) Then VertScrollValue = i
             Dim c As Integer = Columns.IndexOf(column)
-            If c >= 0 AndAlso _lScroll.Visible Then
+            If c >= 0 AndAlso _needL Then
                 Dim left As Integer = ColumnLeft(c) + LOffset
                 If left < LOffset OrElse left + column.Width > LOffset + ListWidth Then _lScroll.Value = Math.Min(left, ScrollMax(_lScroll))
             End If
         End Sub
+
+        ''' <summary>Whether each scroll bar has something to scroll.</summary>
+        Private _needV, _needH, _needL As Boolean
+
+        ''' <summary>Whether the bottom strip holds a scroll bar (list or schedule, in any style but None).</summary>
+        Private ReadOnly Property HBarShown As Boolean
+            Get
+                Return (_needH AndAlso SchedScrollViewType <> enumSchedScrollViewType.None) OrElse (_needL AndAlso ListScrollViewType <> enumListScrollViewType.None)
+            End Get
+        End Property
+
+        ''' <summary>The strips of the Block style scroll bars.</summary>
+        Friend Function ListBlockArea() As Rectangle
+            Return New Rectangle(0, ViewSize.Height - _hScroll.Height, ListWidth, _hScroll.Height)
+        End Function
+
+        Friend Function SchedBlockArea() As Rectangle
+            Return New Rectangle(SchedLeft, ViewSize.Height - _hScroll.Height, Math.Max(1, SchedRight - SchedLeft), _hScroll.Height)
+        End Function
+
+        Friend Function VertBlockArea() As Rectangle
+            Return New Rectangle(ViewSize.Width - _vScroll.Width, RowsTop, _vScroll.Width, Math.Max(1, RowsBottom - RowsTop))
+        End Function
 
         Friend Sub UpdateScrollBars()
             Dim rows As List(Of dbiNodeItem) = VisibleRows()
             Dim content As Integer = Segments().Sum(Function(sg) sg.Item3)
             Dim columnsW As Integer = Columns.Sum(Function(c) c.Width)
             Dim barH As Integer = _hScroll.Height
-            _lScroll.Visible = columnsW > ListWidth
-            _hScroll.Visible = content > ClientSize.Width - SchedLeft
+            _needL = columnsW > ListWidth
+            _needH = content > ClientSize.Width - SchedLeft
             Dim total As Integer = rows.Sum(Function(r) RowHeight(r))
-            _vScroll.Visible = total > ClientSize.Height - RowsTop - If(_hScroll.Visible OrElse _lScroll.Visible, barH, 0)
-            _hScroll.Visible = content > SchedRight - SchedLeft
+            _needV = total > RowsBottom - RowsTop
+            _needH = content > SchedRight - SchedLeft
+            _needV = total > RowsBottom - RowsTop
+            _vScroll.Visible = _needV AndAlso VertScrollViewType = enumVertScrollViewType.Normal
+            _hScroll.Visible = _needH AndAlso SchedScrollViewType = enumSchedScrollViewType.Normal
+            _lScroll.Visible = _needL AndAlso ListScrollViewType = enumListScrollViewType.Normal
             ' vertical: one step a row; the page is the rows that fit at the end
             Dim fit As Integer = 0, h As Integer = 0
             For i As Integer = rows.Count - 1 To 0 Step -1
@@ -347,9 +388,11 @@ Namespace Dbi.WinControl.Schedule
             _vScroll.LargeChange = Math.Max(1, fit)
             _vScroll.Maximum = Math.Max(0, rows.Count - 1)
             If _vScroll.Value > ScrollMax(_vScroll) Then _vScroll.Value = ScrollMax(_vScroll)
-            If _top > ScrollMax(_vScroll) OrElse Not _vScroll.Visible Then _top = _vScroll.Value
+            If _top > ScrollMax(_vScroll) OrElse Not _needV Then _top = _vScroll.Value
             Dim viewW As Integer = Math.Max(1, SchedRight - SchedLeft)
             _hScroll.SetBounds(SchedLeft + HorzScheduleScrollOffset, ClientSize.Height - barH, Math.Max(1, viewW - HorzScheduleScrollOffset), barH)
+            If Not _needV Then _vScroll.Value = 0
+            If Not _needH Then _hScroll.Value = 0
             _hScroll.LargeChange = viewW
             _hScroll.SmallChange = Math.Max(1, TimeDistance)
             _hScroll.Maximum = Math.Max(0, content - 1)

@@ -22,6 +22,7 @@ Namespace Dbi.WinControl.Schedule
             TimeBarStyles.Changed = AddressOf Invalidate
             WeekendDays.Changed = AddressOf Invalidate
             Items.Added = Sub(item) item.Control = Me
+            Links.Added = Sub(link) link.Owner = Me
             InitView()
             InitEditing()
         End Sub
@@ -87,7 +88,7 @@ Namespace Dbi.WinControl.Schedule
         Public Property BreakChar As Char = ";"c
         Public Property ClosedSchedules As Boolean = False
         Public Property CornerColor As Color
-        Public Property Culture As CultureInfo
+        Public Property Culture As CultureInfo = CultureInfo.CurrentCulture
         Public Property CurrentTimeColor As Color
         Public Property CurrentTimeColorTo As Color
         Public Property CurrentTimeLine As Boolean
@@ -370,8 +371,14 @@ Namespace Dbi.WinControl.Schedule
                 End Using
                 Return
             End If
-            Dim horizontal As Boolean = fillType = enumFillType.GradientHorz OrElse fillType = enumFillType.LeftToRight OrElse fillType = enumFillType.Leftright
-            Using b As New Drawing2D.LinearGradientBrush(rect, color1, color2, If(horizontal, Drawing2D.LinearGradientMode.Horizontal, Drawing2D.LinearGradientMode.Vertical))
+            Dim mode As Drawing2D.LinearGradientMode = Drawing2D.LinearGradientMode.Vertical
+            Select Case fillType
+                Case enumFillType.GradientHorz, enumFillType.LeftToRight, enumFillType.Leftright, enumFillType.LeftRightBar, enumFillType.SolidHorz
+                    mode = Drawing2D.LinearGradientMode.Horizontal
+                Case enumFillType.ForwardDiagonal, enumFillType.Directional
+                    mode = Drawing2D.LinearGradientMode.ForwardDiagonal
+            End Select
+            Using b As New Drawing2D.LinearGradientBrush(rect, color1, color2, mode)
                 g.FillRectangle(b, rect)
             End Using
         End Sub
