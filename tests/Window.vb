@@ -81,6 +81,23 @@ Public Module Window
         Mouse(c, "OnMouseUp", [to].X, [to].Y, button)
     End Sub
 
+    ''' <summary>A modifier key held down (Shift, Control) while the control has the focus, or let go (Keys.None).</summary>
+    Public Sub Hold(c As Control, modifiers As Keys)
+        Dim m As MethodInfo = c.GetType().GetMethod(If(modifiers = Keys.None, "OnKeyUp", "OnKeyDown"), BindingFlags.Instance Or BindingFlags.NonPublic)
+        m.Invoke(c, {New KeyEventArgs(modifiers Or If(modifiers = Keys.None, Keys.ShiftKey, Keys.None))})
+    End Sub
+
+    ''' <summary>A point inside a bar, some pixels in from its left edge.</summary>
+    Public Function Inside(s As dbiSchedule, bar As dbiTimeBarItem, Optional fromLeft As Integer = 10) As Point
+        Dim r = BarAt(s, bar)
+        Return New Point(r.Left + fromLeft, r.Top + r.Height \ 2)
+    End Function
+
+    ''' <summary>A point on a row at a time.</summary>
+    Public Function At(s As dbiSchedule, row As Dbi.WinControl.dbiNodeItem, t As Date) As Point
+        Return New Point(s.XOf(t).Value, RowRect(s, row).Top + RowRect(s, row).Height \ 2)
+    End Function
+
     ''' <summary>Where a row is on screen.</summary>
     Public Function RowRect(s As dbiSchedule, node As Dbi.WinControl.dbiNodeItem) As Rectangle
         Return s.RowBounds().First(Function(r) r.Key Is node).Value

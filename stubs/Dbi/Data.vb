@@ -10,6 +10,7 @@ Namespace Dbi
 
         Friend Changed As Action
         Friend Added As Action(Of T)
+        Friend Cleared As Action
 
         Protected Overrides Sub InsertItem(index As Integer, item As T)
             MyBase.InsertItem(index, item)
@@ -30,6 +31,7 @@ Namespace Dbi
 
         Protected Overrides Sub ClearItems()
             MyBase.ClearItems()
+            If Cleared IsNot Nothing Then Cleared()
             If Changed IsNot Nothing Then Changed()
         End Sub
     End Class
@@ -269,6 +271,13 @@ Namespace Dbi.WinControl.Schedule
         Public Property SubTextFont As Font
         Public Property TextAlign As enumTextAlign
         Public Property Visible As Boolean = True
+
+        ''' <summary>A new bar with the same values (the control's copies and splits).</summary>
+        Friend Function Copy() As dbiTimeBarItem
+            Dim bar As dbiTimeBarItem = CType(MemberwiseClone(), dbiTimeBarItem)
+            bar.IsSelected = False
+            Return bar
+        End Function
     End Class
 
     Public Class dbiLinkItem

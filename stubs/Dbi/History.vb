@@ -2,6 +2,12 @@
 Namespace Dbi.WinControl.Schedule
     Partial Public Class dbiSchedule
         Private _lastGroup As Integer
+        Private _recording As Boolean
+
+        ''' <summary>A part that clears a history is told, as after any change of it.</summary>
+        Private Sub HistoryCleared()
+            If Not _recording Then RaiseEvent HistoryChange(Me, New HistoryChangeEventArgs)
+        End Sub
 
         ''' <summary>Records one edit made by a person: its entries form one group in UndoHistory.</summary>
         Friend Sub AddHistory(ParamArray entries() As dbiHistoryItem)
@@ -10,7 +16,9 @@ Namespace Dbi.WinControl.Schedule
                 entry.Group = _lastGroup
                 UndoHistory.Add(entry)
             Next
+            _recording = True
             RedoHistory.Clear()
+            _recording = False
             RaiseEvent HistoryChange(Me, New HistoryChangeEventArgs)
         End Sub
 

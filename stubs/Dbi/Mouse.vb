@@ -14,13 +14,23 @@ Namespace Dbi.WinControl.Schedule
             MyBase.OnMouseDown(e)
             Focus()
             If BlockScroll(e.Location) Then Return
+            If e.X >= SchedLeft Then
+                SchedMouseDown(e)
+                Return
+            End If
             Dim row = RowAt(e.Y)
             If row.Key Is Nothing OrElse e.Y < RowsTop Then Return
-            If e.X < ListWidth Then
-                ListMouseDown(row.Key, row.Value, e)
-            ElseIf e.X >= SchedLeft AndAlso e.Button = MouseButtons.Left Then
-                SelectNode(row.Key)
-            End If
+            If e.X < ListWidth Then ListMouseDown(row.Key, row.Value, e)
+        End Sub
+
+        Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
+            MyBase.OnMouseMove(e)
+            If _drag <> DragKind.None OrElse e.X >= SchedLeft Then SchedMouseMove(e)
+        End Sub
+
+        Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
+            MyBase.OnMouseUp(e)
+            If _drag <> DragKind.None Then SchedMouseUp(e)
         End Sub
 
         ''' <summary>A press in a Block style scroll bar moves its block to the pointer.</summary>

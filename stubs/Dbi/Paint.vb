@@ -19,7 +19,10 @@ Namespace Dbi.WinControl.Schedule
             End If
             If FooterLine Then PaintFooter(g)
             Fill(g, If(SplitterBarColor.IsEmpty, SystemColors.ControlDark, SplitterBarColor), New Rectangle(ListWidth, 0, SplitterBarWidth, ViewSize.Height))
-            If _render Is Nothing Then PaintScrollAreas(g)
+            If _render Is Nothing Then
+                PaintScrollAreas(g)
+                PaintOverlay(g)
+            End If
         End Sub
 
         ''' <summary>The footer band: the list part, then one schedule part a schedule, clipped to what is shown.</summary>
@@ -352,8 +355,26 @@ Namespace Dbi.WinControl.Schedule
                 Next
                 g.DrawLine(pen, SchedLeft, RowsTop - 1, SchedRight, RowsTop - 1)
             End Using
+            Dim guide As Rectangle = RulerGuide()
+            If Not guide.IsEmpty Then
+                Using b As New SolidBrush(Color.FromArgb(128, RulerSelectColor))
+                    g.FillRectangle(b, guide)
+                End Using
+            End If
             g.ResetClip()
         End Sub
+
+        ''' <summary>The ruler guide: the span of the selected bar in the ruler, below RulerSelectOffset; none without RulerSelectColor.</summary>
+        Friend Function RulerGuide() As Rectangle
+            If RulerSelectColor.IsEmpty Then Return Rectangle.Empty
+            Dim bar As dbiTimeBarItem = If(_ghosts.Count > 0, Nothing, SelectedTimeBars.FirstOrDefault())
+            Dim a As Date = If(bar Is Nothing, If(_ghosts.Count > 0, _ghosts(0).NewStart, Nothing), bar.Start)
+            Dim b As Date = If(bar Is Nothing, If(_ghosts.Count > 0, _ghosts(0).NewEnd, Nothing), bar.End)
+            Dim x1 As Integer? = XOf(a), x2 As Integer? = XOf(b)
+            If Not x1.HasValue OrElse Not x2.HasValue Then Return Rectangle.Empty
+            Dim top As Integer = TopBand + Math.Min(RulerSelectOffset, RowsTop - TopBand - 1)
+            Return New Rectangle(x1.Value, top, Math.Max(1, x2.Value - x1.Value), RowsTop - top)
+        End Function
 
         ' ---- schedule area ----
 
@@ -446,6 +467,7 @@ Namespace Dbi.WinControl.Schedule
                 index += 1
             Next
             PaintTimeLines(g, segs, clip)
+            If GuideLinePosition = enumGuideLinePosition.Behind Then PaintGuideLines(g, segs, clip)
             For Each row In rows
                 Dim item As dbiScheduleItem = TryCast(row.Key, dbiScheduleItem)
                 If item Is Nothing Then Continue For
@@ -455,7 +477,7 @@ Namespace Dbi.WinControl.Schedule
                 PaintOverlaps(g, item, row.Value)
             Next
             PaintLinks(g, rows)
-            PaintGuideLines(g, segs, clip)
+            If GuideLinePosition <> enumGuideLinePosition.Behind Then PaintGuideLines(g, segs, clip)
             If Not String.IsNullOrEmpty(WatermarkText) Then
                 Using b As New SolidBrush(If(WatermarkForeColor.IsEmpty, Color.FromArgb(60, Color.Gray), WatermarkForeColor))
                     g.DrawString(WatermarkText, If(WatermarkFont, Font), b, SchedLeft + WatermarkOffset.X, RowsTop + WatermarkOffset.Y)
@@ -508,9 +530,14 @@ Namespace Dbi.WinControl.Schedule
                 For Each line As dbiGuideLine In seg.Item1.GuideLines
                     If line.LineTime < seg.Item1.Start OrElse line.LineTime > seg.Item1.End Then Continue For
                     Dim x As Integer = SegX(seg, line.LineTime)
-                    Using p As New Pen(If(line.LineColor.IsEmpty, GuideLineColor, line.LineColor), Math.Max(1, line.Width))
+                    Using p As New Pen(If(line Is _dragGuide, GuideSelectColor, If(line.LineColor.IsEmpty, GuideLineColor, line.LineColor)), Math.Max(1, line.Width))
                         g.DrawLine(p, x, clip.Top, x, clip.Bottom)
                     End Using
+                    If GuideImages IsNot Nothing AndAlso line.ImageIndex >= 0 AndAlso line.ImageIndex < GuideImages.Images.Count Then
+                        g.ResetClip()
+                        g.DrawImage(GuideImages.Images(line.ImageIndex), x - GuideImages.ImageSize.Width \ 2, RowsTop - GuideImages.ImageSize.Height)
+                        g.SetClip(clip)
+                    End If
                 Next
             Next
         End Sub
@@ -556,7 +583,7 @@ Namespace Dbi.WinControl.Schedule
             Dim backTo As Color = Pick(bar.BackColorTo, st.BackColorTo, If(TimeBarBackColorTo.IsEmpty, back, TimeBarBackColorTo))
             Dim fillType As enumFillType = If(bar.FillType <> enumFillType.None, bar.FillType, If(st.FillType <> enumFillType.None, st.FillType, TimeBarFillType))
             Dim fore As Color = Pick(Color.Empty, st.ForeColor, TimeBarForeColor)
-            If bar.IsSelected Then
+            If bar.IsSelected AndAlso Not BarSelectBackColor.IsEmpty Then
                 back = BarSelectBackColor : backTo = If(BarSelectBackColorTo.IsEmpty, back, BarSelectBackColorTo)
                 fillType = BarSelectFillType : fore = BarSelectForeColor
             End If
@@ -662,16 +689,23 @@ Namespace Dbi.WinControl.Schedule
             Next
         End Sub
 
+        ''' <summary>Where a link leaves its first bar and enters its second, by its direction; Nothing when a bar is not shown.</summary>
+        Friend Function LinkPoints(link As dbiLinkItem, rows As List(Of KeyValuePair(Of dbiNodeItem, Rectangle))) As Tuple(Of Point, Point)
+            Dim a As Rectangle = FindBar(link.TimeBarFrom, rows), b As Rectangle = FindBar(link.TimeBarTo, rows)
+            If a.IsEmpty OrElse b.IsEmpty Then Return Nothing
+            Dim d As dbiLinkItem.enumLinkDirection = link.LinkDirection
+            Dim fromStart As Boolean = d = dbiLinkItem.enumLinkDirection.StartToEnd OrElse d = dbiLinkItem.enumLinkDirection.StartToStart
+            Dim toEnd As Boolean = d = dbiLinkItem.enumLinkDirection.EndToEnd OrElse d = dbiLinkItem.enumLinkDirection.StartToEnd
+            Return Tuple.Create(New Point(If(fromStart, a.Left, a.Right), a.Top + a.Height \ 2), New Point(If(toEnd, b.Right, b.Left), b.Top + b.Height \ 2))
+        End Function
+
         Private Sub PaintLinks(g As Graphics, rows As List(Of KeyValuePair(Of dbiNodeItem, Rectangle)))
             For Each link As dbiLinkItem In Links
-                Dim a As Rectangle = FindBar(link.TimeBarFrom, rows), b As Rectangle = FindBar(link.TimeBarTo, rows)
-                If a.IsEmpty OrElse b.IsEmpty Then Continue For
-                Dim d As dbiLinkItem.enumLinkDirection = link.LinkDirection
-                Dim fromStart As Boolean = d = dbiLinkItem.enumLinkDirection.StartToEnd OrElse d = dbiLinkItem.enumLinkDirection.StartToStart
-                Dim toEnd As Boolean = d = dbiLinkItem.enumLinkDirection.EndToEnd OrElse d = dbiLinkItem.enumLinkDirection.StartToEnd
-                Dim p1 As New Point(If(fromStart, a.Left, a.Right), a.Top + a.Height \ 2)
-                Dim p2 As New Point(If(toEnd, b.Right, b.Left), b.Top + b.Height \ 2)
-                Using pen As New Pen(If(link.LineColor.IsEmpty, LinkLineColor, link.LineColor), Math.Max(1, link.LineThickness)) With {.DashStyle = link.LineStyle, .CustomEndCap = New AdjustableArrowCap(4, 4)}
+                Dim ends = LinkPoints(link, rows)
+                If ends Is Nothing Then Continue For
+                Dim p1 As Point = ends.Item1, p2 As Point = ends.Item2
+                Using pen As New Pen(link.LineColor, Math.Max(1, link.LineThickness)) With {.DashStyle = link.LineStyle}
+                    If LineArrowDisplay <> enumLineArrowDisplay.None Then pen.CustomEndCap = New AdjustableArrowCap(4, 4)
                     If link.LinkType = dbiLinkItem.enumLinkType.Reciprocal Then pen.CustomStartCap = New AdjustableArrowCap(4, 4)
                     Select Case link.LinkType
                         Case dbiLinkItem.enumLinkType.Direct

@@ -94,8 +94,14 @@ Namespace Dbi.WinControl.Schedule
             If Visible Then Invalidate()
         End Sub
 
+        ''' <summary>The rows follow the bar (the thumb only with VertThumbTrack); a thumb drag shows the scroll tip.</summary>
         Private Sub VScrolled(sender As Object, e As ScrollEventArgs) Handles _vScroll.Scroll
             If e.Type <> ScrollEventType.ThumbTrack OrElse VertThumbTrack Then _top = e.NewValue
+            If e.Type = ScrollEventType.ThumbTrack AndAlso TipsOnVScroll Then
+                ShowTip(enumTipsType.scroll, e.NewValue.ToString(), New Point(_vScroll.Left - 120, PointToClient(Cursor.Position).Y))
+            ElseIf e.Type = ScrollEventType.EndScroll Then
+                _tip = Nothing
+            End If
             Invalidate()
         End Sub
 
@@ -211,7 +217,7 @@ Namespace Dbi.WinControl.Schedule
         ''' <summary>How long one ruler unit is for a time type: an hour, or a day for the day scales.</summary>
         Friend Shared Function UnitOf(t As enumTimeType) As TimeSpan
             Select Case t
-                Case enumTimeType.Day, enumTimeType.Week, enumTimeType.Month, enumTimeType.Year, enumTimeType.Day_TimeBar, enumTimeType.TimeZone
+                Case enumTimeType.Day, enumTimeType.Week, enumTimeType.Month, enumTimeType.Year, enumTimeType.Day_TimeBar, enumTimeType.TimeZone, enumTimeType.Horizontal
                     Return TimeSpan.FromDays(1)
                 Case Else
                     Return TimeSpan.FromHours(1)
@@ -258,7 +264,15 @@ Namespace Dbi.WinControl.Schedule
             Return Rectangle.Empty
         End Function
 
+        ''' <summary>The time at an x across the schedules; Nothing (Date.MinValue) where x has no time.</summary>
         Public Function DateTimeAt(x As Integer) As Date
+            Dim px As Integer = x - SchedLeft + HOffset
+            If px < 0 OrElse px > Segments().Sum(Function(sg) sg.Item3) Then Return Date.MinValue
+            Return TimeAt(x)
+        End Function
+
+        ''' <summary>The time at an x, held to the schedules' range (for drags that leave it).</summary>
+        Friend Function TimeAt(x As Integer) As Date
             Dim segs = Segments()
             If segs.Count = 0 Then Return Date.MinValue
             Dim px As Integer = x - SchedLeft + HOffset

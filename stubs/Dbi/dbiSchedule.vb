@@ -23,6 +23,8 @@ Namespace Dbi.WinControl.Schedule
             WeekendDays.Changed = AddressOf Invalidate
             Items.Added = Sub(item) item.Control = Me
             Links.Added = Sub(link) link.Owner = Me
+            UndoHistory.Cleared = AddressOf HistoryCleared
+            RedoHistory.Cleared = AddressOf HistoryCleared
             InitView()
             InitEditing()
         End Sub
