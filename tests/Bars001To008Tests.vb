@@ -103,6 +103,7 @@ Public Class Bars001To008Tests
     Public Sub P003_J9_J22_EnterLeaveAndBarsUnderThePointer()
         Using f = Open(Of dbiScheduleTimeBarOptions.Form1)()
             Dim s = Find(Of dbiSchedule)(f, "dbiSchedule1")
+            ScrollTo(s, s.Items(1).TimeBars(0).Start)
             Dim pt = Inside(s, s.Items(1).TimeBars(0))
             Mouse(s, "OnMouseMove", pt.X, pt.Y, MouseButtons.None, 0)
             Assert.Equal("Entered TimeBar", Find(Of Label)(f, "lblTBEnterLeave").Text)
@@ -111,6 +112,7 @@ Public Class Bars001To008Tests
             Find(Of TabControl)(f, "tabControl1").SelectedIndex = 3
             Pump()
             Dim s4 = Find(Of dbiSchedule)(f, "dbiSchedule4")
+            ScrollTo(s4, s4.Items(1).TimeBars(1).Start)
             Dim overlap = Inside(s4, s4.Items(1).TimeBars(1), 3)
             Mouse(s4, "OnMouseMove", overlap.X, overlap.Y, MouseButtons.None, 0)
             Assert.Equal("Number of TimeBars under mouse: 2", Find(Of Label)(f, "lblTimeBarsAt").Text)
@@ -124,6 +126,7 @@ Public Class Bars001To008Tests
             Dim row = s.Items(1)
             Dim bar = row.TimeBars(0)
             Dim start = bar.Start
+            ScrollTo(s, start)
             Hold(s, Keys.Shift)
             Drag(s, Inside(s, bar, 20), Inside(s, bar, 20 + s.XOf(start.AddDays(1)).Value - s.XOf(start).Value))
             Hold(s, Keys.None)
@@ -141,6 +144,7 @@ Public Class Bars001To008Tests
             Pump()
             Dim s = Find(Of dbiSchedule)(f, "dbiSchedule2")
             Dim bar = s.Links(0).TimeBarTo
+            ScrollTo(s, bar.Start)
             Dim target = s.Items(2)
             Drag(s, Inside(s, bar), New Point(Inside(s, bar).X, RowRect(s, target).Top + 5))
             Assert.Same(target, s.NodeFromTimeBar(bar))
@@ -171,6 +175,12 @@ Public Class Bars001To008Tests
             Dim s = Find(Of dbiSchedule)(f, "dbiSchedule5")
             Dim moveMe = s.Items.Cast(Of dbiScheduleItem).SelectMany(Function(r) r.TimeBars).First(Function(b) b.Text = "Move Me")
             Dim sizeMe = s.Items.Cast(Of dbiScheduleItem).SelectMany(Function(r) r.TimeBars).First(Function(b) b.Text = "Size Me")
+            ScrollTo(s, moveMe.Start)
+            While s.XOf(sizeMe.Start).Value - s.XOf(moveMe.Start).Value > 300
+                Dim p = Inside(s, moveMe, 20)
+                Drag(s, p, New Point(p.X + 300, p.Y))
+                ScrollTo(s, moveMe.Start)
+            End While
             Dim from = Inside(s, moveMe, 20)
             Dim shift = s.XOf(sizeMe.Start).Value - BarAt(s, moveMe).Left + 2
             Mouse(s, "OnMouseDown", from.X, from.Y)

@@ -131,6 +131,7 @@ Public Class Options003Tests
     Public Sub J20_OverlapMarkedInItsColour()
         Dim s = Tab(3, "dbiSchedule4")
         Dim b = s.Items(1).TimeBars(1)
+        ScrollTo(s, b.Start)
         Dim r = BarAt(s, b)
         Dim row = RowRect(s, s.Items(1))
         Using img As Bitmap = s.RenderImage(False, False, 0)

@@ -75,7 +75,7 @@ Public Class ViewTests
     Public Sub P008_J2_HiddenScheduleTakesNoRoom()
         Using f = Open(Of dbiScheduleTimeDistance.Form1)()
             Dim s = Schedule(f)
-            Assert.Equal({24 * 30, 25 * 48, 24 * 60}, s.Segments().Select(Function(g) g.Item3).ToArray())
+            Assert.Equal({24 * 30, 25 * 24 * 48, 24 * 60}, s.Segments().Select(Function(g) g.Item3).ToArray())
             Find(Of CheckBox)(f, "checkBox2").Checked = False
             Assert.Equal({0, 24 * 30}, s.Segments().Select(Function(g) g.Item2).ToArray())
             Find(Of CheckBox)(f, "checkBox2").Checked = True

@@ -87,6 +87,12 @@ Public Module Window
         m.Invoke(c, {New KeyEventArgs(modifiers Or If(modifiers = Keys.None, Keys.ShiftKey, Keys.None))})
     End Sub
 
+    ''' <summary>Scrolls the schedule so that a time stands a little right of the schedule area's left edge.</summary>
+    Public Sub ScrollTo(s As dbiSchedule, t As Date)
+        s.SchedScrollValue += s.XOf(t).Value - s.SchedLeft - 40
+        Pump()
+    End Sub
+
     ''' <summary>A point inside a bar, some pixels in from its left edge.</summary>
     Public Function Inside(s As dbiSchedule, bar As dbiTimeBarItem, Optional fromLeft As Integer = 10) As Point
         Dim r = BarAt(s, bar)
@@ -106,6 +112,11 @@ Public Module Window
     ''' <summary>Where a bar is on screen.</summary>
     Public Function BarAt(s As dbiSchedule, bar As dbiTimeBarItem) As Rectangle
         Return s.BarRect(bar, RowRect(s, s.NodeFromTimeBar(bar)))
+    End Function
+
+    ''' <summary>A component of the form that is no control (a menu, a dialog's field) by its designer name.</summary>
+    Public Function Member(Of T)(f As Object, name As String) As T
+        Return CType(f.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(f), T)
     End Function
 
     ''' <summary>Clicks the button with the given designer name.</summary>

@@ -107,9 +107,9 @@ Namespace Dbi.WinControl.Schedule
             Dim stepTicks As Long = 0
             If SnapToDivisions = enumSnapToDivisions.Normal Then
                 Dim labelTicks As Long = (NextLabel(s, t) - t).Ticks
-                stepTicks = UnitOf(s.TimeType).Ticks \ Math.Max(1, s.RulerDivisions)
+                stepTicks = CellOf(s).Ticks \ Math.Max(1, s.RulerDivisions)
             ElseIf SnapToGrid AndAlso GridFrequency > 0 Then
-                stepTicks = CLng(UnitOf(s.TimeType).Ticks * GridFrequency / DistanceOf(s))
+                stepTicks = CLng(CellOf(s).Ticks * GridFrequency / DistanceOf(s))
             End If
             If stepTicks <= 0 Then Return t
             Dim offset As Long = (t - s.Start).Ticks

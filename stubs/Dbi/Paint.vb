@@ -247,7 +247,7 @@ Namespace Dbi.WinControl.Schedule
                 Case enumTimeType.Month
                     Return If(s.MonthFormat = dbiScheduleObject.enumMonthFormat.Weeks, t.Date.AddDays(7), t.Date.AddDays(1))
                 Case Else
-                    Dim unit As TimeSpan = UnitOf(s.TimeType)
+                    Dim unit As TimeSpan = CellOf(s)
                     Return New Date(t.Ticks - t.Ticks Mod unit.Ticks).Add(unit)
             End Select
         End Function
@@ -269,14 +269,14 @@ Namespace Dbi.WinControl.Schedule
                 Case enumTimeType.Month
                     Return Tuple.Create(t.Day, t.Day.ToString())
                 Case Else
-                    If UnitOf(s.TimeType).TotalDays >= 1 Then Return Tuple.Create(t.Day, t.ToString("ddd d", Culture))
+                    If CellOf(s).TotalDays >= 1 Then Return Tuple.Create(t.Day, t.ToString("ddd d", Culture))
                     Return Tuple.Create(t.Hour, t.ToString(If(s.TimeFormat, "HH:mm"), Culture))
             End Select
         End Function
 
         ''' <summary>The start of the date band segment after t: a day on hour scales, a week on day scales, else a month.</summary>
         Friend Function NextSegment(s As dbiScheduleObject, t As Date) As Date
-            If UnitOf(s.TimeType).TotalDays < 1 Then Return t.Date.AddDays(1)
+            If CellOf(s).TotalDays < 1 Then Return t.Date.AddDays(1)
             If s.TimeType = enumTimeType.Month OrElse s.TimeType = enumTimeType.Year Then Return New Date(t.Year, t.Month, 1).AddMonths(1)
             Return t.Date.AddDays(7 - ((t.DayOfWeek - Culture.DateTimeFormat.FirstDayOfWeek + 7) Mod 7))
         End Function
@@ -306,7 +306,7 @@ Namespace Dbi.WinControl.Schedule
                         Dim r As New Rectangle(SegX(seg, t), top, SegX(seg, [next]) - SegX(seg, t), half)
                         If r.Right >= SchedLeft AndAlso r.Left <= SchedRight Then
                             Dim text As String = t.ToString(If(s.DateFormat, DateFormat), Culture)
-                            If s.DisplayDays AndAlso UnitOf(s.TimeType).TotalDays < 1 Then text = t.ToString("dddd", Culture) & " " & text
+                            If s.DisplayDays AndAlso CellOf(s).TotalDays < 1 Then text = t.ToString("dddd", Culture) & " " & text
                             Dim fore As Color = RulerTitleForeColor
                             If s.DisplayUserDrawnRulerSegments Then
                                 Dim e As New UserDrawnRulerSegmentEventArgs With {.Graphics = g, .Rect = r, .Segment = segment, .DateTime = t, .Text = text, .ForeColor = fore}

@@ -214,10 +214,15 @@ Namespace Dbi.WinControl.Schedule
             Return New Rectangle(Level(node) * IndentStep + (IndentStep - 9) \ 2 - LOffset, row.Top + (LineHeight(node) - 9) \ 2, 9, 9)
         End Function
 
-        ''' <summary>How long one ruler unit is for a time type: an hour, or a day for the day scales.</summary>
-        Friend Shared Function UnitOf(t As enumTimeType) As TimeSpan
-            Select Case t
-                Case enumTimeType.Day, enumTimeType.Week, enumTimeType.Month, enumTimeType.Year, enumTimeType.Day_TimeBar, enumTimeType.TimeZone, enumTimeType.Horizontal
+        ''' <summary>
+        ''' How long one ruler cell (TimeDistance pixels wide) is in a schedule: an hour on the hour
+        ''' scales, a day on the others, and on Day and Week a day split into DayLength cells.
+        ''' </summary>
+        Friend Shared Function CellOf(s As dbiScheduleObject) As TimeSpan
+            Select Case s.TimeType
+                Case enumTimeType.Day, enumTimeType.Week
+                    Return TimeSpan.FromTicks(TimeSpan.TicksPerDay \ Math.Max(1, s.DayLength))
+                Case enumTimeType.Month, enumTimeType.Year, enumTimeType.Day_TimeBar, enumTimeType.TimeZone, enumTimeType.Horizontal
                     Return TimeSpan.FromDays(1)
                 Case Else
                     Return TimeSpan.FromHours(1)
@@ -230,7 +235,7 @@ Namespace Dbi.WinControl.Schedule
             Dim x As Integer = 0
             For Each s As dbiScheduleObject In Schedules
                 If Not s.Visible OrElse s.End <= s.Start Then Continue For
-                Dim w As Integer = CInt((s.End - s.Start).Ticks / UnitOf(s.TimeType).Ticks * DistanceOf(s))
+                Dim w As Integer = CInt((s.End - s.Start).Ticks / CellOf(s).Ticks * DistanceOf(s))
                 result.Add(Tuple.Create(s, x, w))
                 x += w
             Next
@@ -247,7 +252,7 @@ Namespace Dbi.WinControl.Schedule
 
         Friend Function SegX(seg As Tuple(Of dbiScheduleObject, Integer, Integer), t As Date) As Integer
             Dim s As dbiScheduleObject = seg.Item1
-            Return SchedLeft - HOffset + seg.Item2 + CInt((t - s.Start).Ticks / UnitOf(s.TimeType).Ticks * DistanceOf(s))
+            Return SchedLeft - HOffset + seg.Item2 + CInt((t - s.Start).Ticks / CellOf(s).Ticks * DistanceOf(s))
         End Function
 
         ''' <summary>A bar's rectangle inside its row's rectangle, clipped to the schedule that holds its start.</summary>
@@ -279,7 +284,7 @@ Namespace Dbi.WinControl.Schedule
             Dim seg = segs.LastOrDefault(Function(sg) sg.Item2 <= px)
             If seg Is Nothing Then seg = segs(0)
             Dim s As dbiScheduleObject = seg.Item1
-            Dim t As Date = s.Start.AddTicks(CLng((px - seg.Item2) / DistanceOf(s) * UnitOf(s.TimeType).Ticks))
+            Dim t As Date = s.Start.AddTicks(CLng((px - seg.Item2) / DistanceOf(s) * CellOf(s).Ticks))
             Return If(t > s.End, s.End, If(t < s.Start, s.Start, t))
         End Function
 
@@ -331,7 +336,7 @@ Namespace Dbi.WinControl.Schedule
         Public Sub SetView(start As Date, [end] As Date, timeDistance As Integer)
             Dim s As dbiScheduleObject = Schedules.FirstOrDefault(Function(o) o.Visible)
             If s IsNot Nothing AndAlso [end] > start Then
-                Dim units As Double = ([end] - start).Ticks / UnitOf(s.TimeType).Ticks
+                Dim units As Double = ([end] - start).Ticks / CellOf(s).Ticks
                 Me.TimeDistance = Math.Max(1, CInt(Math.Floor((SchedRight - SchedLeft) / units)))
             Else
                 Me.TimeDistance = timeDistance
