@@ -216,7 +216,7 @@ Namespace Dbi.WinControl.Schedule
         Public Property SelectedForeColor As Color = SystemColors.HighlightText
         Public Property SnapToDivisions As enumSnapToDivisions
         Public Property SnapToGrid As Boolean
-        Public Property SnapToGuideLines As Boolean
+        Public Property SnapToGuideLines As Boolean = True
         Public Property SplitCursor As Image
         Public Property SplitHotSpot As Point
         Public Property SplitterBarColor As Color
