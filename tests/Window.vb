@@ -104,6 +104,33 @@ Public Module Window
         Return New Point(s.XOf(t).Value, RowRect(s, row).Top + RowRect(s, row).Height \ 2)
     End Function
 
+    ''' <summary>A key pressed in a control (its KeyDown), as a person's key gives it.</summary>
+    Public Sub Press(c As Control, key As Keys)
+        c.GetType().GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(key)})
+        Pump()
+    End Sub
+
+    ''' <summary>Types text into a text box as a person would: each character passes KeyPress, and goes in unless handled.</summary>
+    Public Sub Type(box As TextBox, text As String)
+        For Each ch As Char In text
+            Dim e As New KeyPressEventArgs(ch)
+            box.GetType().GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {e})
+            If Not e.Handled Then box.SelectedText = ch
+        Next
+    End Sub
+
+    ''' <summary>A double-click at a point: press, release, then the double-click.</summary>
+    Public Sub DoubleClickAt(c As Control, x As Integer, y As Integer)
+        ClickAt(c, x, y)
+        Mouse(c, "OnMouseDoubleClick", x, y, MouseButtons.Left, 2)
+    End Sub
+
+    ''' <summary>The middle of a cell on screen.</summary>
+    Public Function Cell(s As dbiSchedule, row As Dbi.WinControl.dbiNodeItem, column As Integer) As Point
+        Dim r = s.CellRect(row, column, RowRect(s, row))
+        Return New Point(r.Left + r.Width \ 2, r.Top + r.Height \ 2)
+    End Function
+
     ''' <summary>Where a row is on screen.</summary>
     Public Function RowRect(s As dbiSchedule, node As Dbi.WinControl.dbiNodeItem) As Rectangle
         Return s.RowBounds().First(Function(r) r.Key Is node).Value

@@ -537,6 +537,7 @@ Namespace Dbi.WinControl.Schedule
                             If row.Key IsNot Nothing AndAlso x1.HasValue AndAlso x2.HasValue Then g.DrawRectangle(pen, x1.Value, row.Value.Top + 2, Math.Max(1, x2.Value - x1.Value), row.Value.Height - 4)
                         Next
                 End Select
+                If _dropY >= 0 Then Fill(g, If(ItemDragColor.IsEmpty, Color.Navy, ItemDragColor), New Rectangle(0, _dropY - Math.Max(1, ItemDragHeight) \ 2, ListWidth, Math.Max(1, ItemDragHeight)))
                 Using guide As New Pen(If(GuideSelectColor.IsEmpty, Color.Red, GuideSelectColor))
                     For Each x As Integer In _alignX
                         g.DrawLine(guide, x, RowsTop, x, RowsBottom)

@@ -24,11 +24,15 @@ Namespace Dbi.WinControl.Schedule
             BeginEdit(node, column, False)
         End Sub
 
+        ''' <summary>How many edits were asked for (so a double-click opens none when its handler asked for one).</summary>
+        Private _editRequests As Integer
+
         Private Function BeginEdit(node As dbiNodeItem, column As dbiColumnItem, moving As Boolean) As Boolean
-            If node Is Nothing Then Return False
+            _editRequests += 1
+            If node Is Nothing OrElse (column IsNot Nothing AndAlso (column.ReadOnly OrElse column.DataType = enumDataType.Bool)) Then Return False
             Dim index As Integer = If(column Is Nothing, 0, Columns.IndexOf(column))
             If moving Then
-                Dim init As New InitializeCellEditEventArgs With {.AllowEdit = Not (column IsNot Nothing AndAlso column.ReadOnly), .ColumnIndex = index, .NodeItem = node}
+                Dim init As New InitializeCellEditEventArgs With {.AllowEdit = True, .ColumnIndex = index, .NodeItem = node}
                 RaiseEvent InitializeCellEdit(Me, init)
                 If Not init.AllowEdit Then Return False
             End If
@@ -55,16 +59,19 @@ Namespace Dbi.WinControl.Schedule
                 Return True
             End If
             Dim editor As Control = If(kind = enumEditType.ComboBox, CType(_combo, Control), TextBox)
-            editor.SetBounds(e.X, e.Y, e.Width, e.Height)
             editor.Text = node.GetCellText(index)
             editor.Visible = True
+            editor.SetBounds(e.X, e.Y, e.Width, e.Height)
             editor.BringToFront()
             editor.Focus()
             If editor Is TextBox Then TextBox.SelectAll()
             Return True
         End Function
 
-        ''' <summary>Ends the open edit; with commit the editor's text goes into the cell.</summary>
+        ''' <summary>
+        ''' Ends the open edit; with commit the editor's text goes into the cell. The edit is closed
+        ''' before AfterCellEdit, so its handler may open the next one.
+        ''' </summary>
         Private Sub EndEdit(commit As Boolean, key As Keys)
             Dim node As dbiNodeItem = EditNode, column As dbiColumnItem = EditColumn
             If node Is Nothing Then Return
@@ -72,6 +79,8 @@ Namespace Dbi.WinControl.Schedule
             If _userControlShown Then
                 _userControlShown = False
                 If commit Then RaiseEvent RemoveUserControls(Me, New RemoveUserControlsEventArgs With {.ColumnIndex = index})
+                _EditNode = Nothing
+                _EditColumn = Nothing
             Else
                 Dim editor As Control = If(_combo.Visible, CType(_combo, Control), TextBox)
                 If commit Then node.SetCellText(index, editor.Text)
@@ -81,8 +90,6 @@ Namespace Dbi.WinControl.Schedule
                 _combo.Visible = False
                 If commit Then RaiseEvent AfterCellEdit(Me, New AfterCellEditEventArgs With {.ColumnItem = column, .Key = key, .NodeItem = node})
             End If
-            _EditNode = Nothing
-            _EditColumn = Nothing
             Invalidate()
         End Sub
 
@@ -135,10 +142,16 @@ Namespace Dbi.WinControl.Schedule
             e.SuppressKeyPress = True
             Dim args As New EditInputKeyEventArgs With {.KeyData = e.KeyData}
             RaiseEvent EditInputKey(Me, args)
-            If args.Handled OrElse EditNode Is Nothing Then Return
+            If EditNode Is Nothing Then Return
+            If args.Handled Then
+                EndEdit(True, e.KeyData)
+                Return
+            End If
             Select Case e.KeyCode
                 Case Keys.Escape
+                    Dim node As dbiNodeItem = EditNode, column As dbiColumnItem = EditColumn
                     RestoreCell()
+                    RaiseEvent AfterCellEdit(Me, New AfterCellEditEventArgs With {.ColumnItem = column, .Key = e.KeyData, .NodeItem = node})
                 Case Keys.Tab
                     MoveEdit(If(e.Shift, -1, 1), e.KeyData)
                 Case Keys.Enter

@@ -12,25 +12,139 @@ Namespace Dbi.WinControl.Schedule
 
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             MyBase.OnMouseDown(e)
+            If EditNode IsNot Nothing Then EndEdit(True, Keys.None)
             Focus()
             If BlockScroll(e.Location) Then Return
             If e.X >= SchedLeft Then
                 SchedMouseDown(e)
                 Return
             End If
+            If e.X >= ListWidth Then Return
+            _press = e.Location
+            Dim header As Integer = TopBand + TitleBand
+            If DisplayHeader AndAlso e.Y >= header AndAlso e.Y < header + HeaderLineHeight Then
+                Dim column As Integer = ColumnIndexAt(e.X)
+                If column >= 0 Then SortBy(column)
+                Return
+            End If
             Dim row = RowAt(e.Y)
             If row.Key Is Nothing OrElse e.Y < RowsTop Then Return
-            If e.X < ListWidth Then ListMouseDown(row.Key, row.Value, e)
+            If Not LockLineHeight AndAlso e.Y >= row.Value.Bottom - 3 Then
+                _listDrag = ListDragKind.Height
+                _listNode = row.Key
+                _listStart = row.Key.HeightOffset
+                Return
+            End If
+            ListMouseDown(row.Key, row.Value, e)
+            If AllowItemDrag AndAlso e.Button = MouseButtons.Left Then
+                _listDrag = ListDragKind.RowPending
+                _listNode = row.Key
+            End If
         End Sub
 
         Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
             MyBase.OnMouseMove(e)
-            If _drag <> DragKind.None OrElse e.X >= SchedLeft Then SchedMouseMove(e)
+            If _listDrag <> ListDragKind.None Then
+                ListMouseMove(e)
+            ElseIf _drag <> DragKind.None OrElse e.X >= SchedLeft Then
+                SchedMouseMove(e)
+            ElseIf e.X < ListWidth Then
+                Dim row = RowAt(e.Y)
+                Cursor = If(Not LockLineHeight AndAlso row.Key IsNot Nothing AndAlso e.Y >= row.Value.Bottom - 3, Cursors.HSplit, Cursors.Default)
+            End If
         End Sub
 
         Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
             MyBase.OnMouseUp(e)
-            If _drag <> DragKind.None Then SchedMouseUp(e)
+            If _listDrag <> ListDragKind.None Then
+                ListMouseUp(e)
+            ElseIf _drag <> DragKind.None Then
+                SchedMouseUp(e)
+            End If
+        End Sub
+
+        ' ---- row height, row moves and sorting in the list ----
+
+        Friend Enum ListDragKind
+            None
+            Height
+            RowPending
+            Row
+        End Enum
+
+        Friend _listDrag As ListDragKind
+        Private _listNode As dbiNodeItem
+        Private _listStart As Integer
+        ''' <summary>Where a dragged row would go among its siblings, and the y of its drop line.</summary>
+        Friend _dropIndex As Integer = -1, _dropY As Integer = -1
+
+        ''' <summary>The rows a row is among: the control's, or its parent's.</summary>
+        Friend Function Siblings(node As dbiNodeItem) As dbiCollection(Of dbiScheduleItem)
+            Return If(node.Parent Is Nothing, Items, CType(node.Parent, dbiScheduleItem).Items)
+        End Function
+
+        Private Sub ListMouseMove(e As MouseEventArgs)
+            Select Case _listDrag
+                Case ListDragKind.Height
+                    _listNode.HeightOffset = Math.Max(_listStart + e.Y - _press.Y, 4 - ListFont.Height - ItemHeightOffset)
+                Case ListDragKind.RowPending
+                    If Math.Abs(e.Y - _press.Y) > 4 Then _listDrag = ListDragKind.Row
+                Case ListDragKind.Row
+                    Dim list = Siblings(_listNode)
+                    _dropIndex = -1
+                    For Each r In RowBounds()
+                        Dim i As Integer = list.IndexOf(TryCast(r.Key, dbiScheduleItem))
+                        If i < 0 OrElse e.Y < r.Value.Top OrElse e.Y >= r.Value.Bottom Then Continue For
+                        Dim below As Boolean = e.Y >= r.Value.Top + r.Value.Height \ 2
+                        _dropIndex = i + If(below, 1, 0)
+                        _dropY = If(below, r.Value.Bottom, r.Value.Top)
+                    Next
+            End Select
+            Invalidate()
+        End Sub
+
+        Private Sub ListMouseUp(e As MouseEventArgs)
+            If _listDrag = ListDragKind.Row AndAlso _dropIndex >= 0 Then
+                Dim list = Siblings(_listNode)
+                Dim item As dbiScheduleItem = CType(_listNode, dbiScheduleItem)
+                Dim from As Integer = list.IndexOf(item)
+                Dim target As Integer = If(_dropIndex > from, _dropIndex - 1, _dropIndex)
+                If target <> from Then
+                    list.RemoveAt(from)
+                    list.Insert(target, item)
+                End If
+            End If
+            _listDrag = ListDragKind.None
+            _dropIndex = -1
+            _dropY = -1
+            Invalidate()
+        End Sub
+
+        Private _sortColumn As Integer = -1, _sortDescending As Boolean
+
+        ''' <summary>A click on a Sortable column's header sorts every row's siblings by that column, the other way on the next click.</summary>
+        Private Sub SortBy(column As Integer)
+            If Not Columns(column).Sortable Then Return
+            _sortDescending = column = _sortColumn AndAlso Not _sortDescending
+            _sortColumn = column
+            Dim key As Func(Of dbiScheduleItem, IComparable) =
+                Function(r)
+                    Dim text As String = r.GetCellText(column)
+                    Dim d As Date
+                    If Columns(column).DataType = enumDataType.Date AndAlso Date.TryParse(text, d) Then Return d
+                    If Columns(column).DataType = enumDataType.Bool Then Return r.GetCellChecked(column)
+                    Return text
+                End Function
+            Dim sortList As Action(Of dbiCollection(Of dbiScheduleItem)) = Nothing
+            sortList = Sub(list)
+                           Dim sorted As List(Of dbiScheduleItem) = If(_sortDescending, list.OrderByDescending(key), list.OrderBy(key)).ToList()
+                           list.Clear()
+                           For Each r As dbiScheduleItem In sorted
+                               list.Add(r)
+                               sortList(r.Items)
+                           Next
+                       End Sub
+            sortList(Items)
         End Sub
 
         ''' <summary>A press in a Block style scroll bar moves its block to the pointer.</summary>
@@ -79,8 +193,9 @@ Namespace Dbi.WinControl.Schedule
             Dim row = RowAt(e.Y)
             If row.Key Is Nothing OrElse e.Y < RowsTop OrElse e.X >= ListWidth OrElse GlyphRect(row.Key, row.Value).Contains(e.Location) Then Return
             Dim column As dbiColumnItem = ColumnAt(e.Location)
+            Dim requests As Integer = _editRequests
             RaiseEvent NodeDoubleClick(Me, New NodeDoubleClickEventArgs With {.NodeItem = row.Key, .ColumnItem = column})
-            If LabelEdit AndAlso EditNode Is Nothing Then EditCell(row.Key, column)
+            If LabelEdit AndAlso _editRequests = requests Then EditCell(row.Key, column)
         End Sub
     End Class
 End Namespace

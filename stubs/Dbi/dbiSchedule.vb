@@ -12,7 +12,9 @@ Namespace Dbi.WinControl.Schedule
 
         Public Sub New()
             DoubleBuffered = True
-            TextBox = New TextBox With {.Visible = False}
+            ' Multiline only so that the editor takes the height the parts give it (Mono sizes a
+            ' single-line box to its font); Enter, Tab and the arrows are the editor's own keys.
+            TextBox = New TextBox With {.Visible = False, .Multiline = True, .WordWrap = False}
             Controls.Add(TextBox)
             Columns.Changed = AddressOf Invalidate
             CustomAreas.Changed = AddressOf Invalidate
