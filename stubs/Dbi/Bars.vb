@@ -34,6 +34,8 @@ Namespace Dbi.WinControl.Schedule
         ''' <summary>Where the dragged edges line up with other bars (AlignmentLines).</summary>
         Friend _alignX As New List(Of Integer)
         Private _pointer As Point
+        ''' <summary>TimeDistance when a ruler drag began (RulerDrag reports the drag from there).</summary>
+        Private _pressDistance As Integer
         Private _hoverBar As dbiTimeBarItem
         Private _hoverRow As dbiScheduleItem
         ''' <summary>Modifier keys pressed while the control has the focus.</summary>
@@ -126,6 +128,8 @@ Namespace Dbi.WinControl.Schedule
         ''' <summary>A press in the schedule area, by the edit mode.</summary>
         Private Sub SchedMouseDown(e As MouseEventArgs)
             _press = e.Location
+            _pointer = e.Location
+            _pressDistance = TimeDistance
             _drag = DragKind.None
             Dim guide = HitGuide(e.X)
             If guide IsNot Nothing AndAlso e.Y >= RowsTop Then
@@ -153,6 +157,8 @@ Namespace Dbi.WinControl.Schedule
             End If
             If e.Button <> MouseButtons.Left OrElse _pressRow Is Nothing Then Return
             SelectNode(_pressRow)
+            _guideRow = _pressRow
+            _guideSince = Date.Now
             Select Case EditMode
                 Case enumEditMode.Guideline
                     Dim s As dbiScheduleObject = ScheduleAt(TimeAt(e.X))
@@ -230,7 +236,7 @@ Namespace Dbi.WinControl.Schedule
                 Case DragKind.None
                     Hover(e.Location)
                 Case DragKind.Ruler
-                    RaiseEvent RulerDrag(Me, New RulerDragEventArgs With {.Source = _press, .Target = e.Location, .TimeDistance = TimeDistance})
+                    RaiseEvent RulerDrag(Me, New RulerDragEventArgs With {.Source = _press, .Target = e.Location, .TimeDistance = _pressDistance})
                 Case DragKind.Guide
                     _dragGuide.LineTime = TimeAt(Math.Max(SchedLeft, Math.Min(e.X, SchedRight - 1)))
                     RaiseEvent GuideLineMove(Me, New GuideLineMoveEventArgs With {.LineTime = _dragGuide.LineTime})
@@ -351,6 +357,7 @@ Namespace Dbi.WinControl.Schedule
         ' ---- release ----
 
         Private Sub SchedMouseUp(e As MouseEventArgs)
+            _guideRow = Nothing
             Dim kind As DragKind = _drag
             _drag = DragKind.None
             _tip = Nothing
@@ -499,6 +506,30 @@ Namespace Dbi.WinControl.Schedule
             Return New dbiHistoryItem With {.ActionType = dbiHistoryItem.enumActionType.UnlinkTimeBar, .Link = link, .UndoAction = Sub() Links.Add(link), .RedoAction = Sub() Links.Remove(link)}
         End Function
 
+        ' ---- the list guide ----
+
+        Private _guideRow As dbiScheduleItem
+        Private _guideSince As Date
+
+        ''' <summary>
+        ''' The list guide while the mouse is down on a bar or draws a new one at least
+        ''' ListGuideDistance pixels from the list: the row's text in column ListGuideColumn, in a box
+        ''' beside the pointer (or at ListGuideXPosn), fading in over ListGuideInterval tenths of a
+        ''' second up to ListGuideOpacity per cent. Nothing when it is not shown.
+        ''' </summary>
+        Friend Function ListGuide() As Tuple(Of Rectangle, String, Integer)
+            If Not DisplayListGuide OrElse _guideRow Is Nothing OrElse (_pressBar Is Nothing AndAlso _drag <> DragKind.Create) Then Return Nothing
+            Dim at As Point = _pointer
+            If at.X - SchedLeft < ListGuideDistance Then Return Nothing
+            Dim row = RowBounds().FirstOrDefault(Function(r) r.Key Is _guideRow)
+            If row.Key Is Nothing Then Return Nothing
+            Dim text As String = If(Columns.Count > 0, _guideRow.GetCellText(ListGuideColumn), _guideRow.Text)
+            Dim w As Integer = Math.Max(40, TextRenderer.MeasureText(text, ListFont).Width + 8)
+            Dim x As Integer = If(ListGuideXPosn >= 0, SchedLeft + ListGuideXPosn, at.X + 16)
+            Dim shown As Double = If(ListGuideInterval <= 0, 1, Math.Min(1, (Date.Now - _guideSince).TotalMilliseconds / (ListGuideInterval * 100)))
+            Return Tuple.Create(New Rectangle(x, row.Value.Top, w, LineHeight(_guideRow)), text, CInt(255 * Math.Max(0, Math.Min(100, ListGuideOpacity)) / 100 * shown))
+        End Function
+
         ' ---- tips ----
 
         ''' <summary>Shows a tip under the pointer, as BeforeToolTips leaves it.</summary>
@@ -544,6 +575,14 @@ Namespace Dbi.WinControl.Schedule
                     Next
                 End Using
             End Using
+            Dim box = ListGuide()
+            If box IsNot Nothing Then
+                Fill(g, Color.FromArgb(box.Item3, If(ListBackColor.IsEmpty, Color.LightYellow, ListBackColor)), box.Item1)
+                Using p As New Pen(Color.FromArgb(box.Item3, Color.Gray))
+                    g.DrawRectangle(p, box.Item1)
+                End Using
+                DrawText(g, box.Item2, ListFont, Color.FromArgb(box.Item3, If(ListForeColor.IsEmpty, Color.Black, ListForeColor)), box.Item1)
+            End If
             If _tip Is Nothing Then Return
             Dim r As Rectangle = TipRect(g)
             Fill(g, _tip.BackColor, r)

@@ -269,7 +269,7 @@ Namespace Dbi.WinControl.Schedule
                 Case enumTimeType.Month
                     Return Tuple.Create(t.Day, t.Day.ToString())
                 Case Else
-                    If CellOf(s).TotalDays >= 1 Then Return Tuple.Create(t.Day, t.ToString("ddd d", Culture))
+                    If CellOf(s).TotalDays >= 1 Then Return Tuple.Create(t.Day, t.ToString(If(s.DisplayDays, "dddd d", "ddd d"), Culture))
                     Return Tuple.Create(t.Hour, t.ToString(If(s.TimeFormat, "HH:mm"), Culture))
             End Select
         End Function
@@ -285,7 +285,11 @@ Namespace Dbi.WinControl.Schedule
             Return If(TitleAlign.ToString().EndsWith("Left"), StringAlignment.Near, If(TitleAlign.ToString().EndsWith("Right"), StringAlignment.Far, StringAlignment.Center))
         End Function
 
+        ''' <summary>The value labels the last paint drew in the ruler: where, what and how aligned.</summary>
+        Friend _labels As New List(Of Tuple(Of Rectangle, String, StringAlignment))
+
         Private Sub PaintRuler(g As Graphics)
+            If _render Is Nothing Then _labels.Clear()
             Dim top As Integer = TopBand, h As Integer = RowsTop - TopBand
             Dim area As New Rectangle(SchedLeft, top, Math.Max(0, SchedRight - SchedLeft), h)
             g.SetClip(area)
@@ -335,18 +339,20 @@ Namespace Dbi.WinControl.Schedule
                             g.DrawLine(pen, x1, top + half, x1, top + h)
                             For d As Integer = 1 To s.RulerDivisions - 1
                                 Dim xd As Integer = x1 + (x2 - x1) * d \ s.RulerDivisions
-                                g.DrawLine(pen, xd, top + h - 4, xd, top + h)
+                                g.DrawLine(pen, xd, top + h - If(s.LineMaxSize > 0, s.LineMaxSize, 4), xd, top + h)
                             Next
                             Dim label = LabelOf(s, t)
                             Dim e As New ValuePointEventArgs With {.Value = label.Item1, .Text = label.Item2, .Font = font, .ForeColor = RulerForeColor}
                             RaiseEvent ValuePoint(Me, e)
                             Dim cell As New Rectangle(x1 + 1, top + half, Math.Max(1, x2 - x1 - 2), h - half)
+                            Dim align As StringAlignment = StringAlignment.Center
                             Select Case s.RulerAlign
-                                Case dbiScheduleObject.enumRulerAlign.Left : DrawText(g, e.Text, e.Font, e.ForeColor, cell, StringAlignment.Near)
-                                Case dbiScheduleObject.enumRulerAlign.Right : DrawText(g, e.Text, e.Font, e.ForeColor, cell, StringAlignment.Far)
-                                Case dbiScheduleObject.enumRulerAlign.Over : DrawText(g, e.Text, e.Font, e.ForeColor, New Rectangle(x1 - cell.Width \ 2, cell.Top, cell.Width, cell.Height), StringAlignment.Center)
-                                Case Else : DrawText(g, e.Text, e.Font, e.ForeColor, cell, StringAlignment.Center)
+                                Case dbiScheduleObject.enumRulerAlign.Left : align = StringAlignment.Near
+                                Case dbiScheduleObject.enumRulerAlign.Right : align = StringAlignment.Far
+                                Case dbiScheduleObject.enumRulerAlign.Over : cell = New Rectangle(x1 - cell.Width \ 2, cell.Top, cell.Width, cell.Height)
                             End Select
+                            DrawText(g, e.Text, e.Font, e.ForeColor, cell, align)
+                            If _render Is Nothing Then _labels.Add(Tuple.Create(cell, e.Text, align))
                         End If
                         t = [next]
                     End While

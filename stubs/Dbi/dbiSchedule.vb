@@ -159,7 +159,7 @@ Namespace Dbi.WinControl.Schedule
         Public Property ListGuideDistance As Integer
         Public Property ListGuideInterval As Integer
         Public Property ListGuideOpacity As Integer = 100
-        Public Property ListGuideXPosn As Integer
+        Public Property ListGuideXPosn As Integer = -1
         Public Property ListScrollBackColor As Color
         Public Property ListScrollViewType As enumListScrollViewType
         Public Property ListType As enumListType
