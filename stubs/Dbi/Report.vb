@@ -98,13 +98,14 @@ Namespace Dbi.WinControl.Schedule
             AddHandler doc.PrintPage, Sub(sender As Object, e As PrintPageEventArgs)
                                           page += 1
                                           Dim m As Rectangle = e.MarginBounds
-                                          Dim titleH As Integer = PrintFont.Height * 2 + 8
+                                          Dim lineH As Integer = CInt(e.Graphics.MeasureString("Ag", PrintFont).Height)
+                                          Dim titleH As Integer = lineH * 2 + 8
                                           Using back As New SolidBrush(PrintTitleBackColor), fore As New SolidBrush(PrintTitleForeColor)
                                               e.Graphics.FillRectangle(back, m.Left, m.Top, m.Width, titleH)
                                               e.Graphics.DrawString(PrintTitle, PrintFont, fore, m.Left + 4, m.Top + 4)
-                                              e.Graphics.DrawString(PrintSubTitle, PrintFont, fore, m.Left + 4, m.Top + 4 + PrintFont.Height)
+                                              e.Graphics.DrawString(PrintSubTitle, PrintFont, fore, m.Left + 4, m.Top + 4 + lineH)
                                           End Using
-                                          Dim footerH As Integer = PrintFont.Height + 4
+                                          Dim footerH As Integer = lineH + 4
                                           Dim body As New Rectangle(m.Left, m.Top + titleH + 4, m.Width, m.Height - titleH - footerH - 8)
                                           Dim scale As Single = Math.Min(1.0F, CSng(body.Height / image.Height))
                                           Dim left As Integer = body.Left
