@@ -138,6 +138,10 @@ Public Class Bars009To013Tests
             Dim made = row.TimeBars.Single(Function(t) t.Text = "New Bar")
             Assert.Equal(s.Schedules(0).Start.AddHours(1), made.Start)
             Assert.Equal(s.Schedules(0).Start.AddHours(3), made.End)
+            Dim c = At(s, row, s.Schedules(0).Start.AddHours(6))
+            Mouse(s, "OnMouseMove", c.X, c.Y, MouseButtons.None, 0)
+            Drag(s, c, At(s, row, s.Schedules(0).Start.AddHours(4)), MouseButtons.Right)
+            Assert.Equal(2, row.TimeBars.Where(Function(t) t.Text = "New Bar").Count())
         End Using
     End Sub
 

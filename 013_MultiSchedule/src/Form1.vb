@@ -467,9 +467,9 @@ Public Class Form1
             ' Draws straight onto the control's window, outside its Paint cycle, so the band
             ' lasts only until the next repaint.
             Dim drawGraphics As Graphics = Graphics.FromHwnd(DbiSchedule1.Handle)
-            ' Spans from the press point to the current X, with a height of ItemHeightOffset +
-            ' 10 = 20 pixels.
-            Dim boundaryRectangle As New Rectangle(curStartX, curStartY, e.X - curStartX, DbiSchedule1.ItemHeightOffset + 10)
+            ' Spans from the press point to the current X, on either side of it, with a height of
+            ' ItemHeightOffset + 10 = 20 pixels.
+            Dim boundaryRectangle As New Rectangle(Math.Min(curStartX, e.X), curStartY, Math.Max(1, Math.Abs(e.X - curStartX)), DbiSchedule1.ItemHeightOffset + 10)
             Dim InterpBrush As New System.Drawing.Drawing2D.LinearGradientBrush(boundaryRectangle, Color.LightSteelBlue, Color.Blue, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
             drawGraphics.FillRectangle(InterpBrush, boundaryRectangle)
         End If
