@@ -140,7 +140,11 @@ Public Class Bars009To013Tests
             Assert.Equal(s.Schedules(0).Start.AddHours(3), made.End)
             Dim c = At(s, row, s.Schedules(0).Start.AddHours(6))
             Mouse(s, "OnMouseMove", c.X, c.Y, MouseButtons.None, 0)
-            Drag(s, c, At(s, row, s.Schedules(0).Start.AddHours(4)), MouseButtons.Right)
+            Dim d = At(s, row, s.Schedules(0).Start.AddHours(4))
+            Mouse(s, "OnMouseDown", c.X, c.Y, MouseButtons.Right)
+            Mouse(s, "OnMouseMove", c.X - 1, c.Y, MouseButtons.Right, 0)
+            Mouse(s, "OnMouseMove", d.X, d.Y, MouseButtons.Right, 0)
+            Mouse(s, "OnMouseUp", d.X, d.Y, MouseButtons.Right)
             Assert.Equal(2, row.TimeBars.Where(Function(t) t.Text = "New Bar").Count())
         End Using
     End Sub
