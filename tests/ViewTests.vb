@@ -121,4 +121,63 @@ Public Class ViewTests
             Next
         End Using
     End Sub
+    ''' <summary>
+    ''' The view half of every part's J1: the rows stand one under the other from the top of the
+    ''' row area, each bar on screen inside its row from its start to its end, and the vertical
+    ''' scroll bar is there exactly when the rows do not fit.
+    ''' </summary>
+    <Theory>
+    <InlineData(GetType(ToolTips.Form1))>
+    <InlineData(GetType(dbiScheduleListFeatures.Form1))>
+    <InlineData(GetType(dbiScheduleTimeBarOptions.Form1))>
+    <InlineData(GetType(dbiScheduleListConditionalEditing.Form1))>
+    <InlineData(GetType(dbiScheduleZoomInOut.Form1))>
+    <InlineData(GetType(dbiScheduleListEditNavigation.Form1))>
+    <InlineData(GetType(dbiScheduleListGuide.Form1))>
+    <InlineData(GetType(dbiScheduleTimeDistance.Form1))>
+    <InlineData(GetType(dbiScheduleUserDrawnSchedule.Form1))>
+    <InlineData(GetType(dbiScheduleUserDrawnList.Form1))>
+    <InlineData(GetType(dbiScheduleReporting.formMain))>
+    <InlineData(GetType(MultiSchedule.Form1))>
+    <InlineData(GetType(TimeTypes.Form1))>
+    <InlineData(GetType(dbiScheduleListEditing.Form1))>
+    <InlineData(GetType(Guidelines.Form1))>
+    <InlineData(GetType(UndoRedoHistory.Form1))>
+    <InlineData(GetType(dbiScheduleListCustomControls.Form1))>
+    <InlineData(GetType(EditModes.Form1))>
+    <InlineData(GetType(ScheduleColors.Form1))>
+    <InlineData(GetType(dbiScheduleScrollbarOptions.Form1))>
+    <InlineData(GetType(dbiScheduleStyling.Form1))>
+    <InlineData(GetType(LinkNavigation.Form1))>
+    Public Sub J1_WhatLoadBuiltIsLaidOut(form As Type)
+        Dim f As Form = CType(Activator.CreateInstance(form), Form)
+        Try
+            f.Show()
+            Pump()
+            Dim s = Schedule(f)
+            s.Refresh()
+            Dim rows = s.RowBounds()
+            Assert.NotEmpty(rows)
+            Dim y = s.RowsTop
+            For Each r In rows
+                Assert.Equal(y, r.Value.Top)
+                Assert.Equal(s.RowHeight(r.Key), r.Value.Height)
+                y += r.Value.Height
+                Dim item = TryCast(r.Key, dbiScheduleItem)
+                For Each bar As dbiTimeBarItem In If(item Is Nothing, New List(Of dbiTimeBarItem), item.TimeBars.ToList())
+                    Dim x1 = s.XOf(bar.Start), x2 = s.XOf(bar.End)
+                    If Not bar.Visible OrElse Not x1.HasValue OrElse Not x2.HasValue Then Continue For
+                    Dim b = s.BarRect(bar, r.Value)
+                    Assert.Equal(x1.Value, b.Left)
+                    Assert.Equal(Math.Max(1, x2.Value - x1.Value), b.Width)
+                    Assert.True(b.Top >= r.Value.Top AndAlso b.Bottom <= r.Value.Bottom)
+                Next
+            Next
+            Dim total = s.VisibleRows().Sum(Function(n) s.RowHeight(n))
+            Dim vbar = s.Controls.OfType(Of VScrollBar)().Single()
+            If s.VertScrollViewType = enumVertScrollViewType.Normal Then Assert.Equal(total > s.RowsBottom - s.RowsTop, vbar.Visible)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
 End Class
