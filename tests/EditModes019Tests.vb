@@ -14,16 +14,10 @@ Public Class EditModes019Tests
         Return s.Schedules(0).Start.AddDays(d)
     End Function
 
-    Private Sub Check(name As String, Optional value As Boolean = True)
-        Dim c As Control = Find(Of Control)(f, name)
-        If TypeOf c Is CheckBox Then CType(c, CheckBox).Checked = value Else CType(c, RadioButton).Checked = value
-        Pump()
-    End Sub
-
     <Fact>
     Public Sub J2_J3_EditModeCreatesMovesAndSizes()
-        Check("optErase")
-        Check("optEdit")
+        Check(f, "optErase")
+        Check(f, "optEdit")
         Assert.Equal(enumEditMode.Edit, s.EditMode)
         Assert.StartsWith("The Edit mode", Find(Of Label)(f, "lblDesc").Text)
         Drag(s, At(s, s.Items(0), Day(1)), At(s, s.Items(0), Day(3)))
@@ -38,7 +32,7 @@ Public Class EditModes019Tests
 
     <Fact>
     Public Sub J4_EraseModeRemovesTheBar()
-        Check("optErase")
+        Check(f, "optErase")
         Dim bar = s.Items(1).TimeBars(0)
         ClickAt(s, Inside(s, bar).X, Inside(s, bar).Y)
         Assert.Empty(s.Items(1).TimeBars)
@@ -46,7 +40,7 @@ Public Class EditModes019Tests
 
     <Fact>
     Public Sub J5_RubberBandThenTheGroupMoves()
-        Check("optSelect")
+        Check(f, "optSelect")
         Dim a = s.Items(1).TimeBars(0), b = s.Items(4).TimeBars(0)
         Drag(s, New Point(s.XOf(Day(1.5)).Value, RowRect(s, s.Items(1)).Top + 2), New Point(s.XOf(Day(4)).Value, RowRect(s, s.Items(4)).Bottom - 2))
         Assert.Equal({a, b}, s.SelectedTimeBars.ToArray())
@@ -57,20 +51,20 @@ Public Class EditModes019Tests
 
     <Fact>
     Public Sub J6_J7_LinkThenUnlink()
-        Check("optConnect")
+        Check(f, "optConnect")
         Dim a = s.Items(1).TimeBars(0), b = s.Items(4).TimeBars(0)
         Drag(s, Inside(s, a), Inside(s, b))
         Dim link = s.Links.Single()
         Assert.Same(a, link.TimeBarFrom)
         Assert.Same(b, link.TimeBarTo)
-        Check("optUnlink")
+        Check(f, "optUnlink")
         Drag(s, Inside(s, b), Inside(s, a))
         Assert.Empty(s.Links)
     End Sub
 
     <Fact>
     Public Sub J8_SplitInTwoAlike()
-        Check("optSplit")
+        Check(f, "optSplit")
         Dim row = s.Items(4)
         Dim bar = row.TimeBars(0)
         ClickAt(s, s.XOf(Day(5)).Value, Inside(s, bar).Y)
@@ -81,18 +75,18 @@ Public Class EditModes019Tests
 
     <Fact>
     Public Sub J9_GuidelineModeAddsMovesAndRemovesAndBarsSnap()
-        Check("optGuidelines")
+        Check(f, "optGuidelines")
         Dim y = RowRect(s, s.Items(3)).Top + 5
         ClickAt(s, s.XOf(Day(10)).Value, y)
         Dim line = s.Schedules(0).GuideLines.Single()
         Drag(s, New Point(s.XOf(Day(10)).Value, y), New Point(s.XOf(Day(11)).Value, y))
         Assert.Equal(Day(11), line.LineTime)
-        Check("optEdit")
+        Check(f, "optEdit")
         Dim bar = s.Items(1).TimeBars(0)
         Dim p = Inside(s, bar, 30)
         Drag(s, p, New Point(p.X + s.XOf(Day(11)).Value - BarAt(s, bar).Left - 3, p.Y))
         Assert.Equal(Day(11), bar.Start)
-        Check("optGuidelines")
+        Check(f, "optGuidelines")
         Drag(s, New Point(s.XOf(Day(11)).Value, y), New Point(5, y))
         Assert.Empty(s.Schedules(0).GuideLines)
     End Sub
@@ -106,7 +100,7 @@ Public Class EditModes019Tests
         Dim p = Inside(s, bar, 30)
         Drag(s, p, New Point(p.X + 120, p.Y))
         Assert.Equal(Day(1), bar.Start)
-        Check("optErase")
+        Check(f, "optErase")
         ClickAt(s, p.X, p.Y)
         Assert.Single(row.TimeBars)
     End Sub
@@ -127,12 +121,12 @@ Public Class EditModes019Tests
         Dim pt = At(s, s.Items(3), Day(15))
         Mouse(s, "OnMouseMove", pt.X, pt.Y, MouseButtons.None, 0)
         Assert.Same(Cursors.Cross, s.Cursor)
-        Check("optUseCustom")
+        Check(f, "optUseCustom")
         Assert.NotNull(s.PencilCursor)
         Assert.Equal(New Point(0, 16), s.PencilHotSpot)
         Mouse(s, "OnMouseMove", pt.X + 1, pt.Y, MouseButtons.None, 0)
         Assert.NotSame(Cursors.Cross, s.Cursor)
-        Check("optUseDefault")
+        Check(f, "optUseDefault")
         Mouse(s, "OnMouseMove", pt.X, pt.Y, MouseButtons.None, 0)
         Assert.Same(Cursors.Cross, s.Cursor)
     End Sub
@@ -140,19 +134,19 @@ Public Class EditModes019Tests
     <Fact>
     Public Sub J13_RestrictionsHold()
         Dim bar = s.Items(1).TimeBars(0)
-        Check("chkHorizontal", False)
+        Check(f, "chkHorizontal", False)
         Dim p = Inside(s, bar, 30)
         Drag(s, p, New Point(p.X + 60, p.Y))
         Assert.Equal(Day(2), bar.Start)
-        Check("chkResize", False)
+        Check(f, "chkResize", False)
         Dim r = BarAt(s, bar)
         Drag(s, New Point(r.Right - 1, r.Top + 3), New Point(r.Right + 59, r.Top + 3))
         Assert.Equal(Day(5), bar.End)
-        Check("chkNew", False)
+        Check(f, "chkNew", False)
         Drag(s, At(s, s.Items(3), Day(10)), At(s, s.Items(3), Day(12)))
         Assert.Empty(s.Items(3).TimeBars)
-        Check("chkVertical", False)
-        Check("chkHorizontal")
+        Check(f, "chkVertical", False)
+        Check(f, "chkHorizontal")
         p = Inside(s, bar, 30)
         Drag(s, p, New Point(p.X, RowRect(s, s.Items(3)).Top + 5))
         Assert.Same(s.Items(1), s.NodeFromTimeBar(bar))
@@ -162,9 +156,9 @@ Public Class EditModes019Tests
     Public Sub J14_J15_J16_RulerGuideOverTheSelectedBar()
         Dim bar = s.Items(1).TimeBars(0)
         ClickAt(s, Inside(s, bar, 30).X, Inside(s, bar, 30).Y)
-        Check("CheckBoxRulerGuide", False)
+        Check(f, "CheckBoxRulerGuide", False)
         Assert.True(s.RulerGuide().IsEmpty)
-        Check("CheckBoxRulerGuide")
+        Check(f, "CheckBoxRulerGuide")
         Dim guide = s.RulerGuide()
         Assert.Equal(BarAt(s, bar).Left, guide.Left)
         Assert.Equal(BarAt(s, bar).Width, guide.Width)

@@ -15,12 +15,6 @@ Public Class Options003Tests
         Return Find(Of dbiSchedule)(f, name)
     End Function
 
-    Private Sub Check(name As String, Optional value As Boolean = True)
-        Dim c As Control = Find(Of Control)(f, name)
-        If TypeOf c Is CheckBox Then CType(c, CheckBox).Checked = value Else CType(c, RadioButton).Checked = value
-        Pump()
-    End Sub
-
     Private Function TextRectOf(s As dbiSchedule, bar As dbiTimeBarItem) As Rectangle
         Using g As Graphics = s.CreateGraphics()
             Return s.TextRect(bar, BarAt(s, bar), g)
@@ -31,20 +25,20 @@ Public Class Options003Tests
     Public Sub J2_TextStandsBesideTheBarLeftOrRight()
         Dim s = Tab(0, "dbiSchedule1")
         Dim bar = s.Items(1).TimeBars(0)
-        Check("optRightBar")
+        Check(f, "optRightBar")
         Assert.True(TextRectOf(s, bar).Left >= BarAt(s, bar).Right)
         Assert.Equal(Color.Black, s.TimeBarForeColor)
-        Check("optLeftBar")
+        Check(f, "optLeftBar")
         Assert.True(TextRectOf(s, bar).Right <= BarAt(s, bar).Left)
-        Check("optCenter")
+        Check(f, "optCenter")
         Assert.Equal(BarAt(s, bar), TextRectOf(s, bar))
     End Sub
 
     <Fact>
     Public Sub J3_WordWrapWithTheLongText()
         Dim s = Tab(0, "dbiSchedule1")
-        Check("optCenter")
-        Check("chkWordWrap")
+        Check(f, "optCenter")
+        Check(f, "chkWordWrap")
         Assert.True(s.TimeBarWordWrap)
         Assert.Equal(dbiTimeBarItem.enumTextAlign.Left, s.Items(1).TimeBars(0).TextAlign)
         Assert.StartsWith("This is some really long text", s.Items(1).TimeBars(0).Text)
@@ -53,18 +47,18 @@ Public Class Options003Tests
     <Fact>
     Public Sub J4_J5_J6_BodyAndDatesWithCustomDateText()
         Dim s = Tab(0, "dbiSchedule1")
-        Check("chkBody")
+        Check(f, "chkBody")
         Assert.True(s.Schedules(0).DisplayBody)
         Dim dates As New List(Of TimeBarDateTextEventArgs)
         AddHandler s.TimeBarDateText, Sub(sender, e) dates.Add(e)
-        Check("chkDates")
+        Check(f, "chkDates")
         s.Refresh()
         Assert.Contains(dates, Function(d) d.Text = d.DateTime.ToString("d", s.Culture))
         dates.Clear()
-        Check("checkBoxCustomDateText")
+        Check(f, "checkBoxCustomDateText")
         s.Refresh()
         Assert.Contains(dates, Function(d) d.Text = "12:00 am" AndAlso d.ForeColor = Color.Black)
-        Check("chkDates", False)
+        Check(f, "chkDates", False)
         dates.Clear()
         s.Refresh()
         Assert.Empty(dates)
@@ -74,23 +68,23 @@ Public Class Options003Tests
     Public Sub J7_J8_TextAndImagesKeptInView()
         Dim s = Tab(0, "dbiSchedule1")
         Dim bar = s.Items(1).TimeBars(0)
-        Check("chkText")
-        Check("checkBoxImageView")
+        Check(f, "chkText")
+        Check(f, "checkBoxImageView")
         Assert.Equal(enumImageIntoView.Both, s.ImageIntoView)
         Assert.Equal(-4, bar.StartImage)
         s.SchedScrollValue = BarAt(s, bar).Left - s.SchedLeft + 30
         Assert.True(BarAt(s, bar).Left < s.SchedLeft)
         Assert.Equal(s.SchedLeft, TextRectOf(s, bar).Left)
-        Check("chkText", False)
+        Check(f, "chkText", False)
         Assert.Equal(BarAt(s, bar).Left, TextRectOf(s, bar).Left)
     End Sub
 
     <Fact>
     Public Sub J12_J13_J14_J16_LinkTypeDirectionStyleAndThickness()
         Dim s = Tab(1, "dbiSchedule2")
-        Check("optDirect")
-        Check("optDirSS")
-        Check("radioButtonDashed")
+        Check(f, "optDirect")
+        Check(f, "optDirSS")
+        Check(f, "radioButtonDashed")
         Find(Of NumericUpDown)(f, "numericUpDownLinkLineThickness").Value = 4
         Dim link = s.Links(0)
         Assert.Equal(dbiLinkItem.enumLinkType.Direct, link.LinkType)
@@ -121,9 +115,9 @@ Public Class Options003Tests
         Dim s = Tab(2, "dbiSchedule3")
         Dim blue = s.Items(6).TimeBars(1)
         Dim r = BarAt(s, blue)
-        Check("chkVisible", False)
+        Check(f, "chkVisible", False)
         Assert.Empty(s.TimeBarsAt(New Point(r.Left + 2, r.Top + 2)))
-        Check("chkVisible")
+        Check(f, "chkVisible")
         Assert.Equal(blue, s.TimeBarsAt(New Point(r.Left + 2, r.Top + 2)).Single())
     End Sub
 

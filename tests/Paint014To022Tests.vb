@@ -2,12 +2,6 @@
 Imports Dbi.WinControl.Schedule
 
 Public Class Paint014To022Tests
-    Private Shared Sub Check(f As Form, name As String, Optional value As Boolean = True)
-        Dim c As Control = Find(Of Control)(f, name)
-        If TypeOf c Is CheckBox Then CType(c, CheckBox).Checked = value Else CType(c, RadioButton).Checked = value
-        Pump()
-    End Sub
-
     ''' <summary>The args one event gives over one paint, as the part's handler left them.</summary>
     Private Shared Function OnePaint(Of T)(s As dbiSchedule, attach As Action(Of Action(Of T))) As List(Of T)
         Dim seen As New List(Of T)

@@ -12,12 +12,6 @@ Public Class Report012Tests
         f.Dispose()
     End Sub
 
-    Private Sub Check(name As String, Optional value As Boolean = True)
-        Dim c As Control = Find(Of Control)(f, name)
-        If TypeOf c Is CheckBox Then CType(c, CheckBox).Checked = value Else CType(c, RadioButton).Checked = value
-        Pump()
-    End Sub
-
     Private Sub Tab(index As Integer)
         Find(Of TabControl)(f, "TabControl1").SelectedIndex = index
         Pump()
@@ -60,7 +54,7 @@ Public Class Report012Tests
     <Fact>
     Public Sub J3_PrintOnTheDefaultPrinterInLandscape()
         Tab(0)
-        Check("CheckBoxPrintDefaultLandscape")
+        Check(f, "CheckBoxPrintDefaultLandscape")
         Dim pdf = NewPdf(Sub() Click(f, "btnPrint"))
         Assert.NotNull(pdf)
         Assert.Equal("%PDF", File.ReadAllText(pdf.FullName).Substring(0, 4))
@@ -69,7 +63,7 @@ Public Class Report012Tests
     <Fact>
     Public Sub J3_PrintAsksForThePrinterFirst()
         Tab(0)
-        Check("CheckBoxPrintDefaultLandscape", False)
+        Check(f, "CheckBoxPrintDefaultLandscape", False)
         Dim asked As Boolean = False
         Dim pdf = NewPdf(Sub() WhileModal(Sub() Click(f, "btnPrint"), Sub(dlg)
                                                                           asked = True
@@ -88,16 +82,16 @@ Public Class Report012Tests
         Dim wide = PreviewPages()
         Assert.True(wide > full)
         Assert.Equal(120, s.TimeDistance)
-        Check("RadioButtonPreviewCurrent")
+        Check(f, "RadioButtonPreviewCurrent")
         Assert.True(PreviewPages() < wide)
-        Check("CheckBoxPreviewPrintList")
+        Check(f, "CheckBoxPreviewPrintList")
         Assert.True(s.PrintListAlways)
     End Sub
 
     <Fact>
     Public Sub J7_ImageFileInItsFormatAndSize()
         Tab(2)
-        Check("RadioButtonPNG")
+        Check(f, "RadioButtonPNG")
         Dim path As String = System.IO.Path.GetFullPath("dbiScheduleImage.png")
         If File.Exists(path) Then File.Delete(path)
         Try
@@ -109,8 +103,8 @@ Public Class Report012Tests
             Assert.Equal(Imaging.ImageFormat.Png.Guid, img.RawFormat.Guid)
             Assert.Equal(s.SchedLeft + s.Segments().Sum(Function(g) g.Item3), img.Width)
         End Using
-        Check("RadioButtonBMP")
-        Check("CheckBoxAllDays", False)
+        Check(f, "RadioButtonBMP")
+        Check(f, "CheckBoxAllDays", False)
         Try
             Click(f, "btnImage")
         Catch ex As Exception When TypeOf ex.GetBaseException() Is ComponentModel.Win32Exception

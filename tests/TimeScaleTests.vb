@@ -3,12 +3,6 @@ Imports System.Reflection
 Imports Dbi.WinControl.Schedule
 
 Public Class TimeScaleTests
-    Private Shared Sub Check(f As Form, name As String, Optional value As Boolean = True)
-        Dim c As Control = Find(Of Control)(f, name)
-        If TypeOf c Is CheckBox Then CType(c, CheckBox).Checked = value Else CType(c, RadioButton).Checked = value
-        Pump()
-    End Sub
-
     ''' <summary>The ruler labels of one paint: their values and texts.</summary>
     Private Shared Function Labels(s As dbiSchedule) As List(Of ValuePointEventArgs)
         Dim seen As New List(Of ValuePointEventArgs)

@@ -146,6 +146,13 @@ Public Module Window
         Return CType(f.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(f), T)
     End Function
 
+    ''' <summary>Ticks or clears the check box or option button with the given designer name.</summary>
+    Public Sub Check(f As Control, name As String, Optional value As Boolean = True)
+        Dim c As Control = Find(Of Control)(f, name)
+        If TypeOf c Is CheckBox Then CType(c, CheckBox).Checked = value Else CType(c, RadioButton).Checked = value
+        Pump()
+    End Sub
+
     ''' <summary>Clicks the button with the given designer name.</summary>
     Public Sub Click(f As Control, name As String)
         Find(Of Button)(f, name).PerformClick()
