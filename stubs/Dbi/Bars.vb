@@ -202,7 +202,7 @@ Namespace Dbi.WinControl.Schedule
                 _pressBar.IsSelected = True
             End If
             If _pressBar.ReadOnly OrElse _pressRow.ReadOnly Then Return
-            Dim r As Rectangle = BarAt(_pressBar)
+            Dim r As Rectangle = FindBar(_pressBar, RowBounds())
             Dim bars As IEnumerable(Of dbiTimeBarItem) = If(selecting, SelectedTimeBars, {_pressBar})
             If AllowResizeBars AndAlso e.X <= r.Left + 3 Then
                 _drag = DragKind.SizeStart
@@ -213,14 +213,6 @@ Namespace Dbi.WinControl.Schedule
             End If
             _ghosts = bars.Where(Function(b) Not b.ReadOnly).Select(Function(b) New Ghost With {.Bar = b, .Row = NodeFromTimeBar(b), .NewRow = NodeFromTimeBar(b), .Start = b.Start, .[End] = b.End, .NewStart = b.Start, .NewEnd = b.End}).ToList()
         End Sub
-
-        Private Function BarAt(bar As dbiTimeBarItem) As Rectangle
-            For Each r In RowBounds()
-                Dim item As dbiScheduleItem = TryCast(r.Key, dbiScheduleItem)
-                If item IsNot Nothing AndAlso item.TimeBars.Contains(bar) Then Return BarRect(bar, r.Value)
-            Next
-            Return Rectangle.Empty
-        End Function
 
         Friend Sub ClearBarSelection()
             For Each bar As dbiTimeBarItem In SelectedTimeBars
