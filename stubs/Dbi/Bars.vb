@@ -108,7 +108,6 @@ Namespace Dbi.WinControl.Schedule
             End If
             Dim stepTicks As Long = 0
             If SnapToDivisions = enumSnapToDivisions.Normal Then
-                Dim labelTicks As Long = (NextLabel(s, t) - t).Ticks
                 stepTicks = CellOf(s).Ticks \ Math.Max(1, s.RulerDivisions)
             ElseIf SnapToGrid AndAlso GridFrequency > 0 Then
                 stepTicks = CLng(CellOf(s).Ticks * GridFrequency / DistanceOf(s))
