@@ -21,6 +21,7 @@ Public Class ViewTests
     Public Sub P005_BarsStandWhereTheirTimesPutThem()
         Using f = Open(Of dbiScheduleZoomInOut.Form1)()
             Dim s = Schedule(f)
+            s.VertScrollValue = 3
             Dim r = BarAt(s, s.Items(3).TimeBars(0))
             Assert.Equal(s.SchedLeft + 8 * 60, r.Left)
             Assert.Equal(4 * 60, r.Width)
