@@ -12,7 +12,9 @@ Public Class ListTests
             ClickAt(s, clip.X, clip.Y)
             Assert.True(task.BodyVisible)
             Assert.False(task.Selected)
-            Assert.Equal(s.LineHeight(task) + s.BodyFont.Height, s.RowHeight(task))
+            Dim notes = s.NotesRect(task, 0)
+            Assert.True(notes.Height > s.BodyFont.Height)
+            Assert.True(notes.Bottom <= s.RowHeight(task))
             ClickAt(s, clip.X, clip.Y)
             Assert.False(task.BodyVisible)
         End Using

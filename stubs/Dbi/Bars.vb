@@ -533,11 +533,12 @@ Namespace Dbi.WinControl.Schedule
             Invalidate()
         End Sub
 
-        ''' <summary>Where the tip stands: below right of the pointer, sized from its text and font, inside the control.</summary>
+        ''' <summary>Where the tip stands: below right of the pointer, sized from its text and font, inside the control and clear of its scroll bars.</summary>
         Friend Function TipRect(g As Graphics) As Rectangle
             Dim size As SizeF = g.MeasureString(_tip.Text, If(_tip.Font, Font))
             Dim w As Integer = CInt(size.Width) + 8, h As Integer = CInt(size.Height) + 6
-            Return New Rectangle(Math.Max(0, Math.Min(_tipAt.X + 12, ClientSize.Width - w)), Math.Max(0, Math.Min(_tipAt.Y + 16, ClientSize.Height - h)), w, h)
+            Dim bottom As Integer = ClientSize.Height - If(HBarShown, _hScroll.Height, 0)
+            Return New Rectangle(Math.Max(0, Math.Min(_tipAt.X + 12, SchedRight - w)), Math.Max(0, Math.Min(_tipAt.Y + 16, bottom - h)), w, h)
         End Function
 
         ''' <summary>The drag feedback and the tip, over everything else.</summary>
@@ -577,13 +578,9 @@ Namespace Dbi.WinControl.Schedule
             If _tip Is Nothing Then Return
             Dim r As Rectangle = TipRect(g)
             Fill(g, _tip.BackColor, r)
-            If _tip.BorderType = Dbi.enumBorderType.Raised Then
-                ControlPaint.DrawBorder3D(g, r, Border3DStyle.Raised)
-            Else
-                Using p As New Pen(_tip.BorderColor)
-                    g.DrawRectangle(p, r.Left, r.Top, r.Width - 1, r.Height - 1)
-                End Using
-            End If
+            Using p As New Pen(_tip.BorderColor)
+                g.DrawRectangle(p, r.Left, r.Top, r.Width - 1, r.Height - 1)
+            End Using
             Dim a As String = _tip.Align.ToString()
             DrawText(g, _tip.Text, If(_tip.Font, Font), _tip.ForeColor, r, If(a.EndsWith("Center"), StringAlignment.Center, If(a.EndsWith("Right"), StringAlignment.Far, StringAlignment.Near)))
         End Sub
@@ -604,9 +601,10 @@ Namespace Dbi.WinControl.Schedule
         Private Sub ShowToolbar(at As Point)
             If _toolbar Is Nothing Then
                 _toolbar = New ContextMenuStrip With {.BackColor = If(ToolbarBackColor.IsEmpty, SystemColors.Control, ToolbarBackColor)}
-                For Each mode As enumEditMode In {enumEditMode.Edit, enumEditMode.Erase, enumEditMode.Select, enumEditMode.Link, enumEditMode.Unlink, enumEditMode.Split, enumEditMode.Guideline}
-                    Dim m As enumEditMode = mode
-                    _toolbar.Items.Add(m.ToString(), Nothing, Sub() EditMode = m)
+                ' by name: the enum's aliases (Erase1, Select1) share the values
+                For Each name As String In {"Edit", "Erase", "Select", "Link", "Unlink", "Split", "Guideline"}
+                    Dim m As enumEditMode = CType([Enum].Parse(GetType(enumEditMode), name), enumEditMode)
+                    _toolbar.Items.Add(name, Nothing, Sub() EditMode = m)
                 Next
             End If
             _toolbar.Show(Me, at)
@@ -660,7 +658,7 @@ Namespace Dbi.WinControl.Schedule
             Return _cursors(image)
         End Function
 
-        ''' <summary>A cursor made from an image: a .cur stream (32-bit image, empty mask) with the hot spot.</summary>
+        ''' <summary>A cursor made from an image: a .cur stream (32-bit image, its transparent pixels set in the mask) with the hot spot.</summary>
         Friend Shared Function ImageCursor(image As Image, hot As Point) As Cursor
             Dim bmp As New Bitmap(image, 32, 32)
             Using ms As New IO.MemoryStream(), w As New IO.BinaryWriter(ms)
@@ -671,12 +669,15 @@ Namespace Dbi.WinControl.Schedule
                 w.Write(CShort(hot.X)) : w.Write(CShort(hot.Y)) : w.Write(dataSize) : w.Write(22)
                 w.Write(40) : w.Write(32) : w.Write(64) : w.Write(CShort(1)) : w.Write(CShort(32))
                 w.Write(0) : w.Write(32 * 32 * 4 + maskBytes) : w.Write(0) : w.Write(0) : w.Write(0) : w.Write(0)
+                Dim mask(maskBytes - 1) As Byte
                 For y As Integer = 31 To 0 Step -1
                     For x As Integer = 0 To 31
-                        w.Write(bmp.GetPixel(x, y).ToArgb())
+                        Dim c As Color = bmp.GetPixel(x, y)
+                        If c.A < 128 Then mask((31 - y) * 4 + x \ 8) = mask((31 - y) * 4 + x \ 8) Or CByte(&H80 >> (x Mod 8))
+                        w.Write(If(c.A < 128, 0, c.ToArgb()))
                     Next
                 Next
-                w.Write(New Byte(maskBytes - 1) {})
+                w.Write(mask)
                 w.Flush()
                 ms.Position = 0
                 Return New Cursor(ms)

@@ -38,12 +38,12 @@ Namespace Dbi.WinControl.Schedule
             End If
             ScrollToCell(node, column)
             Dim row As Rectangle = RowBounds().FirstOrDefault(Function(r) r.Key Is node).Value
-            Dim lineH As Integer = ListFont.Height + ItemHeightOffset + node.HeightOffset
+            Dim lineH As Integer = LineHeight(node)
             Dim x As Integer = If(column Is Nothing, 0, ColumnLeft(index))
             _combo.Items.Clear()
             If column IsNot Nothing Then _combo.Items.AddRange(column.Items.ToArray())
             Dim e As New BeforeCellEditEventArgs With {.ColumnIndex = index, .ColumnItem = column, .NodeItem = node, .TextBox = TextBox, .ComboBox = _combo,
-                .X = x, .Y = row.Top, .Width = If(column Is Nothing, ListWidth, column.Width), .Height = lineH}
+                .X = x, .Y = row.Top, .Width = If(column Is Nothing, ListWidth, ColumnWidth(index)), .Height = lineH}
             _EditNode = node
             _EditColumn = column
             RaiseEvent BeforeCellEdit(Me, e)

@@ -13,6 +13,7 @@ Namespace Dbi.WinControl.Schedule
             PaintRows(g, rows)
             PaintList(g, rows)
             PaintRuler(g)
+            PaintGuideImages(g)
             If HeaderLine Then
                 RaiseEvent UserDrawnHeader(Me, New UserDrawnHeaderEventArgs With {.Graphics = g, .ListArea = True, .Rect = New Rectangle(0, 0, ListWidth, TopBand)})
                 RaiseEvent UserDrawnHeader(Me, New UserDrawnHeaderEventArgs With {.Graphics = g, .ListArea = False, .Rect = New Rectangle(SchedLeft, 0, SchedRight - SchedLeft, TopBand)})
@@ -60,6 +61,7 @@ Namespace Dbi.WinControl.Schedule
                 DrawThumb(g, r, _vScroll, False)
             End If
             Dim barW As Integer = _vScroll.Width, barH As Integer = _hScroll.Height
+            If HBarShown AndAlso _needV AndAlso VertScrollViewType <> enumVertScrollViewType.None Then Fill(g, If(CornerColor.IsEmpty, SystemColors.Control, CornerColor), New Rectangle(SchedRight, ViewSize.Height - barH, ViewSize.Width - SchedRight, barH))
             If SchedScrollViewType = enumSchedScrollViewType.Normal Then
                 Dim length As Integer = If(_needH, Math.Min(HorzScheduleScrollOffset, SchedRight - SchedLeft), 0)
                 RaiseEvent ScheduleScrollBarsOffsetArea(Me, New ScheduleScrollBarsOffsetAreaEventArgs With {.ScrollBar = enumScrollBarType.Horizontal, .Length = length, .Area = New Rectangle(SchedLeft, ViewSize.Height - barH, length, barH)})
@@ -135,7 +137,7 @@ Namespace Dbi.WinControl.Schedule
             If HeaderFillType = enumFillType.None Then Fill(g, HeaderBackColor, band) Else PaintBackground(g, band, HeaderBackColor, If(HeaderBackColorTo.IsEmpty, HeaderBackColor, HeaderBackColorTo), HeaderFillType)
             For i As Integer = 0 To Columns.Count - 1
                 Dim col As dbiColumnItem = Columns(i)
-                Dim r As New Rectangle(ColumnLeft(i), band.Top, col.Width, band.Height)
+                Dim r As New Rectangle(ColumnLeft(i), band.Top, ColumnWidth(i), band.Height)
                 Dim e As New UserDrawnColumnHeaderEventArgs With {.Graphics = g, .Rect = r, .ColumnIndex = i, .ColumnItem = col, .PaintHeader = True}
                 RaiseEvent UserDrawnColumnHeader(Me, e)
                 If e.PaintHeader Then
@@ -170,8 +172,9 @@ Namespace Dbi.WinControl.Schedule
             RaiseEvent UserDrawnNode(Me, e)
             If Not e.PaintNode Then Return
             PaintGlyph(g, node, GlyphRect(node, bounds))
-            If Columns.Count = 0 Then
-                DrawText(g, node.Text, font, fore, Inset(CellRect(node, 0, bounds)))
+            If Columns.Count = 0 OrElse node.Header Then
+                Dim first As Rectangle = CellRect(node, 0, bounds)
+                DrawText(g, node.Text, font, fore, Inset(Rectangle.FromLTRB(first.Left, first.Top, ListWidth, first.Bottom)))
             Else
                 For i As Integer = 0 To Columns.Count - 1
                     Dim col As dbiColumnItem = Columns(i)
@@ -179,11 +182,9 @@ Namespace Dbi.WinControl.Schedule
                     Dim column As Integer = i
                     Dim format As dbiCellFormat = TryCast(node, dbiScheduleItem)?.CellFormat.FirstOrDefault(Function(c) c.Column = column)
                     If format IsNot Nothing Then DrawImage(g, format.ImageIndex, cell, format.ImageAlign)
-                    If Not node.Header Then
-                        Dim ce As New UserDrawnCellEventArgs With {.Graphics = g, .Rect = cell, .ColumnIndex = i, .NodeItem = node, .PaintCell = True}
-                        RaiseEvent UserDrawnCell(Me, ce)
-                        If Not ce.PaintCell Then Continue For
-                    End If
+                    Dim ce As New UserDrawnCellEventArgs With {.Graphics = g, .Rect = cell, .ColumnIndex = i, .NodeItem = node, .PaintCell = True}
+                    RaiseEvent UserDrawnCell(Me, ce)
+                    If Not ce.PaintCell Then Continue For
                     Select Case col.DataType
                         Case enumDataType.Bool
                             ControlPaint.DrawCheckBox(g, New Rectangle(cell.Left + (cell.Width - 13) \ 2, cell.Top + (cell.Height - 13) \ 2, 13, 13), CheckState(node, i))
@@ -195,9 +196,10 @@ Namespace Dbi.WinControl.Schedule
                     If VertGridLines Then g.DrawLine(SystemPens.ControlLight, cell.Right - 1, r.Top, cell.Right - 1, r.Bottom)
                 Next
             End If
-            If node.BodyVisible AndAlso node.Body <> "" Then
-                Dim x As Integer = If(Columns.Count > BodyColumnStart, ColumnLeft(BodyColumnStart), 0) + BodyIndent
-                DrawText(g, node.Body, BodyFont, BodyForeColor, New Rectangle(x, r.Top + LineHeight(node), ListWidth - x, r.Height - LineHeight(node)), StringAlignment.Near, True)
+            If ShowsBody(node) Then
+                Using b As New SolidBrush(If(BodyForeColor.IsEmpty, Color.Black, BodyForeColor))
+                    g.DrawString(node.Body, BodyFont, b, NotesRect(node, r.Top))
+                End Using
             End If
             If HorzGridLines Then g.DrawLine(SystemPens.ControlLight, 0, r.Bottom - 1, ListWidth, r.Bottom - 1)
         End Sub
@@ -300,6 +302,8 @@ Namespace Dbi.WinControl.Schedule
                     Dim s As dbiScheduleObject = seg.Item1
                     Dim block As New Rectangle(SegX(seg, s.Start), top, seg.Item3, h)
                     If Not s.RulerBackColor.IsEmpty Then Fill(g, s.RulerBackColor, block)
+                    Dim dateBand As New Rectangle(block.Left, top, block.Width, h \ 2)
+                    If RulerTitleFillType = enumFillType.None Then Fill(g, RulerTitleBackColor, dateBand) Else If Not RulerTitleBackColor.IsEmpty Then PaintBackground(g, dateBand, RulerTitleBackColor, If(RulerTitleBackColorTo.IsEmpty, RulerTitleBackColor, RulerTitleBackColorTo), RulerTitleFillType)
                     RaiseEvent UserDrawnRuler(Me, New UserDrawnRulerEventArgs With {.Graphics = g, .Rect = block, .FirstDraw = True})
                     Dim half As Integer = h \ 2
                     ' the date band: one segment a day, week or month
@@ -539,13 +543,21 @@ Namespace Dbi.WinControl.Schedule
                     Using p As New Pen(If(line Is _dragGuide, GuideSelectColor, If(line.LineColor.IsEmpty, GuideLineColor, line.LineColor)), Math.Max(1, line.Width))
                         g.DrawLine(p, x, clip.Top, x, clip.Bottom)
                     End Using
-                    If GuideImages IsNot Nothing AndAlso line.ImageIndex >= 0 AndAlso line.ImageIndex < GuideImages.Images.Count Then
-                        g.ResetClip()
-                        g.DrawImage(GuideImages.Images(line.ImageIndex), x - GuideImages.ImageSize.Width \ 2, RowsTop - GuideImages.ImageSize.Height)
-                        g.SetClip(clip)
-                    End If
                 Next
             Next
+        End Sub
+
+        ''' <summary>Each guideline's image at the foot of the ruler, over the ruler.</summary>
+        Private Sub PaintGuideImages(g As Graphics)
+            If GuideImages Is Nothing Then Return
+            g.SetClip(New Rectangle(SchedLeft, TopBand, Math.Max(0, SchedRight - SchedLeft), RowsTop - TopBand))
+            For Each seg In Segments()
+                For Each line As dbiGuideLine In seg.Item1.GuideLines
+                    If line.LineTime < seg.Item1.Start OrElse line.LineTime > seg.Item1.End OrElse line.ImageIndex < 0 OrElse line.ImageIndex >= GuideImages.Images.Count Then Continue For
+                    g.DrawImage(GuideImages.Images(line.ImageIndex), SegX(seg, line.LineTime) - GuideImages.ImageSize.Width \ 2, RowsTop - GuideImages.ImageSize.Height)
+                Next
+            Next
+            g.ResetClip()
         End Sub
 
         ''' <summary>The stretches where two bars of a row overlap, marked in the schedule's overlap colour.</summary>
@@ -680,9 +692,16 @@ Namespace Dbi.WinControl.Schedule
             Dim showBody As Boolean = s IsNot Nothing AndAlso s.DisplayBody AndAlso Not String.IsNullOrEmpty(bar.Body)
             Dim textArea As Rectangle = If(showBody, New Rectangle(tr.Left, tr.Top, tr.Width, tr.Height \ 2), tr)
             If bar.TextAlign = dbiTimeBarItem.enumTextAlign.VBottomHCenter Then textArea = New Rectangle(tr.Left, tr.Top + tr.Height \ 2, tr.Width, tr.Height - tr.Height \ 2)
-            DrawText(g, bar.Text, If(bar.Font, TimeBarFont), If(outside, ListForeColor, fore), textArea, a, TimeBarWordWrap)
-            If showBody Then DrawText(g, bar.Body, If(bar.SubTextFont, BodyFont), If(bar.BodyForeColor.IsEmpty, fore, bar.BodyForeColor), New Rectangle(tr.Left, tr.Top + tr.Height \ 2, tr.Width, tr.Height - tr.Height \ 2), a, TimeBarWordWrap)
+            DrawText(g, bar.Text, If(bar.Font, TimeBarFont), If(outside, ListForeColor, fore), Fit(g, bar.Text, If(bar.Font, TimeBarFont), textArea), a, TimeBarWordWrap)
+            If showBody Then DrawText(g, bar.Body, If(bar.SubTextFont, BodyFont), If(bar.BodyForeColor.IsEmpty, fore, bar.BodyForeColor), Fit(g, bar.Body, If(bar.SubTextFont, BodyFont), New Rectangle(tr.Left, tr.Top + tr.Height \ 2, tr.Width, tr.Height - tr.Height \ 2)), a, TimeBarWordWrap)
         End Sub
+
+        ''' <summary>A bar's text area grown about its middle to the height its lines need, so that no line is lost.</summary>
+        Private Function Fit(g As Graphics, text As String, font As Font, area As Rectangle) As Rectangle
+            Dim need As Integer = CInt(Math.Ceiling(g.MeasureString(text, font, If(TimeBarWordWrap, Math.Max(1, area.Width), Integer.MaxValue)).Height))
+            If need <= area.Height Then Return area
+            Return New Rectangle(area.Left, area.Top - (need - area.Height) \ 2, area.Width, need)
+        End Function
 
         ''' <summary>The bar's start and end dates under its text, each as TimeBarDateText leaves it.</summary>
         Private Sub PaintBarDates(g As Graphics, bar As dbiTimeBarItem, r As Rectangle)

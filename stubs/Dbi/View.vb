@@ -156,16 +156,32 @@ Namespace Dbi.WinControl.Schedule
             End Get
         End Property
 
-        ''' <summary>The height of a row's first line (its cells); the body text goes below it.</summary>
+        ''' <summary>
+        ''' The height of a row's first line (its cells); a shown body goes below it, in the row's
+        ''' HeightOffset or in as many lines as it wraps to.
+        ''' </summary>
         Friend Function LineHeight(node As dbiNodeItem) As Integer
             Dim f As Font = If(TryCast(node, dbiScheduleItem)?.Font, ListFont)
-            Return Math.Max(4, Math.Max(f.Height, ListFont.Height) + ItemHeightOffset + node.HeightOffset)
+            Return Math.Max(4, Math.Max(f.Height, ListFont.Height) + ItemHeightOffset + If(ShowsBody(node), 0, node.HeightOffset))
+        End Function
+
+        Private Shared Function ShowsBody(node As dbiNodeItem) As Boolean
+            Return node.BodyVisible AndAlso node.Body <> ""
         End Function
 
         Friend Function RowHeight(node As dbiNodeItem) As Integer
             Dim h As Integer = LineHeight(node)
-            If node.BodyVisible AndAlso node.Body <> "" Then h += BodyFont.Height * node.Body.Split(ControlChars.Lf).Length
+            If ShowsBody(node) Then h += Math.Max(node.HeightOffset, NotesRect(node, 0).Height)
             Return h
+        End Function
+
+        Private Shared ReadOnly Measure As Graphics = Graphics.FromImage(New Bitmap(1, 1))
+
+        ''' <summary>Where a row's body stands below its first line: from BodyColumnStart plus BodyIndent to the list's edge, as high as its wrapped lines.</summary>
+        Friend Function NotesRect(node As dbiNodeItem, top As Integer) As Rectangle
+            Dim x As Integer = If(Columns.Count > BodyColumnStart, ColumnLeft(BodyColumnStart), 0) + BodyIndent
+            Dim w As Integer = Math.Max(1, ListWidth - x)
+            Return New Rectangle(x, top + LineHeight(node), w, CInt(Math.Ceiling(Measure.MeasureString(node.Body, BodyFont, w).Height)))
         End Function
 
         ''' <summary>The rows on screen with their bounds across the whole control.</summary>
@@ -310,7 +326,7 @@ Namespace Dbi.WinControl.Schedule
         Friend Function ColumnIndexAt(x As Integer) As Integer
             If x < 0 OrElse x >= ListWidth Then Return -1
             For i As Integer = 0 To Columns.Count - 1
-                If x >= ColumnLeft(i) AndAlso x < ColumnLeft(i) + Columns(i).Width Then Return i
+                If x >= ColumnLeft(i) AndAlso x < ColumnLeft(i) + ColumnWidth(i) Then Return i
             Next
             Return -1
         End Function
@@ -320,10 +336,16 @@ Namespace Dbi.WinControl.Schedule
             Return Columns.Take(index).Sum(Function(c) c.Width) - LOffset
         End Function
 
+        ''' <summary>A column's width on screen: with FillList the last column takes what the others leave of the list.</summary>
+        Friend Function ColumnWidth(index As Integer) As Integer
+            If Not FillList OrElse index < Columns.Count - 1 Then Return Columns(index).Width
+            Return Math.Max(Columns(index).Width, ListWidth - ColumnLeft(index) - LOffset)
+        End Function
+
         ''' <summary>A cell's rectangle on screen (the first line of the row).</summary>
         Friend Function CellRect(node As dbiNodeItem, index As Integer, row As Rectangle) As Rectangle
             Dim left As Integer = If(Columns.Count = 0, 0, ColumnLeft(index))
-            Dim w As Integer = If(Columns.Count = 0, ListWidth, Columns(index).Width)
+            Dim w As Integer = If(Columns.Count = 0, ListWidth, ColumnWidth(index))
             If index = 0 Then
                 Dim indent As Integer = Me.Indent(node)
                 left += indent

@@ -382,10 +382,22 @@ Namespace Dbi.WinControl.Schedule
                 Case enumFillType.ForwardDiagonal, enumFillType.Directional
                     mode = Drawing2D.LinearGradientMode.ForwardDiagonal
             End Select
-            Using b As New Drawing2D.LinearGradientBrush(rect, color1, color2, mode)
-                g.FillRectangle(b, rect)
+            ' Only the visible part is filled, with the colours the whole rectangle's gradient has
+            ' at its edges: libgdiplus mis-draws a gradient that reaches far past the visible area.
+            Dim shown As Rectangle = Rectangle.Intersect(rect, Rectangle.Ceiling(g.VisibleClipBounds))
+            If shown.Width <= 0 OrElse shown.Height <= 0 Then Return
+            Dim vertical As Boolean = mode = Drawing2D.LinearGradientMode.Vertical
+            Dim from As Double = If(vertical, (shown.Top - rect.Top) / rect.Height, (shown.Left - rect.Left) / rect.Width)
+            Dim [to] As Double = If(vertical, (shown.Bottom - rect.Top) / rect.Height, (shown.Right - rect.Left) / rect.Width)
+            Using b As New Drawing2D.LinearGradientBrush(shown, ColorAt(color1, color2, from), ColorAt(color1, color2, [to]), mode)
+                g.FillRectangle(b, shown)
             End Using
         End Sub
+
+        ''' <summary>The colour a fraction of the way from one colour to another.</summary>
+        Private Shared Function ColorAt(a As Color, b As Color, f As Double) As Color
+            Return Color.FromArgb(CInt(a.A + (CInt(b.A) - a.A) * f), CInt(a.R + (CInt(b.R) - a.R) * f), CInt(a.G + (CInt(b.G) - a.G) * f), CInt(a.B + (CInt(b.B) - a.B) * f))
+        End Function
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
