@@ -75,6 +75,9 @@ Public Class Bars001To008Tests
             Dim scroll = GetType(ScrollBar).GetMethod("OnScroll", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             scroll.Invoke(bar, {New ScrollEventArgs(ScrollEventType.ThumbTrack, 3)})
             Assert.Equal("Scroll list to Resource - 4", s._tip.Text)
+            Using g = s.CreateGraphics()
+                Assert.True(s.TipRect(g).Right <= bar.Left)
+            End Using
             Assert.Equal("Resource - 1", s.RowBounds()(0).Key.Text)
             scroll.Invoke(bar, {New ScrollEventArgs(ScrollEventType.EndScroll, 3)})
             Assert.Equal("Resource - 4", s.RowBounds()(0).Key.Text)
@@ -93,8 +96,11 @@ Public Class Bars001To008Tests
             Assert.Equal("Overriden Tool Tip", s._tip.Text)
             Assert.Equal(ContentAlignment.MiddleCenter, s._tip.Align)
             Assert.Equal(Dbi.enumBorderType.Raised, s._tip.BorderType)
-            Using g = s.CreateGraphics()
-                Assert.Equal(CInt(g.MeasureString("Overriden Tool Tip", s._tip.Font).Width) + 8, s.TipRect(g).Width)
+            Using g = s.CreateGraphics(), shown = Painted(s)
+                Dim r = s.TipRect(g)
+                Assert.Equal(CInt(g.MeasureString("Overriden Tool Tip", s._tip.Font).Width) + 8, r.Width)
+                Assert.Equal(Color.FromArgb(0, 114, 198).ToArgb(), shown.GetPixel(r.Left, r.Top + r.Height \ 2).ToArgb())
+                Assert.Equal(Color.FromArgb(0, 114, 198).ToArgb(), shown.GetPixel(r.Right - 1, r.Top + r.Height \ 2).ToArgb())
             End Using
         End Using
     End Sub

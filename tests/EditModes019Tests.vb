@@ -109,6 +109,7 @@ Public Class EditModes019Tests
     Public Sub J11_ToolbarPicksTheModeAndTheRadiosFollow()
         ClickAt(s, s.XOf(Day(15)).Value, RowRect(s, s.Items(3)).Top + 5, MouseButtons.Right)
         Assert.True(s._toolbar.Visible)
+        Assert.Equal({"Edit", "Erase", "Select", "Link", "Unlink", "Split", "Guideline"}, s._toolbar.Items.Cast(Of ToolStripItem)().Select(Function(i) i.Text).ToArray())
         s._toolbar.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Erase").PerformClick()
         s._toolbar.Close()
         Assert.Equal(enumEditMode.Erase, s.EditMode)
@@ -126,6 +127,13 @@ Public Class EditModes019Tests
         Assert.Equal(New Point(0, 16), s.PencilHotSpot)
         Mouse(s, "OnMouseMove", pt.X + 1, pt.Y, MouseButtons.None, 0)
         Assert.NotSame(Cursors.Cross, s.Cursor)
+        ' the image's transparent inside lets what is under the cursor show; its outline is drawn
+        Using under As New Bitmap(32, 32), g = Graphics.FromImage(under)
+            g.Clear(Color.Red)
+            s.Cursor.Draw(g, New Rectangle(0, 0, 32, 32))
+            Assert.Equal(Color.Red.ToArgb(), under.GetPixel(16, 16).ToArgb())
+            Assert.Equal(Color.Black.ToArgb(), under.GetPixel(0, 16).ToArgb())
+        End Using
         Check(f, "optUseDefault")
         Mouse(s, "OnMouseMove", pt.X, pt.Y, MouseButtons.None, 0)
         Assert.Same(Cursors.Cross, s.Cursor)

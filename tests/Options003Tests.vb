@@ -108,6 +108,21 @@ Public Class Options003Tests
         Assert.Equal(15, rb.Top - ra.Top)
         Assert.True(s.StyleOf(s.Items(0).TimeBars(0)).Milestone)
         Assert.Null(s.StyleOf(s.Items(3).TimeBars(0)))
+        ' the milestone's label beside its 4-pixel body is drawn in full height
+        Dim milestone = s.Items(0).TimeBars(0)
+        ScrollTo(s, milestone.Start)
+        Dim label = TextRectOf(s, milestone)
+        Using shown = Painted(s)
+            Dim inked = Enumerable.Range(label.Top - 10, label.Height + 20).Where(Function(y) Enumerable.Range(label.Left, label.Width).Any(Function(x) shown.GetPixel(x, y).GetBrightness() < 0.3)).ToList()
+            Assert.True(inked.Last() - inked.First() > 6)
+        End Using
+        ' the percent strip's black to white gradient shows on screen in its own colours
+        Dim percent = s.Items(5).TimeBars(0)
+        Dim r = BarAt(s, percent)
+        Using screen = OnScreen(s)
+            Dim c = screen.GetPixel(r.Left + 20, r.Bottom - 4)
+            Assert.True(Math.Abs(CInt(c.R) - c.G) < 12 AndAlso Math.Abs(CInt(c.G) - c.B) < 12, c.ToString())
+        End Using
     End Sub
 
     <Fact>

@@ -27,6 +27,9 @@ Public Class ViewTests
             Assert.Equal(4 * 60, r.Width)
             Assert.Equal(s.Items(3).TimeBars(0), s.TimeBarsAt(New Point(r.Left + 5, r.Top + 2)).Single())
             Assert.Equal(Date.Today.AddHours(8), s.DateTimeAt(r.Left))
+            Using shown = Painted(s)
+                Assert.Equal(s.RulerTitleBackColor.ToArgb(), shown.GetPixel(s.SchedRight - 3, s.TopBand + 3).ToArgb())
+            End Using
         End Using
     End Sub
 

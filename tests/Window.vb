@@ -153,6 +153,27 @@ Public Module Window
         Pump()
     End Sub
 
+    ''' <summary>What the control paints, drawn into a bitmap by its own OnPaint.</summary>
+    Public Function Painted(c As Control) As Bitmap
+        Dim bmp As New Bitmap(c.ClientSize.Width, c.ClientSize.Height)
+        Using g As Graphics = Graphics.FromImage(bmp)
+            c.GetType().GetMethod("OnPaint", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New PaintEventArgs(g, c.ClientRectangle)})
+        End Using
+        Return bmp
+    End Function
+
+    ''' <summary>What the control shows on the X server's screen, after it repainted.</summary>
+    Public Function OnScreen(c As Control) As Bitmap
+        c.FindForm().Activate()
+        c.Refresh()
+        Pump()
+        Dim bmp As New Bitmap(c.ClientSize.Width, c.ClientSize.Height)
+        Using g As Graphics = Graphics.FromImage(bmp)
+            g.CopyFromScreen(c.PointToScreen(Point.Empty), Point.Empty, c.ClientSize)
+        End Using
+        Return bmp
+    End Function
+
     ''' <summary>Clicks the button with the given designer name.</summary>
     Public Sub Click(f As Control, name As String)
         Find(Of Button)(f, name).PerformClick()
