@@ -134,11 +134,11 @@ Public Class Bars001To008Tests
             Dim start = bar.Start
             ScrollTo(s, start)
             Hold(s, Keys.Shift)
-            Drag(s, Inside(s, bar, 20), Inside(s, bar, 20 + s.XOf(start.AddDays(1)).Value - s.XOf(start).Value))
+            Drag(s, Inside(s, bar, 20), Inside(s, bar, 20 + s.XOf(start.AddHours(12)).Value - s.XOf(start).Value))
             Hold(s, Keys.None)
             Assert.Equal(2, row.TimeBars.Count)
             Assert.Equal(start, bar.Start)
-            Assert.Equal(start.AddDays(1), row.TimeBars(1).Start)
+            Assert.Equal(start.AddHours(12), row.TimeBars(1).Start)
             Assert.Equal(bar.Text, row.TimeBars(1).Text)
         End Using
     End Sub

@@ -146,7 +146,31 @@ Public Class Bars009To013Tests
             Mouse(s, "OnMouseMove", d.X, d.Y, MouseButtons.Right, 0)
             Mouse(s, "OnMouseUp", d.X, d.Y, MouseButtons.Right)
             Assert.Equal(2, row.TimeBars.Where(Function(t) t.Text = "New Bar").Count())
+            ' the band the part draws over the control stays until something shown changes
+            Dim paints As Integer = 0
+            AddHandler s.Paint, Sub() paints += 1
+            Dim e = At(s, row, s.Schedules(0).Start.AddHours(7)), g = At(s, row, s.Schedules(0).Start.AddHours(8))
+            Mouse(s, "OnMouseMove", e.X, e.Y, MouseButtons.None, 0)
+            Wait()
+            Mouse(s, "OnMouseDown", e.X, e.Y, MouseButtons.Right)
+            Mouse(s, "OnMouseMove", g.X, g.Y, MouseButtons.Right, 0)
+            paints = 0
+            Wait()
+            Assert.Equal(0, paints)
+            Mouse(s, "OnMouseUp", g.X, g.Y, MouseButtons.Right)
+            paints = 0
+            s.TimeDistance += 10
+            Wait()
+            Assert.True(paints > 0)
         End Using
+    End Sub
+
+    ''' <summary>Lets the control's repaint timer run a few times.</summary>
+    Private Shared Sub Wait()
+        For i As Integer = 1 To 4
+            Threading.Thread.Sleep(150)
+            Pump()
+        Next
     End Sub
 
     <Fact>
@@ -155,11 +179,16 @@ Public Class Bars009To013Tests
             Dim s = Schedule(f)
             Dim bar = s.Items(0).TimeBars(0)
             Dim pt = Inside(s, bar)
+            Dim lead = s.DateTimeAt(pt.X) - bar.Start
             Mouse(s, "OnMouseDown", pt.X, pt.Y)
-            Mouse(s, "OnMouseMove", s.SchedRight - 2, pt.Y, MouseButtons.Left, 0)
-            Mouse(s, "OnMouseUp", s.SchedRight - 2, pt.Y)
+            For i As Integer = 1 To 3
+                Mouse(s, "OnMouseMove", s.SchedRight - 2 - i, pt.Y, MouseButtons.Left, 0)
+            Next
+            Mouse(s, "OnMouseUp", s.SchedRight - 5, pt.Y)
             Assert.True(s.SchedScrollValue > 0)
             Assert.True(bar.Start > s.Schedules(0).End)
+            ' the bar follows the pointer's time through the scroll
+            Assert.InRange((s.DateTimeAt(s.SchedRight - 5) - lead - bar.Start).TotalMinutes, -30, 30)
             Find(Of CheckBox)(f, "checkboxClosedSchedules").Checked = True
             s.SchedScrollValue = 0
             Dim kept = s.Items(1).TimeBars(0)

@@ -49,6 +49,18 @@ Public Class ListTests
             ClickAt(s, Cell(s, s.Items(0), 2).X, header)
             due = s.Items(0).Items.Cast(Of dbiScheduleItem)().Select(Function(t) Date.Parse(t.GetCellText(2))).ToList()
             Assert.Equal(due.OrderByDescending(Function(d) d), due)
+            ' the unlocked Task Name column resizes by its divider, the locked Duration does not
+            Dim divider = s.CellRect(s.Items(0), 1, RowRect(s, s.Items(0))).Left
+            Drag(s, New Point(divider, header), New Point(divider + 40, header))
+            Assert.Equal(140, s.Columns(0).Width)
+            divider += 40 + s.Columns(1).Width
+            Drag(s, New Point(divider, header), New Point(divider + 40, header))
+            Assert.Equal(80, s.Columns(1).Width)
+            ' the header under the pointer shows HeaderOverColor
+            Mouse(s, "OnMouseMove", Cell(s, s.Items(0), 3).X, header, MouseButtons.None, 0)
+            Using shown = Painted(s)
+                Assert.Equal(Color.White.ToArgb(), shown.GetPixel(Cell(s, s.Items(0), 3).X + 20, header - 4).ToArgb())
+            End Using
         End Using
     End Sub
 
@@ -96,7 +108,7 @@ Public Class ListTests
             Assert.Equal("Changed", s.Items(2).GetCellText(1))
             Assert.Same(s.Items(3), s.EditNode)
             Assert.Same(s.Columns(1), s.EditColumn)
-            Assert.True(s.Items(3).Selected)
+            Assert.Same(s.Items(3), s.AllRows().Single(Function(r) r.Selected))
             Press(s.TextBox, Keys.Up)
             Press(s.TextBox, Keys.Up)
             Assert.Same(s.Items(1), s.EditNode)
@@ -224,6 +236,14 @@ Public Class ListTests
             ClickAt(s, Cell(s, s.Items(4), 0).X, Cell(s, s.Items(4), 0).Y)
             Assert.False(picker.Visible)
             Assert.Equal(New Date(2031, 1, 2), Convert.ToDateTime(row.GetCellText(2)))
+            ' a scroll ends the edit too, keeping the date picked
+            DoubleClickAt(s, Cell(s, row, 2).X, Cell(s, row, 2).Y)
+            picker.Value = New Date(2032, 3, 4)
+            Dim scroll = s.Controls.OfType(Of VScrollBar)().Single()
+            GetType(ScrollBar).GetMethod("OnScroll", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(scroll, {New ScrollEventArgs(ScrollEventType.SmallIncrement, 1)})
+            Assert.False(picker.Visible)
+            Assert.Null(s.EditNode)
+            Assert.Equal(New Date(2032, 3, 4), Convert.ToDateTime(row.GetCellText(2)))
         End Using
     End Sub
 

@@ -70,6 +70,12 @@ Public Class TimeScaleTests
             Dim guide = s.ListGuide()
             Assert.Equal("Item 4 Col 1", guide.Item2)
             Assert.Equal(p.X + 16, guide.Item1.Left)
+            ' moved onto another row, the guide names that row, at that row
+            Dim other = RowRect(s, s.Items(1))
+            Mouse(s, "OnMouseMove", p.X + 5, other.Top + 5, MouseButtons.Left, 0)
+            Assert.Equal("Item 2 Col 1", s.ListGuide().Item2)
+            Assert.Equal(other.Top, s.ListGuide().Item1.Top)
+            Mouse(s, "OnMouseMove", p.X, p.Y, MouseButtons.Left, 0)
             Mouse(s, "OnMouseUp", p.X, p.Y)
             Assert.Null(s.ListGuide())
             Check(f, "radioButton7")

@@ -34,6 +34,8 @@ Namespace Dbi.WinControl.Schedule
         ''' <summary>Where the dragged edges line up with other bars (AlignmentLines).</summary>
         Friend _alignX As New List(Of Integer)
         Private _pointer As Point
+        ''' <summary>The time under the press: a dragged bar follows the pointer's time from there, scrolled or not.</summary>
+        Private _pressTime As Date
         ''' <summary>TimeDistance when a ruler drag began (RulerDrag reports the drag from there).</summary>
         Private _pressDistance As Integer
         Private _hoverBar As dbiTimeBarItem
@@ -128,6 +130,7 @@ Namespace Dbi.WinControl.Schedule
         Private Sub SchedMouseDown(e As MouseEventArgs)
             _press = e.Location
             _pointer = e.Location
+            _pressTime = TimeAt(e.X)
             _pressDistance = TimeDistance
             _drag = DragKind.None
             Dim guide = HitGuide(e.X)
@@ -242,12 +245,12 @@ Namespace Dbi.WinControl.Schedule
                     ScrollAtEdge(e.Location)
                     If TipsOnChangeBar AndAlso _ghosts.Count > 0 Then ShowTip(enumTipsType.change, _ghosts(0).NewStart.ToString("g", Culture) & " - " & _ghosts(0).NewEnd.ToString("g", Culture), e.Location)
             End Select
-            Invalidate()
+            If _drag <> DragKind.None Then Invalidate()
         End Sub
 
         ''' <summary>Where the drag puts each bar: moved or sized, snapped, aligned and kept in its schedule.</summary>
         Private Sub DragBars(pt As Point)
-            Dim delta As TimeSpan = TimeAt(pt.X) - TimeAt(_press.X)
+            Dim delta As TimeSpan = TimeAt(pt.X) - _pressTime
             If _drag = DragKind.Move AndAlso Not AllowHorzMoves Then delta = TimeSpan.Zero
             Dim target As dbiScheduleItem = TryCast(RowAt(pt.Y).Key, dbiScheduleItem)
             _alignX.Clear()
@@ -333,6 +336,7 @@ Namespace Dbi.WinControl.Schedule
                 ShowTip(enumTipsType.over, _hoverBar.Text & " " & _hoverBar.Start.ToString("g", Culture) & " - " & _hoverBar.End.ToString("g", Culture), pt)
             ElseIf _tip IsNot Nothing Then
                 _tip = Nothing
+                Invalidate()
             End If
         End Sub
 
@@ -342,6 +346,7 @@ Namespace Dbi.WinControl.Schedule
             _hoverBar = Nothing
             _hoverRow = Nothing
             _tip = Nothing
+            _headerOver = -1
             Invalidate()
         End Sub
 
@@ -504,7 +509,8 @@ Namespace Dbi.WinControl.Schedule
 
         ''' <summary>
         ''' The list guide while the mouse is down on a bar or draws a new one at least
-        ''' ListGuideDistance pixels from the list: the row's text in column ListGuideColumn, in a box
+        ''' ListGuideDistance pixels from the list: the text in column ListGuideColumn of the row under
+        ''' the pointer (else of the row pressed), at that row, in a box
         ''' beside the pointer (or at ListGuideXPosn), fading in over ListGuideInterval tenths of a
         ''' second up to ListGuideOpacity per cent. Nothing when it is not shown.
         ''' </summary>
@@ -512,13 +518,14 @@ Namespace Dbi.WinControl.Schedule
             If Not DisplayListGuide OrElse _guideRow Is Nothing OrElse (_pressBar Is Nothing AndAlso _drag <> DragKind.Create) Then Return Nothing
             Dim at As Point = _pointer
             If at.X - SchedLeft < ListGuideDistance Then Return Nothing
-            Dim row = RowBounds().FirstOrDefault(Function(r) r.Key Is _guideRow)
+            Dim row = RowAt(at.Y)
+            If row.Key Is Nothing Then row = RowBounds().FirstOrDefault(Function(r) r.Key Is _guideRow)
             If row.Key Is Nothing Then Return Nothing
-            Dim text As String = If(Columns.Count > 0, _guideRow.GetCellText(ListGuideColumn), _guideRow.Text)
+            Dim text As String = If(Columns.Count > 0, row.Key.GetCellText(ListGuideColumn), row.Key.Text)
             Dim w As Integer = Math.Max(40, TextRenderer.MeasureText(text, ListFont).Width + 8)
             Dim x As Integer = If(ListGuideXPosn >= 0, SchedLeft + ListGuideXPosn, at.X + 16)
             Dim shown As Double = If(ListGuideInterval <= 0, 1, Math.Min(1, (Date.Now - _guideSince).TotalMilliseconds / (ListGuideInterval * 100)))
-            Return Tuple.Create(New Rectangle(x, row.Value.Top, w, LineHeight(_guideRow)), text, CInt(255 * Math.Max(0, Math.Min(100, ListGuideOpacity)) / 100 * shown))
+            Return Tuple.Create(New Rectangle(x, row.Value.Top, w, LineHeight(row.Key)), text, CInt(255 * Math.Max(0, Math.Min(100, ListGuideOpacity)) / 100 * shown))
         End Function
 
         ' ---- tips ----
@@ -592,7 +599,9 @@ Namespace Dbi.WinControl.Schedule
             MyBase.OnMouseWheel(e)
             Dim check As New MouseWheelCheckEventArgs With {.Allow = True, .MouseEvents = e}
             RaiseEvent MouseWheelCheck(Me, check)
-            If check.Allow Then VertScrollValue -= Math.Sign(e.Delta) * 3
+            If Not check.Allow Then Return
+            EndEdit(True, Keys.None)
+            VertScrollValue -= Math.Sign(e.Delta) * 3
         End Sub
 
         Friend _toolbar As ContextMenuStrip

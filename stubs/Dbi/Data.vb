@@ -71,8 +71,24 @@ Namespace Dbi.WinControl
         Public Property Data As Integer
         Public Property Header As Boolean
         Public Property HeightOffset As Integer
-        Public Property Selected As Boolean
         Public Property Text As String = ""
+
+        Private _selected As Boolean
+
+        ''' <summary>Whether the row is selected; selecting one, by code or by click, clears the others.</summary>
+        Public Property Selected As Boolean
+            Get
+                Return _selected
+            End Get
+            Set(value As Boolean)
+                _selected = value
+                If Not value OrElse Owner Is Nothing Then Return
+                For Each r As dbiNodeItem In Owner.AllRows()
+                    If r IsNot Me Then r._selected = False
+                Next
+                Owner.Invalidate()
+            End Set
+        End Property
 
         ''' <summary>The control this row (or its top-level ancestor) was added to.</summary>
         Friend ReadOnly Property Owner As Schedule.dbiSchedule

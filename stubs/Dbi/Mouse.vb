@@ -21,10 +21,17 @@ Namespace Dbi.WinControl.Schedule
             End If
             If e.X >= ListWidth Then Return
             _press = e.Location
-            Dim header As Integer = TopBand + TitleBand
-            If DisplayHeader AndAlso e.Y >= header AndAlso e.Y < header + HeaderLineHeight Then
-                Dim column As Integer = ColumnIndexAt(e.X)
-                If column >= 0 Then SortBy(column)
+            If InHeader(e.Y) Then
+                Dim divider As Integer = DividerAt(e.X)
+                If divider >= 0 Then
+                    _listDrag = ListDragKind.Column
+                    _listStart = Columns(divider).Width
+                    _listColumn = divider
+                    Return
+                End If
+                _headerDown = ColumnIndexAt(e.X)
+                If _headerDown >= 0 Then SortBy(_headerDown)
+                Invalidate()
                 Return
             End If
             Dim row = RowAt(e.Y)
@@ -50,12 +57,36 @@ Namespace Dbi.WinControl.Schedule
                 SchedMouseMove(e)
             ElseIf e.X < ListWidth Then
                 Dim row = RowAt(e.Y)
-                Cursor = If(Not LockLineHeight AndAlso row.Key IsNot Nothing AndAlso e.Y >= row.Value.Bottom - 3, Cursors.HSplit, Cursors.Default)
+                Cursor = If(Not LockLineHeight AndAlso row.Key IsNot Nothing AndAlso e.Y >= row.Value.Bottom - 3, Cursors.HSplit, If(InHeader(e.Y) AndAlso DividerAt(e.X) >= 0, Cursors.VSplit, Cursors.Default))
+            End If
+            Dim over As Integer = If(InHeader(e.Y), ColumnIndexAt(e.X), -1)
+            If over <> _headerOver Then
+                _headerOver = over
+                Invalidate()
             End If
         End Sub
 
+        ''' <summary>The column under the pointer and the one pressed in the column header (-1 for none), drawn in HeaderOverColor and HeaderDownColor.</summary>
+        Friend _headerOver As Integer = -1, _headerDown As Integer = -1
+
+        Private Function InHeader(y As Integer) As Boolean
+            Return DisplayHeader AndAlso y >= TopBand + TitleBand AndAlso y < TopBand + TitleBand + HeaderLineHeight
+        End Function
+
+        ''' <summary>The column whose right divider in the header is within 3 pixels of x and may be dragged (not LockWidth), or -1.</summary>
+        Friend Function DividerAt(x As Integer) As Integer
+            For i As Integer = 0 To Columns.Count - 1
+                If Not Columns(i).LockWidth AndAlso Math.Abs(ColumnLeft(i) + ColumnWidth(i) - x) <= 3 Then Return i
+            Next
+            Return -1
+        End Function
+
         Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
             MyBase.OnMouseUp(e)
+            If _headerDown >= 0 Then
+                _headerDown = -1
+                Invalidate()
+            End If
             If _listDrag <> ListDragKind.None Then
                 ListMouseUp(e)
             ElseIf _drag <> DragKind.None Then
@@ -70,11 +101,13 @@ Namespace Dbi.WinControl.Schedule
             Height
             RowPending
             Row
+            Column
         End Enum
 
         Friend _listDrag As ListDragKind
         Private _listNode As dbiNodeItem
         Private _listStart As Integer
+        Private _listColumn As Integer
         ''' <summary>Where a dragged row would go among its siblings, and the y of its drop line.</summary>
         Friend _dropIndex As Integer = -1, _dropY As Integer = -1
 
@@ -87,6 +120,8 @@ Namespace Dbi.WinControl.Schedule
             Select Case _listDrag
                 Case ListDragKind.Height
                     _listNode.HeightOffset = Math.Max(_listStart + e.Y - _press.Y, 4 - ListFont.Height - ItemHeightOffset)
+                Case ListDragKind.Column
+                    Columns(_listColumn).Width = Math.Max(8, _listStart + e.X - _press.X)
                 Case ListDragKind.RowPending
                     If Math.Abs(e.Y - _press.Y) > 4 Then _listDrag = ListDragKind.Row
                 Case ListDragKind.Row

@@ -138,6 +138,7 @@ Namespace Dbi.WinControl.Schedule
             For i As Integer = 0 To Columns.Count - 1
                 Dim col As dbiColumnItem = Columns(i)
                 Dim r As New Rectangle(ColumnLeft(i), band.Top, ColumnWidth(i), band.Height)
+                If i = _headerDown Then Fill(g, HeaderDownColor, r) Else If i = _headerOver Then Fill(g, HeaderOverColor, r)
                 Dim e As New UserDrawnColumnHeaderEventArgs With {.Graphics = g, .Rect = r, .ColumnIndex = i, .ColumnItem = col, .PaintHeader = True}
                 RaiseEvent UserDrawnColumnHeader(Me, e)
                 If e.PaintHeader Then

@@ -89,13 +89,61 @@ Namespace Dbi.WinControl.Schedule
             _repaint.Start()
         End Sub
 
-        ''' <summary>The parts change rows, bars and links without a Refresh: the view repaints itself.</summary>
+        ''' <summary>What the view showed at the last look (see Shown).</summary>
+        Private _shown As String
+
+        ''' <summary>
+        ''' The parts change settings, rows, bars and links without a Refresh: the view repaints when
+        ''' something it shows has changed since the last look, and while the list guide fades in.
+        ''' Between those it is left alone, so what a part draws over it stays until then.
+        ''' </summary>
         Private Sub RepaintTick(sender As Object, e As EventArgs) Handles _repaint.Tick
-            If Visible Then Invalidate()
+            If Not Visible Then Return
+            Dim now As String = Shown()
+            If now <> _shown OrElse ListGuide() IsNot Nothing Then Invalidate()
+            _shown = now
+        End Sub
+
+        Private Shared ReadOnly ShownProperties As New Dictionary(Of Type, Reflection.PropertyInfo())
+
+        ''' <summary>A fingerprint of what the view shows: the control's own settings and its data, read from their public properties.</summary>
+        Friend Function Shown() As String
+            Dim text As New Text.StringBuilder
+            Note(Me, text, New HashSet(Of Object))
+            Return text.ToString()
+        End Function
+
+        Private Shared Sub Note(value As Object, text As Text.StringBuilder, seen As HashSet(Of Object))
+            If value Is Nothing Then
+                text.Append("~|")
+            ElseIf TypeOf value Is String OrElse value.GetType().IsValueType OrElse TypeOf value Is Font Then
+                text.Append(value.ToString()).Append("|"c)
+            ElseIf TypeOf value Is Control AndAlso TypeOf value IsNot dbiSchedule Then
+                text.Append(Runtime.CompilerServices.RuntimeHelpers.GetHashCode(value)).Append("|"c)
+            ElseIf Not seen.Add(value) Then
+                text.Append("^|")
+            ElseIf TypeOf value Is IEnumerable Then
+                For Each item As Object In CType(value, IEnumerable)
+                    Note(item, text, seen)
+                Next
+                text.Append(";"c)
+            ElseIf Not value.GetType().FullName.StartsWith("Dbi.") Then
+                text.Append(Runtime.CompilerServices.RuntimeHelpers.GetHashCode(value)).Append("|"c)
+            Else
+                Dim type As Type = value.GetType()
+                If Not ShownProperties.ContainsKey(type) Then
+                    Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or If(TypeOf value Is dbiSchedule, Reflection.BindingFlags.DeclaredOnly, Reflection.BindingFlags.Default)
+                    ShownProperties(type) = type.GetProperties(flags).Where(Function(p) p.CanRead AndAlso p.GetIndexParameters().Length = 0).ToArray()
+                End If
+                For Each p As Reflection.PropertyInfo In ShownProperties(type)
+                    Note(p.GetValue(value), text, seen)
+                Next
+            End If
         End Sub
 
         ''' <summary>The rows follow the bar (the thumb only with VertThumbTrack); a thumb drag shows the scroll tip.</summary>
         Private Sub VScrolled(sender As Object, e As ScrollEventArgs) Handles _vScroll.Scroll
+            EndEdit(True, Keys.None)
             If e.Type <> ScrollEventType.ThumbTrack OrElse VertThumbTrack Then _top = e.NewValue
             If e.Type = ScrollEventType.ThumbTrack AndAlso TipsOnVScroll Then
                 ShowTip(enumTipsType.scroll, e.NewValue.ToString(), New Point(_vScroll.Left - 120, PointToClient(Cursor.Position).Y))
@@ -106,6 +154,7 @@ Namespace Dbi.WinControl.Schedule
         End Sub
 
         Private Sub HScrolled(sender As Object, e As ScrollEventArgs) Handles _hScroll.Scroll, _lScroll.Scroll
+            EndEdit(True, Keys.None)
             Invalidate()
         End Sub
 
