@@ -124,6 +124,16 @@ Public Class Paint014To022Tests
         Using f = Open(Of dbiScheduleScrollbarOptions.Form1)()
             Dim s = Schedule(f)
             Dim rowsBottom = s.RowsBottom
+            ' Regular: the list's bar stands under the list, disabled while the columns fit, its
+            ' track in the colour the part set, like the vertical bar's
+            Dim list = s.Controls.OfType(Of HScrollBar)().Single(Function(b) b.Left = 0)
+            Assert.True(list.Visible)
+            Assert.False(list.Enabled)
+            Dim vertical = s.Controls.OfType(Of VScrollBar)().Single()
+            Using screen = OnScreen(s)
+                Assert.Equal(Color.FromArgb(0, 114, 198).ToArgb(), screen.GetPixel(list.Left + list.Width \ 2, list.Top + 5).ToArgb())
+                Assert.Equal(Color.FromArgb(0, 114, 198).ToArgb(), screen.GetPixel(vertical.Left + 5, vertical.Bottom - 20).ToArgb())
+            End Using
             Check(f, "RadioButton5")
             Check(f, "RadioButton8")
             s.Refresh()

@@ -486,7 +486,8 @@ Namespace Dbi.WinControl.Schedule
         Public Property BackColor As Color
         Public Property BackgroundImage As Image
         Public Property DateFormat As String
-        Public Property DayLength As Integer = 24
+        ''' <summary>The cells a day takes on Day and Week scales; 0 = not set.</summary>
+        Public Property DayLength As Integer
         Public Property DisplayBody As Boolean
         Public Property DisplayDays As Boolean
         Public Property DisplayOverlap As Boolean

@@ -3,9 +3,9 @@
 ' on the right (the ruler in the bands above the rows, then the rows with their bars and links).
 Namespace Dbi.WinControl.Schedule
     Partial Public Class dbiSchedule
-        Private WithEvents _vScroll As New VScrollBar With {.Visible = False}
-        Private WithEvents _hScroll As New HScrollBar With {.Visible = False}
-        Private WithEvents _lScroll As New HScrollBar With {.Visible = False}
+        Private WithEvents _vScroll As New TrackVScrollBar With {.Visible = False}
+        Private WithEvents _hScroll As New TrackHScrollBar With {.Visible = False}
+        Private WithEvents _lScroll As New TrackHScrollBar With {.Visible = False}
         Private WithEvents _repaint As New Timer With {.Interval = 200}
         ''' <summary>The first row shown; follows the vertical thumb while it is dragged only with VertThumbTrack.</summary>
         Private _top As Integer
@@ -281,12 +281,14 @@ Namespace Dbi.WinControl.Schedule
 
         ''' <summary>
         ''' How long one ruler cell (TimeDistance pixels wide) is in a schedule: an hour on the hour
-        ''' scales, a day on the others, and on Day and Week a day split into DayLength cells.
+        ''' scales, a day on the others, and on Day and Week a day split into DayLength cells (when
+        ''' it is not set, 24 on Day and one on Week).
         ''' </summary>
         Friend Shared Function CellOf(s As dbiScheduleObject) As TimeSpan
             Select Case s.TimeType
                 Case enumTimeType.Day, enumTimeType.Week
-                    Return TimeSpan.FromTicks(TimeSpan.TicksPerDay \ Math.Max(1, s.DayLength))
+                    Dim cells As Integer = If(s.DayLength > 0, s.DayLength, If(s.TimeType = enumTimeType.Week, 1, 24))
+                    Return TimeSpan.FromTicks(TimeSpan.TicksPerDay \ cells)
                 Case enumTimeType.Month, enumTimeType.Year, enumTimeType.Day_TimeBar, enumTimeType.TimeZone, enumTimeType.Horizontal
                     Return TimeSpan.FromDays(1)
                 Case Else
@@ -465,7 +467,12 @@ Namespace Dbi.WinControl.Schedule
             _needV = total > RowsBottom - RowsTop
             _vScroll.Visible = _needV AndAlso VertScrollViewType = enumVertScrollViewType.Normal
             _hScroll.Visible = _needH AndAlso SchedScrollViewType = enumSchedScrollViewType.Normal
-            _lScroll.Visible = _needL AndAlso ListScrollViewType = enumListScrollViewType.Normal
+            ' the list's bar stands wherever the bottom strip is, disabled while the columns fit
+            _lScroll.Visible = HBarShown AndAlso ListScrollViewType = enumListScrollViewType.Normal
+            _lScroll.Enabled = _needL
+            For Each bar In {Tuple.Create(CType(_vScroll, ScrollBar), VertScrollBackColor), Tuple.Create(CType(_hScroll, ScrollBar), SchedScrollBackColor), Tuple.Create(CType(_lScroll, ScrollBar), ListScrollBackColor)}
+                If bar.Item2.IsEmpty Then bar.Item1.ResetBackColor() Else bar.Item1.BackColor = bar.Item2
+            Next
             ' vertical: one step a row; the page is the rows that fit at the end
             Dim fit As Integer = 0, h As Integer = 0
             For i As Integer = rows.Count - 1 To 0 Step -1
@@ -491,6 +498,53 @@ Namespace Dbi.WinControl.Schedule
             _lScroll.LargeChange = Math.Max(1, ListWidth)
             _lScroll.Maximum = Math.Max(0, columnsW - 1)
             If _lScroll.Value > ScrollMax(_lScroll) Then _lScroll.Value = ScrollMax(_lScroll)
+        End Sub
+    End Class
+End Namespace
+
+Namespace Dbi.WinControl.Schedule
+    ''' <summary>
+    ''' The control's regular scroll bars, whose track shows their BackColor (Mono's theme draws
+    ''' the track in its own colour): the track on either side of the thumb is filled over it.
+    ''' The thumb is placed as Mono's scroll bar places it.
+    ''' </summary>
+    Friend Class TrackHScrollBar
+        Inherits HScrollBar
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            PaintTrack(Me, e.Graphics, False)
+        End Sub
+
+        Friend Shared Sub PaintTrack(bar As ScrollBar, g As Graphics, vertical As Boolean)
+            If bar.BackColor = SystemColors.Control Then Return
+            Dim length As Integer = If(vertical, bar.Height, bar.Width)
+            Dim button As Integer = Math.Min(length \ 2, If(vertical, SystemInformation.VerticalScrollBarArrowHeight, SystemInformation.HorizontalScrollBarArrowWidth))
+            Dim track As Integer = length - 2 * button
+            Dim range As Integer = bar.Maximum - bar.Minimum + 1
+            Dim thumb As Integer = Math.Max(8, 1 + CInt(Math.Floor(track * bar.LargeChange / range)))
+            Dim pos As Integer = button + If(range > bar.LargeChange, CInt(Math.Floor((bar.Value - bar.Minimum) * CSng(track - thumb) / (range - bar.LargeChange))), 0)
+            Dim spans As New List(Of Tuple(Of Integer, Integer))
+            If bar.Enabled AndAlso track >= thumb Then
+                spans.Add(Tuple.Create(button, pos - 1))
+                spans.Add(Tuple.Create(pos + thumb + 1, button + track))
+            Else
+                spans.Add(Tuple.Create(button, button + track))
+            End If
+            Using b As New SolidBrush(bar.BackColor)
+                For Each span In spans.Where(Function(sp) sp.Item2 > sp.Item1)
+                    g.FillRectangle(b, If(vertical, New Rectangle(0, span.Item1, bar.Width, span.Item2 - span.Item1), New Rectangle(span.Item1, 0, span.Item2 - span.Item1, bar.Height)))
+                Next
+            End Using
+        End Sub
+    End Class
+
+    Friend Class TrackVScrollBar
+        Inherits VScrollBar
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            TrackHScrollBar.PaintTrack(Me, e.Graphics, True)
         End Sub
     End Class
 End Namespace
