@@ -1,5 +1,6 @@
 ' Issue 12, part 012: print on the PDF printer, preview the pages, write the image.
 Imports System.Drawing.Printing
+Imports System.Diagnostics
 Imports System.IO
 Imports Dbi.WinControl.Schedule
 
@@ -39,17 +40,35 @@ Public Class Report012Tests
 
     ''' <summary>The pages the preview dialog holds, counted by printing its document to a preview.</summary>
     Private Function PreviewPages() As Integer
-        Dim pages As Integer = -1
+        Return PreviewSheets().Length
+    End Function
+
+    Private Function PreviewSheets() As PreviewPageInfo()
+        Dim pages As PreviewPageInfo() = Nothing
         WhileModal(Sub() Click(f, "btnPreview"), Sub(dlg)
                                                     Dim doc As PrintDocument = CType(dlg, PrintPreviewDialog).Document
                                                     Dim preview As New PreviewPrintController
                                                     doc.PrintController = preview
                                                     doc.Print()
-                                                    pages = preview.GetPreviewPageInfo().Length
+                                                    pages = preview.GetPreviewPageInfo()
                                                     dlg.Close()
                                                 End Sub)
         Return pages
     End Function
+
+    ''' <summary>The printed pages, whether each holds its "Page n" footer, and whether the first is landscape (pdftotext's word boxes).</summary>
+    Private Shared Sub AssertFootersOnThePage(pdf As FileInfo, landscape As Boolean)
+        Dim run As New ProcessStartInfo("pdftotext", "-bbox """ & pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim words As String
+        Using p As Process = Process.Start(run)
+            words = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+        End Using
+        Dim pages = Text.RegularExpressions.Regex.Matches(words, "<page width=""([\d.]+)"" height=""([\d.]+)""")
+        Assert.True(pages.Count > 0)
+        Assert.Equal(pages.Count, Text.RegularExpressions.Regex.Matches(words, ">Page<").Count)
+        Assert.Equal(landscape, CDbl(pages(0).Groups(1).Value) > CDbl(pages(0).Groups(2).Value))
+    End Sub
 
     <Fact>
     Public Sub J3_PrintOnTheDefaultPrinterInLandscape()
@@ -58,6 +77,7 @@ Public Class Report012Tests
         Dim pdf = NewPdf(Sub() Click(f, "btnPrint"))
         Assert.NotNull(pdf)
         Assert.Equal("%PDF", File.ReadAllText(pdf.FullName).Substring(0, 4))
+        AssertFootersOnThePage(pdf, True)
     End Sub
 
     <Fact>
@@ -71,6 +91,7 @@ Public Class Report012Tests
                                                                       End Sub))
         Assert.True(asked)
         Assert.NotNull(pdf)
+        AssertFootersOnThePage(pdf, False)
     End Sub
 
     <Fact>
@@ -86,6 +107,10 @@ Public Class Report012Tests
         Assert.True(PreviewPages() < wide)
         Check(f, "CheckBoxPreviewPrintList")
         Assert.True(s.PrintListAlways)
+        ' landscape: the preview's sheets are turned round, and hold the whole layout
+        Check(f, "CheckBoxPreviewDefaultLandscape")
+        Dim sheet = PreviewSheets()(0)
+        Assert.True(sheet.PhysicalSize.Width > sheet.PhysicalSize.Height)
     End Sub
 
     <Fact>

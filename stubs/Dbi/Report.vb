@@ -95,27 +95,41 @@ Namespace Dbi.WinControl.Schedule
                                            page = 0
                                        End Sub
             AddHandler doc.EndPrint, Sub() image?.Dispose()
+            ' Mono's preview draws a landscape layout on a portrait sheet: it gets a sheet turned round.
+            AddHandler doc.QueryPageSettings, Sub(sender As Object, e As QueryPageSettingsEventArgs)
+                                                  If Not e.PageSettings.Landscape OrElse Not doc.PrintController.IsPreview Then Return
+                                                  Dim paper As PaperSize = e.PageSettings.PaperSize
+                                                  e.PageSettings.PaperSize = New PaperSize(paper.PaperName, paper.Height, paper.Width)
+                                                  e.PageSettings.Landscape = False
+                                              End Sub
             AddHandler doc.PrintPage, Sub(sender As Object, e As PrintPageEventArgs)
                                           page += 1
-                                          Dim m As Rectangle = e.MarginBounds
-                                          Dim lineH As Integer = CInt(e.Graphics.MeasureString("Ag", PrintFont).Height)
-                                          Dim titleH As Integer = lineH * 2 + 8
+                                          ' On a printer Mono places text and images in points and rectangles in
+                                          ' hundredths of an inch: all is drawn in points there.
+                                          Dim k As Single = 1
+                                          If Not doc.PrintController.IsPreview Then
+                                              e.Graphics.PageUnit = GraphicsUnit.Point
+                                              k = 0.72F
+                                          End If
+                                          Dim m As New RectangleF(e.MarginBounds.Left * k, e.MarginBounds.Top * k, e.MarginBounds.Width * k, e.MarginBounds.Height * k)
+                                          Dim lineH As Single = e.Graphics.MeasureString("Ag", PrintFont).Height
+                                          Dim titleH As Single = lineH * 2 + 8 * k
                                           Using back As New SolidBrush(PrintTitleBackColor), fore As New SolidBrush(PrintTitleForeColor)
                                               e.Graphics.FillRectangle(back, m.Left, m.Top, m.Width, titleH)
-                                              e.Graphics.DrawString(PrintTitle, PrintFont, fore, m.Left + 4, m.Top + 4)
-                                              e.Graphics.DrawString(PrintSubTitle, PrintFont, fore, m.Left + 4, m.Top + 4 + lineH)
+                                              e.Graphics.DrawString(PrintTitle, PrintFont, fore, m.Left + 4 * k, m.Top + 4 * k)
+                                              e.Graphics.DrawString(PrintSubTitle, PrintFont, fore, m.Left + 4 * k, m.Top + 4 * k + lineH)
                                           End Using
-                                          Dim footerH As Integer = lineH + 4
-                                          Dim body As New Rectangle(m.Left, m.Top + titleH + 4, m.Width, m.Height - titleH - footerH - 8)
-                                          Dim scale As Single = Math.Min(1.0F, CSng(body.Height / image.Height))
-                                          Dim left As Integer = body.Left
+                                          Dim footerH As Single = lineH + 4 * k
+                                          Dim body As New RectangleF(m.Left, m.Top + titleH + 4 * k, m.Width, m.Height - titleH - footerH - 8 * k)
+                                          Dim scale As Single = Math.Min(k, body.Height / image.Height)
+                                          Dim left As Single = body.Left
                                           If page = 1 OrElse PrintListAlways Then
-                                              Dim listW As Integer = CInt(SchedLeft * scale)
-                                              e.Graphics.DrawImage(image, New Rectangle(left, body.Top, listW, CInt(image.Height * scale)), New Rectangle(0, 0, SchedLeft, image.Height), GraphicsUnit.Pixel)
+                                              Dim listW As Single = SchedLeft * scale
+                                              e.Graphics.DrawImage(image, New RectangleF(left, body.Top, listW, image.Height * scale), New RectangleF(0, 0, SchedLeft, image.Height), GraphicsUnit.Pixel)
                                               left += listW
                                           End If
                                           Dim sliceW As Integer = Math.Max(1, Math.Min(image.Width - x, CInt((body.Right - left) / scale)))
-                                          e.Graphics.DrawImage(image, New Rectangle(left, body.Top, CInt(sliceW * scale), CInt(image.Height * scale)), New Rectangle(x, 0, sliceW, image.Height), GraphicsUnit.Pixel)
+                                          e.Graphics.DrawImage(image, New RectangleF(left, body.Top, sliceW * scale, image.Height * scale), New RectangleF(x, 0, sliceW, image.Height), GraphicsUnit.Pixel)
                                           x += sliceW
                                           Using sf As New StringFormat With {.Alignment = If(PrintFooterAlign.ToString().EndsWith("Right"), StringAlignment.Far, If(PrintFooterAlign.ToString().EndsWith("Center"), StringAlignment.Center, StringAlignment.Near))}
                                               e.Graphics.DrawString("Page " & page, PrintFont, Brushes.Black, New RectangleF(m.Left, m.Bottom - footerH, m.Width, footerH), sf)
