@@ -302,11 +302,11 @@ Namespace Dbi.WinControl.Schedule
                 For Each seg In Segments()
                     Dim s As dbiScheduleObject = seg.Item1
                     Dim block As New Rectangle(SegX(seg, s.Start), top, seg.Item3, h)
+                    Dim half As Integer = h \ 2
                     If Not s.RulerBackColor.IsEmpty Then Fill(g, s.RulerBackColor, block)
-                    Dim dateBand As New Rectangle(block.Left, top, block.Width, h \ 2)
+                    Dim dateBand As New Rectangle(block.Left, top, block.Width, half)
                     If RulerTitleFillType = enumFillType.None Then Fill(g, RulerTitleBackColor, dateBand) Else If Not RulerTitleBackColor.IsEmpty Then PaintBackground(g, dateBand, RulerTitleBackColor, If(RulerTitleBackColorTo.IsEmpty, RulerTitleBackColor, RulerTitleBackColorTo), RulerTitleFillType)
                     RaiseEvent UserDrawnRuler(Me, New UserDrawnRulerEventArgs With {.Graphics = g, .Rect = block, .FirstDraw = True})
-                    Dim half As Integer = h \ 2
                     ' the date band: one segment a day, week or month
                     Dim t As Date = s.Start
                     While t < s.End
