@@ -2,11 +2,9 @@
 ' in the list pane and on the rows.
 Namespace Dbi.WinControl.Schedule
     Partial Public Class dbiSchedule
-        ''' <summary>Selects one row (and no other).</summary>
+        ''' <summary>Selects one row (and no other: its Selected clears the rest).</summary>
         Friend Sub SelectNode(node As dbiNodeItem)
-            For Each r As dbiScheduleItem In AllRows()
-                r.Selected = r Is node
-            Next
+            node.Selected = True
             Invalidate()
         End Sub
 
