@@ -54,6 +54,25 @@ Public Class UserDrawn010Tests
     End Sub
 
     <Fact>
+    Public Sub J4_SelectedRowRepaintsWhenTheFocusComesAndGoes()
+        f.Activate()
+        Dim row = s.Items(0).Items(0)
+        ClickAt(s, Cell(s, row, 0).X, Cell(s, row, 0).Y)
+        Dim pixel As Func(Of Integer) = Function()
+                                            Pump()
+                                            Using bmp As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(bmp)
+                                                g.CopyFromScreen(s.PointToScreen(New Point(2, RowRect(s, row).Top + 2)), Point.Empty, New Size(1, 1))
+                                                Return bmp.GetPixel(0, 0).ToArgb()
+                                            End Using
+                                        End Function
+        Assert.Equal(Color.FromArgb(0, 114, 198).ToArgb(), pixel())
+        Find(Of CheckBox)(f, "checkBoxUDTitle").Focus()
+        Assert.Equal(Color.FromArgb(220, 220, 220).ToArgb(), pixel())
+        s.Focus()
+        Assert.Equal(Color.FromArgb(0, 114, 198).ToArgb(), pixel())
+    End Sub
+
+    <Fact>
     Public Sub J5_EveryRowEveryPaintWithItsHotRegions()
         Dim order As New List(Of String)
         Dim nodes As New List(Of UserDrawnNodeEventArgs)

@@ -89,6 +89,17 @@ Namespace Dbi.WinControl.Schedule
             _repaint.Start()
         End Sub
 
+        ''' <summary>The selected rows take their focused or inactive colours at once.</summary>
+        Protected Overrides Sub OnGotFocus(e As EventArgs)
+            MyBase.OnGotFocus(e)
+            Invalidate()
+        End Sub
+
+        Protected Overrides Sub OnLostFocus(e As EventArgs)
+            MyBase.OnLostFocus(e)
+            Invalidate()
+        End Sub
+
         ''' <summary>What the view showed at the last look (see Shown).</summary>
         Private _shown As String
 
