@@ -56,18 +56,29 @@ Public Class Report012Tests
         Return pages
     End Function
 
-    ''' <summary>The printed pages, whether each holds its "Page n" footer, and whether the first is landscape (pdftotext's word boxes).</summary>
-    Private Shared Sub AssertFootersOnThePage(pdf As FileInfo, landscape As Boolean)
-        Dim run As New ProcessStartInfo("pdftotext", "-bbox """ & pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Dim words As String
+    ''' <summary>What a poppler tool prints of a PDF.</summary>
+    Private Shared Function Poppler(tool As String, args As String) As String
+        Dim run As New ProcessStartInfo(tool, args) With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Using p As Process = Process.Start(run)
-            words = p.StandardOutput.ReadToEnd()
+            Poppler = p.StandardOutput.ReadToEnd()
             p.WaitForExit()
         End Using
-        Dim pages = Text.RegularExpressions.Regex.Matches(words, "<page width=""([\d.]+)"" height=""([\d.]+)""")
+    End Function
+
+    ''' <summary>The printed pages, whether each holds its "Page n" footer (pdftotext's word boxes), and whether each is landscape as it shows, turned by its rotation (pdfinfo).</summary>
+    Private Shared Sub AssertFootersOnThePage(pdf As FileInfo, landscape As Boolean)
+        Dim words As String = Poppler("pdftotext", "-bbox """ & pdf.FullName & """ -")
+        Dim pages = Text.RegularExpressions.Regex.Matches(words, "<page ")
         Assert.True(pages.Count > 0)
         Assert.Equal(pages.Count, Text.RegularExpressions.Regex.Matches(words, ">Page<").Count)
-        Assert.Equal(landscape, CDbl(pages(0).Groups(1).Value) > CDbl(pages(0).Groups(2).Value))
+        Dim info As String = Poppler("pdfinfo", "-f 1 -l " & pages.Count & " """ & pdf.FullName & """")
+        Dim sizes = Text.RegularExpressions.Regex.Matches(info, "size:\s+([\d.]+) x ([\d.]+)")
+        Dim turns = Text.RegularExpressions.Regex.Matches(info, "rot:\s+(\d+)")
+        Assert.Equal(pages.Count, sizes.Count)
+        For i As Integer = 0 To sizes.Count - 1
+            Dim wide As Boolean = CDbl(sizes(i).Groups(1).Value) > CDbl(sizes(i).Groups(2).Value)
+            Assert.Equal(landscape, wide Xor CInt(turns(i).Groups(1).Value) Mod 180 = 90)
+        Next
     End Sub
 
     <Fact>

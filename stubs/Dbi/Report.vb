@@ -93,15 +93,15 @@ Namespace Dbi.WinControl.Schedule
                                            ListBackColor = saved(0) : ListForeColor = saved(1) : RulerBackColor = saved(2) : RulerForeColor = saved(3)
                                            x = SchedLeft
                                            page = 0
+                                           ' Landscape goes to Mono as a sheet turned round: its preview draws a landscape
+                                           ' layout on a portrait sheet, and it hands the printer a landscape option that
+                                           ' turns every page after the first.
+                                           Dim sheet As PageSettings = doc.DefaultPageSettings
+                                           If Not sheet.Landscape Then Return
+                                           sheet.PaperSize = New PaperSize(sheet.PaperSize.PaperName, sheet.PaperSize.Height, sheet.PaperSize.Width)
+                                           sheet.Landscape = False
                                        End Sub
             AddHandler doc.EndPrint, Sub() image?.Dispose()
-            ' Mono's preview draws a landscape layout on a portrait sheet: it gets a sheet turned round.
-            AddHandler doc.QueryPageSettings, Sub(sender As Object, e As QueryPageSettingsEventArgs)
-                                                  If Not e.PageSettings.Landscape OrElse Not doc.PrintController.IsPreview Then Return
-                                                  Dim paper As PaperSize = e.PageSettings.PaperSize
-                                                  e.PageSettings.PaperSize = New PaperSize(paper.PaperName, paper.Height, paper.Width)
-                                                  e.PageSettings.Landscape = False
-                                              End Sub
             AddHandler doc.PrintPage, Sub(sender As Object, e As PrintPageEventArgs)
                                           page += 1
                                           ' On a printer Mono places text and images in points and rectangles in
