@@ -161,4 +161,17 @@ Public Class Paint014To022Tests
             Assert.Equal(Dbi.enumFillType.LeftToRight, s.TitleFillType)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub P022_J2_ZuneSchedulePaneJoinsTheStripedList()
+        Using f = Open(Of dbiScheduleStyling.Form1)()
+            Dim s = Schedule(f)
+            Check(f, "radioButton4")
+            Dim even = RowRect(s, s.Items(2)), odd = RowRect(s, s.Items(3))
+            Using img As Bitmap = s.RenderImage(False, False, 0)
+                Assert.Equal({Color.FromArgb(60, 60, 60).ToArgb(), Color.FromArgb(47, 47, 47).ToArgb()}, {img.GetPixel(s.SchedLeft - 20, even.Top + 3).ToArgb(), img.GetPixel(s.SchedLeft - 20, odd.Top + 3).ToArgb()})
+                Assert.Equal({Color.FromArgb(47, 47, 47).ToArgb(), Color.FromArgb(47, 47, 47).ToArgb()}, {img.GetPixel(s.SchedLeft + 5, even.Top + 3).ToArgb(), img.GetPixel(s.SchedLeft + 5, odd.Top + 3).ToArgb()})
+            End Using
+        End Using
+    End Sub
 End Class

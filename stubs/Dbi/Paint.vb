@@ -389,13 +389,13 @@ Namespace Dbi.WinControl.Schedule
 
         ' ---- schedule area ----
 
-        ''' <summary>A row's band colour in one schedule: selected, header, alternate or the schedule's own.</summary>
+        ''' <summary>A row's band colour in one schedule: selected, header, the schedule's alternate colours while its AlternateColor is on (the control's alternates the list) or its own.</summary>
         Friend Function BandColor(s As dbiScheduleObject, node As dbiNodeItem, index As Integer) As Color
             If node.Selected AndAlso Not s.SelectedBackColor.IsEmpty Then Return s.SelectedBackColor
             If node.Header AndAlso Not s.HeaderColor.IsEmpty Then Return s.HeaderColor
             Dim back As Color = TryCast(node, dbiScheduleItem)?.BackColor
             If Not back.IsEmpty Then Return back
-            If s.AlternateColor OrElse AlternateColor Then
+            If s.AlternateColor Then
                 Return If(index Mod 2 = 0, If(s.AltColorEven.IsEmpty, SchedAltColorEven, s.AltColorEven), If(s.AltColorOdd.IsEmpty, SchedAltColorOdd, s.AltColorOdd))
             End If
             Return s.BackColor
