@@ -197,4 +197,16 @@ Public Class TimeScaleTests
             Assert.Equal(s.ListFont.Height + 20, s.RowHeight(s.Items(0)))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub P022_J1_FourWholeWeeksThroughTheLastSunday()
+        Using f = Open(Of dbiScheduleStyling.Form1)()
+            Dim s = Schedule(f)
+            Dim o = s.Schedules(0)
+            s.SchedScrollValue = Integer.MaxValue
+            Dim last = Labels(s).Last()
+            Assert.Equal(s.LabelOf(o, o.End).Item2, last.Text)
+            Assert.Equal(28 * s.DistanceOf(o), s.Segments()(0).Item3)
+        End Using
+    End Sub
 End Class

@@ -81,7 +81,7 @@ Namespace Dbi.WinControl.Schedule
         Friend Function HitGuide(x As Integer) As Tuple(Of dbiScheduleObject, dbiGuideLine)
             For Each seg In Segments()
                 For Each line As dbiGuideLine In seg.Item1.GuideLines
-                    If line.LineTime >= seg.Item1.Start AndAlso line.LineTime <= seg.Item1.End AndAlso Math.Abs(SegX(seg, line.LineTime) - x) <= 3 Then Return Tuple.Create(seg.Item1, line)
+                    If line.LineTime >= seg.Item1.Start AndAlso line.LineTime <= EndOf(seg.Item1) AndAlso Math.Abs(SegX(seg, line.LineTime) - x) <= 3 Then Return Tuple.Create(seg.Item1, line)
                 Next
             Next
             Return Nothing
@@ -99,7 +99,7 @@ Namespace Dbi.WinControl.Schedule
         ''' </summary>
         Friend Function Snap(t As Date) As Date
             Dim x As Integer? = XOf(t)
-            Dim seg = Segments().FirstOrDefault(Function(sg) t >= sg.Item1.Start AndAlso t <= sg.Item1.End)
+            Dim seg = Segments().FirstOrDefault(Function(sg) t >= sg.Item1.Start AndAlso t <= EndOf(sg.Item1))
             If Not x.HasValue OrElse seg Is Nothing Then Return t
             Dim s As dbiScheduleObject = seg.Item1
             If SnapToGuideLines Then
@@ -121,7 +121,7 @@ Namespace Dbi.WinControl.Schedule
 
         ''' <summary>The schedule holding a time (for ClosedSchedules).</summary>
         Private Function ScheduleAt(t As Date) As dbiScheduleObject
-            Return Segments().Select(Function(sg) sg.Item1).FirstOrDefault(Function(s) t >= s.Start AndAlso t <= s.End)
+            Return Segments().Select(Function(sg) sg.Item1).FirstOrDefault(Function(s) t >= s.Start AndAlso t <= EndOf(s))
         End Function
 
         ' ---- press ----
@@ -272,7 +272,7 @@ Namespace Dbi.WinControl.Schedule
                     If s IsNot Nothing Then
                         Dim length As TimeSpan = g.NewEnd - g.NewStart
                         If g.NewStart < s.Start Then g.NewStart = s.Start : If _drag = DragKind.Move Then g.NewEnd = g.NewStart + length
-                        If g.NewEnd > s.End Then g.NewEnd = s.End : If _drag = DragKind.Move Then g.NewStart = g.NewEnd - length
+                        If g.NewEnd > EndOf(s) Then g.NewEnd = EndOf(s) : If _drag = DragKind.Move Then g.NewStart = g.NewEnd - length
                     End If
                 End If
                 If AlignmentLines Then Align(g)

@@ -309,9 +309,9 @@ Namespace Dbi.WinControl.Schedule
                     RaiseEvent UserDrawnRuler(Me, New UserDrawnRulerEventArgs With {.Graphics = g, .Rect = block, .FirstDraw = True})
                     ' the date band: one segment a day, week or month
                     Dim t As Date = s.Start
-                    While t < s.End
+                    While t < EndOf(s)
                         Dim [next] As Date = NextSegment(s, t)
-                        If [next] > s.End Then [next] = s.End
+                        If [next] > EndOf(s) Then [next] = EndOf(s)
                         Dim r As New Rectangle(SegX(seg, t), top, SegX(seg, [next]) - SegX(seg, t), half)
                         If r.Right >= SchedLeft AndAlso r.Left <= SchedRight Then
                             Dim text As String = t.ToString(If(s.DateFormat, DateFormat), Culture)
@@ -335,9 +335,9 @@ Namespace Dbi.WinControl.Schedule
                     ' the value labels with their divisions
                     Dim font As Font = If(s.RulerFont, RulerFont)
                     t = s.Start
-                    While t < s.End
+                    While t < EndOf(s)
                         Dim [next] As Date = NextLabel(s, t)
-                        If [next] > s.End Then [next] = s.End
+                        If [next] > EndOf(s) Then [next] = EndOf(s)
                         Dim x1 As Integer = SegX(seg, t), x2 As Integer = SegX(seg, [next])
                         If x1 > SchedRight Then Exit While
                         If x2 >= SchedLeft Then
@@ -425,8 +425,8 @@ Namespace Dbi.WinControl.Schedule
             End If
             Dim inset As Integer = If(custom Is Nothing, 0, custom.VertOffset)
             For Each span In spans
-                If span.Item2 < s.Start OrElse span.Item1 > s.End Then Continue For
-                Dim x1 As Integer = SegX(seg, If(span.Item1 < s.Start, s.Start, span.Item1)), x2 As Integer = SegX(seg, If(span.Item2 > s.End, s.End, span.Item2))
+                If span.Item2 < s.Start OrElse span.Item1 > EndOf(s) Then Continue For
+                Dim x1 As Integer = SegX(seg, If(span.Item1 < s.Start, s.Start, span.Item1)), x2 As Integer = SegX(seg, If(span.Item2 > EndOf(s), EndOf(s), span.Item2))
                 Dim top As Integer = row.Top + Math.Max(0, inset), bottom As Integer = row.Bottom + Math.Min(0, inset)
                 result.Add(New Rectangle(x1, top, Math.Max(1, x2 - x1), Math.Max(1, bottom - top)))
             Next
@@ -447,7 +447,7 @@ Namespace Dbi.WinControl.Schedule
                     Fill(g, BandColor(s, row.Key, index), band)
                     If Not s.WeekendColor.IsEmpty Then
                         For Each day As Date In Days(s.Start, s.End)
-                            If WeekendDays.Contains(day.DayOfWeek) Then Fill(g, s.WeekendColor, New Rectangle(SegX(seg, If(day < s.Start, s.Start, day)), r.Top, SegX(seg, If(day.AddDays(1) > s.End, s.End, day.AddDays(1))) - SegX(seg, If(day < s.Start, s.Start, day)), r.Height))
+                            If WeekendDays.Contains(day.DayOfWeek) Then Fill(g, s.WeekendColor, New Rectangle(SegX(seg, If(day < s.Start, s.Start, day)), r.Top, SegX(seg, If(day.AddDays(1) > EndOf(s), EndOf(s), day.AddDays(1))) - SegX(seg, If(day < s.Start, s.Start, day)), r.Height))
                         Next
                     End If
                     Dim areas As IEnumerable(Of PIM.CustomArea) = CustomAreas
@@ -499,7 +499,7 @@ Namespace Dbi.WinControl.Schedule
 
         ''' <summary>The schedule that holds a bar's start (for its per-schedule display options).</summary>
         Friend Function ScheduleOf(bar As dbiTimeBarItem) As dbiScheduleObject
-            Return Segments().Select(Function(sg) sg.Item1).FirstOrDefault(Function(s) bar.Start <= s.End AndAlso bar.End >= s.Start)
+            Return Segments().Select(Function(sg) sg.Item1).FirstOrDefault(Function(s) bar.Start <= EndOf(s) AndAlso bar.End >= s.Start)
         End Function
 
         ''' <summary>Background images, time lines, major time lines and the current-time line over the rows.</summary>
@@ -517,7 +517,7 @@ Namespace Dbi.WinControl.Schedule
                 If s.DisplayTimeLines OrElse s.MajorTimeLine Then
                     Using p As New Pen(If(TimeLineColor.IsEmpty, Color.Gray, TimeLineColor)) With {.DashStyle = If(s.MajorTimeLine, DashStyle.Solid, DashStyle.Dot)}
                         Dim t As Date = s.Start
-                        While t < s.End
+                        While t < EndOf(s)
                             Dim x As Integer = SegX(seg, t)
                             If x > clip.Right Then Exit While
                             g.DrawLine(p, x, clip.Top, x, clip.Bottom)
@@ -539,7 +539,7 @@ Namespace Dbi.WinControl.Schedule
         Private Sub PaintGuideLines(g As Graphics, segs As List(Of Tuple(Of dbiScheduleObject, Integer, Integer)), clip As Rectangle)
             For Each seg In segs
                 For Each line As dbiGuideLine In seg.Item1.GuideLines
-                    If line.LineTime < seg.Item1.Start OrElse line.LineTime > seg.Item1.End Then Continue For
+                    If line.LineTime < seg.Item1.Start OrElse line.LineTime > EndOf(seg.Item1) Then Continue For
                     Dim x As Integer = SegX(seg, line.LineTime)
                     Using p As New Pen(If(line Is _dragGuide, GuideSelectColor, If(line.LineColor.IsEmpty, GuideLineColor, line.LineColor)), Math.Max(1, line.Width))
                         g.DrawLine(p, x, clip.Top, x, clip.Bottom)
@@ -554,7 +554,7 @@ Namespace Dbi.WinControl.Schedule
             g.SetClip(New Rectangle(SchedLeft, TopBand, Math.Max(0, SchedRight - SchedLeft), RowsTop - TopBand))
             For Each seg In Segments()
                 For Each line As dbiGuideLine In seg.Item1.GuideLines
-                    If line.LineTime < seg.Item1.Start OrElse line.LineTime > seg.Item1.End OrElse line.ImageIndex < 0 OrElse line.ImageIndex >= GuideImages.Images.Count Then Continue For
+                    If line.LineTime < seg.Item1.Start OrElse line.LineTime > EndOf(seg.Item1) OrElse line.ImageIndex < 0 OrElse line.ImageIndex >= GuideImages.Images.Count Then Continue For
                     g.DrawImage(GuideImages.Images(line.ImageIndex), SegX(seg, line.LineTime) - GuideImages.ImageSize.Width \ 2, RowsTop - GuideImages.ImageSize.Height)
                 Next
             Next

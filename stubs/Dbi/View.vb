@@ -307,13 +307,18 @@ Namespace Dbi.WinControl.Schedule
             End Select
         End Function
 
+        ''' <summary>Where a schedule's range ends on screen: on a scale whose cell is a whole day it runs through the End day.</summary>
+        Friend Shared Function EndOf(s As dbiScheduleObject) As Date
+            Return If(CellOf(s).TotalDays >= 1, s.End.Date.AddDays(1), s.End)
+        End Function
+
         ''' <summary>The schedules shown, each with its left edge and width in unscrolled pixels.</summary>
         Friend Function Segments() As List(Of Tuple(Of dbiScheduleObject, Integer, Integer))
             Dim result As New List(Of Tuple(Of dbiScheduleObject, Integer, Integer))
             Dim x As Integer = 0
             For Each s As dbiScheduleObject In Schedules
                 If Not s.Visible OrElse s.End <= s.Start Then Continue For
-                Dim w As Integer = CInt((s.End - s.Start).Ticks / CellOf(s).Ticks * DistanceOf(s))
+                Dim w As Integer = CInt((EndOf(s) - s.Start).Ticks / CellOf(s).Ticks * DistanceOf(s))
                 result.Add(Tuple.Create(s, x, w))
                 x += w
             Next
@@ -323,7 +328,7 @@ Namespace Dbi.WinControl.Schedule
         ''' <summary>The x of a time on screen in the first schedule that holds it, or Nothing.</summary>
         Friend Function XOf(t As Date) As Integer?
             For Each seg In Segments()
-                If t >= seg.Item1.Start AndAlso t <= seg.Item1.End Then Return SegX(seg, t)
+                If t >= seg.Item1.Start AndAlso t <= EndOf(seg.Item1) Then Return SegX(seg, t)
             Next
             Return Nothing
         End Function
@@ -337,9 +342,9 @@ Namespace Dbi.WinControl.Schedule
         Friend Function BarRect(bar As dbiTimeBarItem, row As Rectangle) As Rectangle
             For Each seg In Segments()
                 Dim s As dbiScheduleObject = seg.Item1
-                If bar.End < s.Start OrElse bar.Start > s.End Then Continue For
+                If bar.End < s.Start OrElse bar.Start > EndOf(s) Then Continue For
                 Dim x1 As Integer = SegX(seg, If(bar.Start < s.Start, s.Start, bar.Start))
-                Dim x2 As Integer = SegX(seg, If(bar.End > s.End, s.End, bar.End))
+                Dim x2 As Integer = SegX(seg, If(bar.End > EndOf(s), EndOf(s), bar.End))
                 Dim lineH As Integer = row.Height
                 Dim pad As Integer = Math.Max(2, lineH \ 6)
                 Return New Rectangle(x1, row.Top + pad, Math.Max(x2 - x1, 1), lineH - 2 * pad)
@@ -363,7 +368,7 @@ Namespace Dbi.WinControl.Schedule
             If seg Is Nothing Then seg = segs(0)
             Dim s As dbiScheduleObject = seg.Item1
             Dim t As Date = s.Start.AddTicks(CLng((px - seg.Item2) / DistanceOf(s) * CellOf(s).Ticks))
-            Return If(t > s.End, s.End, If(t < s.Start, s.Start, t))
+            Return If(t > EndOf(s), EndOf(s), If(t < s.Start, s.Start, t))
         End Function
 
         ''' <summary>The bars under a point, topmost first.</summary>
