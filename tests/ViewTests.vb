@@ -34,6 +34,28 @@ Public Class ViewTests
     End Sub
 
     <Fact>
+    Public Sub P002_J1_NotesHeaderTextThenItsImage()
+        Using f = Open(Of dbiScheduleListFeatures.Form1)()
+            Dim s = Schedule(f)
+            Dim notes As Integer = s.Columns.Count - 1
+            Dim y As Integer = s.TopBand + If(s.DisplayTitle, s.TitleHeight, 0)
+            Dim text As New List(Of Integer), image As New List(Of Integer)
+            Using shown = Painted(s)
+                For x As Integer = s.ColumnLeft(notes) + 2 To s.ColumnLeft(notes) + s.ColumnWidth(notes) - 2
+                    For dy As Integer = 2 To s.HeaderLineHeight - 3
+                        Dim c As Color = shown.GetPixel(x, y + dy)
+                        If c.GetBrightness() < 0.4 Then text.Add(x)
+                        If c.ToArgb() = Color.White.ToArgb() Then image.Add(x)
+                    Next
+                Next
+            End Using
+            Assert.NotEmpty(text)
+            Assert.NotEmpty(image)
+            Assert.True(text.Max() < image.Min())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub P002_J5_FlatCheckBoxesFollowTheBox()
         Using f = Open(Of dbiScheduleListFeatures.Form1)()
             Dim s = Schedule(f)

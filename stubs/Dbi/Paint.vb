@@ -141,7 +141,17 @@ Namespace Dbi.WinControl.Schedule
                 If i = _headerDown Then Fill(g, HeaderDownColor, r) Else If i = _headerOver Then Fill(g, HeaderOverColor, r)
                 Dim e As New UserDrawnColumnHeaderEventArgs With {.Graphics = g, .Rect = r, .ColumnIndex = i, .ColumnItem = col, .PaintHeader = True}
                 RaiseEvent UserDrawnColumnHeader(Me, e)
-                If e.PaintHeader Then
+                Dim beside As Boolean = HeaderTextImageRelation = TextImageRelation.TextBeforeImage OrElse HeaderTextImageRelation = TextImageRelation.ImageBeforeText
+                If e.PaintHeader AndAlso beside AndAlso col.Text <> "" AndAlso ImageList IsNot Nothing AndAlso col.ImageIndex >= 0 AndAlso col.ImageIndex < ImageList.Images.Count Then
+                    ' text and image side by side in HeaderTextImageRelation's order, the pair placed by TextAlign
+                    Dim iw As Integer = ImageList.Images(col.ImageIndex).Width + 4
+                    Dim tw As Integer = Math.Min(CInt(Math.Ceiling(g.MeasureString(col.Text, HeaderFont).Width)), Math.Max(0, r.Width - 4 - iw))
+                    Dim spare As Integer = r.Width - 4 - tw - iw
+                    Dim pair As New Rectangle(r.Left + 2 + If(col.TextAlign = enumAlignment.MiddleRight, spare, If(col.TextAlign = enumAlignment.MiddleCenter, spare \ 2, 0)), r.Top, tw + iw, r.Height)
+                    Dim textFirst As Boolean = HeaderTextImageRelation = TextImageRelation.TextBeforeImage
+                    DrawImage(g, col.ImageIndex, pair, If(textFirst, enumAlignment.MiddleRight, enumAlignment.MiddleLeft))
+                    DrawText(g, col.Text, HeaderFont, HeaderForeColor, New Rectangle(If(textFirst, pair.Left, pair.Left + iw), r.Top, tw, r.Height), StringAlignment.Near, True)
+                ElseIf e.PaintHeader Then
                     DrawImage(g, col.ImageIndex, r, col.ImageAlign)
                     DrawText(g, col.Text, HeaderFont, HeaderForeColor, New Rectangle(r.Left + 2, r.Top, r.Width - 4, r.Height), Align(col.TextAlign), True)
                 End If
