@@ -1,6 +1,9 @@
 Imports Dbi.WinControl.Schedule
 Public Class Form1
 
+    ' Shared by every overridden tool tip so that only one font handle exists.
+    Private ReadOnly tipFont As New Font("Times New Roman", 12, FontStyle.Regular)
+
     ''' <summary>
     ''' Runs once when the form opens and builds the grid's data: one schedule object that sets the
     ''' visible time range, then twenty resources. TipsOnCreateBar is switched on here because
@@ -118,7 +121,7 @@ Public Class Form1
             e.BorderColor = Color.FromArgb(255, 0, 114, 198)
             e.BorderType = Dbi.enumBorderType.raised
             e.ForeColor = Color.FromArgb(255, 0, 114, 198)
-            e.Font = New Font("Times New Roman", 12, FontStyle.Regular)
+            e.Font = tipFont
             e.Text = "Overriden Tool Tip"
         End If
     End Sub
