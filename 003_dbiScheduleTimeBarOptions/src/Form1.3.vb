@@ -482,9 +482,10 @@ Partial Public Class Form1
             If e.DateTime.Minute >= 10 Then
                 ' Minutes of 10 or more are shown as they are, for example 15:30 gives "3:30 pm".
                 e.Text = s & ":" & e.DateTime.Minute.ToString & t
+                e.ForeColor = Color.Black
             Else
                 ' Single-digit minutes get a leading zero, for example 9:05 gives "9:05 am";
-                ' ForeColor is set only on this path.
+                ' ForeColor is set the same on both paths.
                 e.Text = s & ":0" & e.DateTime.Minute.ToString & t
                 e.ForeColor = Color.Black
             End If
