@@ -49,14 +49,14 @@ Public Class TimeScaleTests
     End Sub
 
     <Fact>
-    Public Sub P005_J4_SetViewFitsNineToFour()
+    Public Sub P005_J4_SetViewFitsNineToFive()
         Using f = Open(Of dbiScheduleZoomInOut.Form1)()
             Dim s = Schedule(f)
             Click(f, "buttonSetTheView")
-            Assert.Equal((s.SchedRight - s.SchedLeft) \ 7, s.TimeDistance)
+            Assert.Equal((s.SchedRight - s.SchedLeft) \ 8, s.TimeDistance)
             Assert.Equal(s.TimeDistance.ToString(), Find(Of Label)(f, "lblTime").Text)
             Assert.Equal(s.SchedLeft, s.XOf(Date.Today.AddHours(9)).Value)
-            Assert.InRange(s.XOf(Date.Today.AddHours(16)).Value, s.SchedRight - 7, s.SchedRight)
+            Assert.InRange(s.XOf(Date.Today.AddHours(17)).Value, s.SchedRight - 8, s.SchedRight)
         End Using
     End Sub
 

@@ -152,9 +152,9 @@ Public Class Form1
         ' day.
         Dim dSchedStart As DateTime = dbiSchedule1.Schedules(0).Start
 
-        ' Requests a view from 09:00 to 16:00. The control picks its own TimeDistance to fit that
+        ' Requests a view from 09:00 to 17:00. The control picks its own TimeDistance to fit that
         ' span, and the result may be a value that is not in m_colDistances.
-        dbiSchedule1.SetView(dSchedStart.Date.AddHours(9), dSchedStart.Date.AddHours(16), 0)
+        dbiSchedule1.SetView(dSchedStart.Date.AddHours(9), dSchedStart.Date.AddHours(17), 0)
 
         'Set the time distance label 
         lblTime.Text = dbiSchedule1.TimeDistance.ToString
