@@ -182,9 +182,9 @@ Public Class Form1
         'Get to the beginning of that week (start with Monday).
         '  Start with sunday, as a special case.
         Do While day.DayOfWeek = DayOfWeek.Sunday
-            ' A Sunday moves forward one day to the next Monday, which also ends this loop and
-            ' skips the loop below.
-            day = dateInWeek.AddDays(1)
+            ' A Sunday moves back six days to the Monday that starts its week, which also ends this
+            ' loop and skips the loop below.
+            day = dateInWeek.AddDays(-6)
         Loop
         ' Any other day steps back to Monday. For example, a Wednesday takes two steps back, and a
         ' Monday is returned unchanged.
