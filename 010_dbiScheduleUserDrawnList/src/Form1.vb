@@ -214,7 +214,9 @@ Public Class Form1
 				rectClip1 = New System.Drawing.Rectangle(rectClip1.X, CInt(e.Rect.Y + (e.Rect.Height / 4)), _
 				   percent1, CInt(e.Rect.Height / 2))
 
-				e.Graphics.FillRectangle(New SolidBrush(Me.dbiSchedule1.RulerSelectColor), rectClip1)
+				Using selBrush As New SolidBrush(Me.dbiSchedule1.RulerSelectColor)
+					e.Graphics.FillRectangle(selBrush, rectClip1)
+				End Using
 
 				Dim tSize As System.Drawing.SizeF
 				tSize = e.Graphics.MeasureString(e.NodeItem.GetCellText(e.ColumnIndex), CType(Me.dbiSchedule1.ListFont, System.Drawing.Font))
@@ -229,10 +231,13 @@ Public Class Form1
 					rectF.X = e.Rect.X
 				End If
 
-				e.Graphics.DrawString(e.NodeItem.GetCellText(e.ColumnIndex), CType(Me.dbiSchedule1.ListFont, System.Drawing.Font), sBrush, rectF, New System.Drawing.StringFormat(System.Drawing.StringFormatFlags.NoWrap))
-				pen = New System.Drawing.Pen(Me.dbiSchedule1.TitleBackColor)
-
-				e.Graphics.DrawRectangle(New System.Drawing.Pen(sBrush), rect)
+				Using sfCell As New System.Drawing.StringFormat(System.Drawing.StringFormatFlags.NoWrap)
+					e.Graphics.DrawString(e.NodeItem.GetCellText(e.ColumnIndex), CType(Me.dbiSchedule1.ListFont, System.Drawing.Font), sBrush, rectF, sfCell)
+				End Using
+				pen = New System.Drawing.Pen(sBrush)
+				e.Graphics.DrawRectangle(pen, rect)
+				pen.Dispose()
+				sBrush.Dispose()
 
 			End If
 
@@ -260,15 +265,19 @@ Public Class Form1
 				' pixels tall.
 				rectClip2 = CType(New System.Drawing.Rectangle(CInt(e.Rect.X + (e.ColumnItem.Width / 4)), CInt(e.Rect.Y + (e.Rect.Height / 3)), CInt(e.ColumnItem.Width / 2), 14), System.Drawing.Rectangle)
 
-				e.Graphics.FillRectangle(New SolidBrush(Me.dbiSchedule1.RulerSelectColor), rectClip2)
+				Using selBrush As New SolidBrush(Me.dbiSchedule1.RulerSelectColor)
+					e.Graphics.FillRectangle(selBrush, rectClip2)
+				End Using
 
-				tSize = e.Graphics.MeasureString("%", CType(New System.Drawing.Font("Calibri", 8), System.Drawing.Font))
+				Using pctFont As New System.Drawing.Font("Calibri", 8)
+				tSize = e.Graphics.MeasureString("%", pctFont)
 				rect = CType(New System.Drawing.Rectangle(CInt((e.Rect.X + (e.Rect.Width / 2)) - (tSize.Width / 2)), CInt(e.Rect.Y + (e.Rect.Height / 3) + 15 - 15), CInt(tSize.Width), rectClip2.Height - 2), System.Drawing.Rectangle)
 
 				' The "%" sign is drawn only if its measured width fits inside the bar.
 				If rect.Width <= rectClip2.Width Then
-					e.Graphics.DrawString("%", CType(New System.Drawing.Font("Calibri", 8), System.Drawing.Font), System.Drawing.Brushes.Black, rect)
+					e.Graphics.DrawString("%", pctFont, System.Drawing.Brushes.Black, rect)
 				End If
+				End Using
 
 				e.Graphics.DrawRectangle(Pens.Black, New Rectangle(CInt(e.Rect.X + (e.ColumnItem.Width / 4)), CInt(e.Rect.Y + (e.Rect.Height / 3) + 16 - 16), CInt(e.ColumnItem.Width / 2), 14))
 
@@ -303,6 +312,7 @@ Public Class Form1
 				e.Graphics.DrawImage(bmp, New System.Drawing.Rectangle(e.Rect.X + 5, e.Rect.Y + 1, bmp.Width, bmp.Height), 0, 0, bmp.Width, bmp.Height, GraphicsUnit.Pixel, iAttr)
 
 				bmp.Dispose()
+				iAttr.Dispose()
 			End If
 
 			' Default title painting is suppressed whether or not the image was found.
@@ -349,6 +359,11 @@ Public Class Form1
 			e.Graphics.DrawString(str4, font, grayBrush, PTu)
 			e.Graphics.DrawString(str2, font2, whiteBrush, PTLogistics)
 
+			font.Dispose()
+			font2.Dispose()
+			grayBrush.Dispose()
+			whiteBrush.Dispose()
+
 			stream = Nothing
 			bmp = Nothing
 
@@ -379,6 +394,7 @@ Public Class Form1
 				e.Graphics.DrawImage(bmp, rectBMP, 0, 0, bmp.Width, bmp.Height, GraphicsUnit.Pixel, iAttr)
 
 				bmp.Dispose()
+				iAttr.Dispose()
 
 			End If
 
