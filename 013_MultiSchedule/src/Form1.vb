@@ -330,8 +330,9 @@ Public Class Form1
         Else
             CurTimeBar = Nothing
         End If
-        If e.Button = System.Windows.Forms.MouseButtons.Right Then
+        If e.Button = System.Windows.Forms.MouseButtons.Right AndAlso CurTimeBar IsNot Nothing Then
             ' Colours the source bar red while it is being dragged.
+            Dim origBackColor As Color = CurTimeBar.BackColor
             CurTimeBar.BackColor = Color.Red
             isDragDrop = True
             Dim drawpen As New Pen(DbiSchedule1.BarSelectBackColor, 4)
@@ -344,13 +345,23 @@ Public Class Form1
             Dim drawbitmap As New Bitmap((tbBarWidth * 2) + 10, 60)
             Dim drawGraphics As Graphics = Graphics.FromImage(drawbitmap)
             drawGraphics.DrawRectangle(drawpen, tbBarWidth, 15, tbBarWidth, 30)
-            Dim cimage As New Icon(Icon.FromHandle(drawbitmap.GetHicon), 200, 100)
+            drawGraphics.Dispose()
+            drawpen.Dispose()
+            Dim srcIcon As Icon = Icon.FromHandle(drawbitmap.GetHicon)
+            Dim cimage As New Icon(srcIcon, 200, 100)
+            srcIcon.Dispose()
+            drawbitmap.Dispose()
             curDragCursor = New Cursor(cimage.Handle)
 
             ' DoDragDrop blocks until the drop or the cancel, and BeforeTimeBarDrop runs
             ' inside it. isDragDrop is cleared only once the call returns.
             DbiSchedule1.DoDragDrop(CurTimeBar, DragDropEffects.Move)
             isDragDrop = False
+            CurTimeBar.BackColor = origBackColor
+            Cursor.Current = Cursors.Default
+            curDragCursor.Dispose()
+            curDragCursor = Nothing
+            cimage.Dispose()
         End If
     End Sub
 
@@ -371,7 +382,7 @@ Public Class Form1
         ' While a new bar is being drawn, curItem keeps the row where the press began.
         If Not inNewMultiSchedTimeBarMode Then curItem = e.ScheduleItem
         If e.BarIndex >= 0 Then
-            CurTimeBar = e.TimeBarItem
+            If Not isDragDrop Then CurTimeBar = e.TimeBarItem
         Else
             ' Over empty space CurTimeBar is cleared, but not during a drag, because the drop
             ' handler still needs the source bar.
@@ -472,6 +483,9 @@ Public Class Form1
             Dim boundaryRectangle As New Rectangle(Math.Min(curStartX, e.X), curStartY, Math.Max(1, Math.Abs(e.X - curStartX)), DbiSchedule1.ItemHeightOffset + 10)
             Dim InterpBrush As New System.Drawing.Drawing2D.LinearGradientBrush(boundaryRectangle, Color.LightSteelBlue, Color.Blue, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
             drawGraphics.FillRectangle(InterpBrush, boundaryRectangle)
+            InterpBrush.Dispose()
+            drawGraphics.Dispose()
+            drawpen.Dispose()
         End If
         ' Auto-scrolls during a left-button drag only while bars are free to leave their own
         ' day.
