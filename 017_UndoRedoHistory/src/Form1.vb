@@ -202,6 +202,7 @@ Public Class Form1
         ' The control's history and the list are cleared together, so the list keeps matching
         ' UndoHistory.
         ListBoxUndoHistory.Items.Clear()
+        ButtonUndo.Enabled = False
     End Sub
 
 #End Region
@@ -232,6 +233,7 @@ Public Class Form1
         ' Mirrors the undo Clear handler for the redo side, keeping ListBoxRedoHistory in step
         ' with RedoHistory.
         ListBoxRedoHistory.Items.Clear()
+        ButtonRedo.Enabled = False
     End Sub
 
 #End Region
