@@ -159,6 +159,9 @@ Public Class Paint014To022Tests
             Check(f, "radioButton1")
             Assert.Equal(Color.FromArgb(0, 114, 198).ToArgb(), s.TitleBackColor.ToArgb())
             Assert.Equal(Dbi.enumFillType.LeftToRight, s.TitleFillType)
+            ' Windows 11 shows the inactive selection's text on its background
+            Check(f, "RadioButton5")
+            Assert.True(Math.Abs(s.InactiveForeColor.GetBrightness() - s.InactiveBackColor.GetBrightness()) > 0.5)
         End Using
     End Sub
 

@@ -260,6 +260,7 @@ Public Class Form1
 		dbiSchedule1.TitleBorder = Dbi.enumBorderType.Customize
 
 		dbiSchedule1.HeaderBackColor = Color.FromArgb(220, 220, 220)
+		dbiSchedule1.HeaderBackColorTo = Color.FromArgb(220, 220, 220)
 		dbiSchedule1.HeaderFont = FONT_SMALL
 		dbiSchedule1.HeaderOverColor = Color.FromArgb(235, 235, 235)
 		dbiSchedule1.HeaderFillType = Dbi.enumFillType.LeftToRight
@@ -398,8 +399,8 @@ Public Class Form1
 
 	''' <summary>
 	''' Uses four local colours: clrLightStyle for backgrounds, clrDarkStyle for text and lines,
-	''' clrAccentStyle for hover and selection, and clrBodyFont for the item-header fill and
-	''' inactive text. SetWindows11BlackStyle repeats these same assignments with light and dark
+	''' clrAccentStyle for hover and selection, and clrBodyFont for the item-header fill.
+	''' SetWindows11BlackStyle repeats these same assignments with light and dark
 	''' swapped.
 	''' </summary>
 	Private Sub SetWindows11Style()
@@ -466,7 +467,7 @@ Public Class Form1
 		dbiSchedule1.ListBackColor = clrLightStyle
 		dbiSchedule1.ListForeColor = clrDarkStyle
 		dbiSchedule1.InactiveBackColor = clrLightStyle
-		dbiSchedule1.InactiveForeColor = clrBodyFont
+		dbiSchedule1.InactiveForeColor = clrDarkStyle
 		dbiSchedule1.BodyFont = FONT_SMALL
 		dbiSchedule1.BodyIndent = 32
 		dbiSchedule1.BodyForeColor = clrDarkStyle
