@@ -279,6 +279,7 @@ Public Class Form1
         End While
 
         ' Sets the flag again only after the whole chain has moved.
+        datetimeHold = datetimeHold.Add(timespanDifference)
         boolAutoAdjust = True
 
     End Sub
