@@ -1,4 +1,4 @@
-' Issue 7, parts 001, 003, 008: bars under a person's mouse, with tips and the part's handlers.
+' Parts 001, 003, 008: bars under a person's mouse, with tips and the part's handlers.
 Imports Dbi.WinControl.Schedule
 
 Public Class Bars001To008Tests

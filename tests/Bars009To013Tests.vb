@@ -1,4 +1,4 @@
-' Issue 7, parts 009, 012, 013: bookings made, sized and moved by mouse under the parts' rules, and drag and drop.
+' Parts 009, 012, 013: bookings made, sized and moved by mouse under the parts' rules, and drag and drop.
 Imports System.Reflection
 Imports Dbi.WinControl.Schedule
 

@@ -1,4 +1,4 @@
-' Issues 7, 8 and 10, part 019: the edit modes by mouse, the toolbar, cursors, restrictions and the ruler guide.
+' Part 019: the edit modes by mouse, the toolbar, cursors, restrictions and the ruler guide.
 Imports Dbi.WinControl.Schedule
 
 Public Class EditModes019Tests

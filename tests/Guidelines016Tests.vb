@@ -1,4 +1,4 @@
-' Issues 7 and 10, part 016: guidelines inserted, dragged, edited and removed by mouse, and bars snapping to them.
+' Part 016: guidelines inserted, dragged, edited and removed by mouse, and bars snapping to them.
 Imports Dbi.WinControl.Schedule
 
 Public Class Guidelines016Tests

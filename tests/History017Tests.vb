@@ -1,4 +1,4 @@
-' Issue 8, part 017: each edit made by mouse in each mode lands in the undo history, which the form lists.
+' Part 017: each edit made by mouse in each mode lands in the undo history, which the form lists.
 Imports Dbi.WinControl.Schedule
 
 Public Class History017Tests

@@ -1,4 +1,4 @@
-' Issue 7, part 023: clicking and dragging bars along their link chains.
+' Part 023: clicking and dragging bars along their link chains.
 Imports Dbi.WinControl.Schedule
 
 Public Class Links023Tests

@@ -1,4 +1,4 @@
-' Issue 9: the list under a person's mouse and keys, in parts 002, 004, 006, 010, 015, 018.
+' The list under a person's mouse and keys, in parts 002, 004, 006, 010, 015, 018.
 Imports Dbi.WinControl
 Imports Dbi.WinControl.Schedule
 

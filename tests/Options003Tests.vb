@@ -1,4 +1,4 @@
-' Issue 6, part 003: the time bar options each control on the form switches, as the control applies them.
+' Part 003: the time bar options each control on the form switches, as the control applies them.
 Imports Dbi.WinControl.Schedule
 
 Public Class Options003Tests

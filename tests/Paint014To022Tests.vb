@@ -1,4 +1,4 @@
-' Issue 6, parts 014, 020, 021, 022: ruler events, colour features, scroll bar styles and styles.
+' Parts 014, 020, 021, 022: ruler events, colour features, scroll bar styles and styles.
 Imports Dbi.WinControl.Schedule
 
 Public Class Paint014To022Tests

@@ -1,4 +1,4 @@
-' Issue 12, part 012: print on the PDF printer, preview the pages, write the image.
+' Part 012: print on the PDF printer, preview the pages, write the image.
 Imports System.Drawing.Printing
 Imports System.Diagnostics
 Imports System.IO

@@ -1,4 +1,4 @@
-' Issue 11: zoom, time types, the list guide and 021's own scroll bars, as the control lays time out.
+' Zoom, time types, the list guide and 021's own scroll bars, as the control lays time out.
 Imports System.Reflection
 Imports Dbi.WinControl.Schedule
 

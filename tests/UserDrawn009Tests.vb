@@ -1,4 +1,4 @@
-' Issue 6, part 009: the control's user drawn events while it paints, each box switching one of them.
+' Part 009: the control's user drawn events while it paints, each box switching one of them.
 Imports Dbi.WinControl.Schedule
 
 Public Class UserDrawn009Tests

@@ -1,4 +1,4 @@
-' Issue 6, part 010: the list drawn by the part in the control's user drawn events.
+' Part 010: the list drawn by the part in the control's user drawn events.
 Imports System.Reflection
 Imports Dbi.WinControl
 Imports Dbi.WinControl.Schedule

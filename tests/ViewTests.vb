@@ -1,4 +1,4 @@
-' Issue 5: what the control shows of what it holds, as each part's window gives it.
+' What the control shows of what it holds, as each part's window gives it.
 Imports Dbi.WinControl.Schedule
 
 Public Class ViewTests
