@@ -263,7 +263,7 @@ Public Class Form1
 
 				' The bar is half the column wide, starts a quarter of the way in, and is 14
 				' pixels tall.
-				rectClip2 = CType(New System.Drawing.Rectangle(CInt(e.Rect.X + (e.ColumnItem.Width / 4)), CInt(e.Rect.Y + (e.Rect.Height / 3)), CInt(e.ColumnItem.Width / 2), 14), System.Drawing.Rectangle)
+				rectClip2 = New System.Drawing.Rectangle(CInt(e.Rect.X + (e.ColumnItem.Width / 4)), CInt(e.Rect.Y + (e.Rect.Height / 3)), CInt(e.ColumnItem.Width / 2), 14)
 
 				Using selBrush As New SolidBrush(Me.dbiSchedule1.RulerSelectColor)
 					e.Graphics.FillRectangle(selBrush, rectClip2)
@@ -271,7 +271,7 @@ Public Class Form1
 
 				Using pctFont As New System.Drawing.Font("Calibri", 8)
 				tSize = e.Graphics.MeasureString("%", pctFont)
-				rect = CType(New System.Drawing.Rectangle(CInt((e.Rect.X + (e.Rect.Width / 2)) - (tSize.Width / 2)), CInt(e.Rect.Y + (e.Rect.Height / 3) + 15 - 15), CInt(tSize.Width), rectClip2.Height - 2), System.Drawing.Rectangle)
+				rect = New System.Drawing.Rectangle(CInt((e.Rect.X + (e.Rect.Width / 2)) - (tSize.Width / 2)), CInt(e.Rect.Y + (e.Rect.Height / 3)), CInt(tSize.Width), rectClip2.Height - 2)
 
 				' The "%" sign is drawn only if its measured width fits inside the bar.
 				If rect.Width <= rectClip2.Width Then
@@ -279,7 +279,7 @@ Public Class Form1
 				End If
 				End Using
 
-				e.Graphics.DrawRectangle(Pens.Black, New Rectangle(CInt(e.Rect.X + (e.ColumnItem.Width / 4)), CInt(e.Rect.Y + (e.Rect.Height / 3) + 16 - 16), CInt(e.ColumnItem.Width / 2), 14))
+				e.Graphics.DrawRectangle(Pens.Black, New Rectangle(CInt(e.Rect.X + (e.ColumnItem.Width / 4)), CInt(e.Rect.Y + (e.Rect.Height / 3)), CInt(e.ColumnItem.Width / 2), 14))
 
 			End If
 
@@ -409,7 +409,7 @@ Public Class Form1
 		For int = 0 To Me.m_arrMyItems.Count - 1 And Not e.Handled
 			With Me.m_arrMyItems(int)
 				If .PtInItem(New System.Drawing.Point(e.X, e.Y)) Then
-					Select Case CType(m_arrMyItems(int).Type, enumItemType)
+					Select Case m_arrMyItems(int).Type
 						Case enumItemType.Button1
 							' Button1 flips only bit &H1: clearing keeps just bit &H2, setting ORs
 							' in &H1. Button2 below is the mirror image for bit &H2.

@@ -432,7 +432,7 @@ Public Class Form1
             e.TimeBarItem.Font2 = CurTimeBar.Font2
             e.TimeBarItem.SubTextFont = CurTimeBar.SubTextFont
             e.AllowDrop = True
-            Dim origDSI As New dbiScheduleItem
+            Dim origDSI As dbiScheduleItem
             origDSI = DbiSchedule1.NodeFromTimeBar(CurTimeBar)
             ' NodeFromTimeBar finds the row that owns the source bar; removing the bar there
             ' is what makes the drop a move rather than a copy.

@@ -234,7 +234,7 @@ Public Class Form1
     Private Sub ColorBackBars(ByVal objBar As Schedule.dbiTimeBarItem, ByVal clrColor As Color)
         Dim intCount As Integer
 
-        CType(objBar, Schedule.dbiTimeBarItem).BackColor = clrColor
+        objBar.BackColor = clrColor
 
         For intCount = 0 To DbiSchedule1.Links.LinksFromCount(objBar) - 1
             ColorBackBars(CType(DbiSchedule1.Links.LinksFrom(objBar, intCount), Schedule.dbiTimeBarItem), clrColor)
@@ -248,7 +248,7 @@ Public Class Form1
     Private Sub ColorFrontBars(ByRef objBar As Schedule.dbiTimeBarItem, ByVal clrColor As Color)
         Dim intCount As Integer
 
-        CType(objBar, Schedule.dbiTimeBarItem).BackColor = clrColor
+        objBar.BackColor = clrColor
 
         For intCount = 0 To DbiSchedule1.Links.LinksToCount(objBar) - 1
             ColorFrontBars(CType(DbiSchedule1.Links.LinksTo(objBar, intCount), Schedule.dbiTimeBarItem), clrColor)
@@ -266,10 +266,10 @@ Public Class Form1
         Dim timespanDifference As TimeSpan
 
         boolAutoAdjust = False
-        timespanDifference = CType(objBarMoved, Schedule.dbiTimeBarItem).Start.Subtract(datetimeHold)
+        timespanDifference = objBarMoved.Start.Subtract(datetimeHold)
 
         While DbiSchedule1.Links.LinksToCount(objBarMoved) > 0
-            Dim objBar As New Schedule.dbiTimeBarItem
+            Dim objBar As Schedule.dbiTimeBarItem
 
             objBar = CType(DbiSchedule1.Links.LinksTo(objBarMoved, 0), Schedule.dbiTimeBarItem)
             objBar.Start = objBar.Start.Add(timespanDifference)
