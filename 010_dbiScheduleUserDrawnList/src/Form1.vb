@@ -270,13 +270,13 @@ Public Class Form1
 				End Using
 
 				Using pctFont As New System.Drawing.Font("Calibri", 8)
-				tSize = e.Graphics.MeasureString("%", pctFont)
-				rect = New System.Drawing.Rectangle(CInt((e.Rect.X + (e.Rect.Width / 2)) - (tSize.Width / 2)), CInt(e.Rect.Y + (e.Rect.Height / 3)), CInt(tSize.Width), rectClip2.Height - 2)
+					tSize = e.Graphics.MeasureString("%", pctFont)
+					rect = New System.Drawing.Rectangle(CInt((e.Rect.X + (e.Rect.Width / 2)) - (tSize.Width / 2)), CInt(e.Rect.Y + (e.Rect.Height / 3)), CInt(tSize.Width), rectClip2.Height - 2)
 
-				' The "%" sign is drawn only if its measured width fits inside the bar.
-				If rect.Width <= rectClip2.Width Then
-					e.Graphics.DrawString("%", pctFont, System.Drawing.Brushes.Black, rect)
-				End If
+					' The "%" sign is drawn only if its measured width fits inside the bar.
+					If rect.Width <= rectClip2.Width Then
+						e.Graphics.DrawString("%", pctFont, System.Drawing.Brushes.Black, rect)
+					End If
 				End Using
 
 				e.Graphics.DrawRectangle(Pens.Black, New Rectangle(CInt(e.Rect.X + (e.ColumnItem.Width / 4)), CInt(e.Rect.Y + (e.Rect.Height / 3)), CInt(e.ColumnItem.Width / 2), 14))
